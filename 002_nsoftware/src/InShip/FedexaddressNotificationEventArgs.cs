@@ -1,0 +1,17 @@
+using System;
+using System.Windows.Forms;
+
+using nsoftware.core;
+
+namespace nsoftware.InShip {
+  /// <summary>
+  /// Holds a message returned by the server. Handlers can only read it.
+  /// </summary>
+  public class FedexaddressNotificationEventArgs : EventArgs {
+    internal String _Message = null;
+    public String Message { get { return _Message; } }
+
+    public FedexaddressNotificationEventArgs() {
+    }
+  }
+}
