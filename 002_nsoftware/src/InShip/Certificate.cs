@@ -12,56 +12,56 @@ namespace nsoftware.InShip
 	
 	[TypeConverter("nsoftware.InShip.ObjectInstanceConverter, nsoftware.InShip.Design, Version=4.0.0.0, Culture=neutral, PublicKeyToken=cdc168f89cffe9cf")]
 	[DesignerSerializer("nsoftware.InShip.ObjectInstanceSerializer, nsoftware.InShip.Design, Version=4.0.0.0, Culture=neutral, PublicKeyToken=cdc168f89cffe9cf", "System.ComponentModel.Design.Serialization.CodeDomSerializer, System.Design, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
-	public class Certificate : System.ICloneable, IDisposable, IDesignInfo
+	public class Certificate : System.ICloneable, IDisposable, IDescriptiveObject
 	{
 		/// <summary>
 		/// The core certificate that holds all state. Every member reads from or writes to it.
 		/// </summary>
-		private CoreCertificate obj = null;		
+		private telronex40a5 obj = null;		
 
 		/// <summary>
 		/// Creates an empty certificate whose fields are filled in later, for example through
 		/// Store, StoreType and Subject.
 		/// </summary>
-		public Certificate() { obj = new CoreCertificate(); }
+		public Certificate() { obj = new telronex40a5(); }
 		/// <summary>
 		/// Loads from a file. A load failure inside the core is rethrown as InShipException.
 		/// </summary>
-		public Certificate(string certificateFile) { try { obj = new CoreCertificate(certificateFile); } catch(CoreException ex) { throw new InShipException(ex); } }
+		public Certificate(string certificateFile) { try { obj = new telronex40a5(certificateFile); } catch(telronex40eh ex) { throw new InShipException(ex); } }
 		/// <summary>
 		/// The bytes are cloned before they reach the core, so later edits to the caller's array
 		/// cannot change the certificate. A null array is passed on as null.
 		/// </summary>
-		public Certificate(byte[] certificateData) { try { obj = new CoreCertificate(certificateData == null ? null : (byte[])certificateData.Clone()); } catch(CoreException ex) { throw new InShipException(ex); } }
+		public Certificate(byte[] certificateData) { try { obj = new telronex40a5(certificateData == null ? null : (byte[])certificateData.Clone()); } catch(telronex40eh ex) { throw new InShipException(ex); } }
 		/// <summary>
 		/// Selects a certificate by subject from a named store. The store type enum is passed to
 		/// the core as its integer code.
 		/// </summary>
-		public Certificate(CertStoreTypes certStoreType, string store, string storePassword, string subject) { try { obj = new CoreCertificate((int) certStoreType, store, storePassword, subject); } catch(CoreException ex) { throw new InShipException(ex); } }
+		public Certificate(CertStoreTypes certStoreType, string store, string storePassword, string subject) { try { obj = new telronex40a5((int) certStoreType, store, storePassword, subject); } catch(telronex40eh ex) { throw new InShipException(ex); } }
 		/// <summary>
 		/// Selects a certificate by its encoded bytes from a named store. The encoded bytes are
 		/// cloned first, as in the other constructors.
 		/// </summary>
-		public Certificate(CertStoreTypes certStoreType, string store, string storePassword, byte[] encoded) { try { obj = new CoreCertificate((int) certStoreType, store, storePassword, encoded == null ? null : (byte[])encoded.Clone()); } catch(CoreException ex) { throw new InShipException(ex); } }
+		public Certificate(CertStoreTypes certStoreType, string store, string storePassword, byte[] encoded) { try { obj = new telronex40a5((int) certStoreType, store, storePassword, encoded == null ? null : (byte[])encoded.Clone()); } catch(telronex40eh ex) { throw new InShipException(ex); } }
 		/// <summary>
 		/// Reads the store from the given bytes instead of a name. The blob is cloned so the caller
 		/// can reuse its buffer.
 		/// </summary>
-		public Certificate(CertStoreTypes certStoreType, byte[] storeBlob, string storePassword, string subject) { try { obj = new CoreCertificate((int) certStoreType, storeBlob == null ? null : (byte[])storeBlob.Clone(), storePassword, subject); } catch(CoreException ex) { throw new InShipException(ex); } }
+		public Certificate(CertStoreTypes certStoreType, byte[] storeBlob, string storePassword, string subject) { try { obj = new telronex40a5((int) certStoreType, storeBlob == null ? null : (byte[])storeBlob.Clone(), storePassword, subject); } catch(telronex40eh ex) { throw new InShipException(ex); } }
 		/// <summary>
 		/// Both arrays are cloned independently, and either one may be null.
 		/// </summary>
-		public Certificate(CertStoreTypes certStoreType, byte[] storeBlob, string storePassword, byte[] encoded) { try { obj = new CoreCertificate((int) certStoreType, storeBlob == null ? null : (byte[])storeBlob.Clone(), storePassword, encoded == null ? null : (byte[])encoded.Clone()); } catch(CoreException ex) { throw new InShipException(ex); } }
+		public Certificate(CertStoreTypes certStoreType, byte[] storeBlob, string storePassword, byte[] encoded) { try { obj = new telronex40a5((int) certStoreType, storeBlob == null ? null : (byte[])storeBlob.Clone(), storePassword, encoded == null ? null : (byte[])encoded.Clone()); } catch(telronex40eh ex) { throw new InShipException(ex); } }
 
 		/// <summary>
 		/// Wraps an existing core object without copying it. This is used by CertificateList and
 		/// Clone.
 		/// </summary>
-		internal Certificate(CoreCertificate obj) { this.obj = obj; }
+		internal Certificate(telronex40a5 obj) { this.obj = obj; }
 		/// <summary>
 		/// Exposes the core object so lists can store it unwrapped.
 		/// </summary>
-		internal CoreCertificate Unwrap() { return obj; }
+		internal telronex40a5 Unwrap() { return obj; }
 
 		/// <summary>
 		/// The date the certificate is valid from.
@@ -82,7 +82,7 @@ namespace nsoftware.InShip
 			get { return obj.GetEncoded(); }
 			// The value is cloned before it is stored, so the caller's array stays independent of
 			// the certificate.
-			set { try { obj.SetEncoded(value == null ? null : (byte[])value.Clone()); } catch(CoreException ex) { throw new InShipException(ex); } }
+			set { try { obj.SetEncoded(value == null ? null : (byte[])value.Clone()); } catch(telronex40eh ex) { throw new InShipException(ex); } }
 		}
 
 		/// <summary>
@@ -91,8 +91,8 @@ namespace nsoftware.InShip
 		/// </summary>
 		public string Encoded
 		{
-			get { return j2csUtils.BytesToString(obj.GetEncoded()); }
-			set { try { obj.SetEncoded(j2csUtils.StringToBytes(value)); } catch(CoreException ex) { throw new InShipException(ex); } }
+			get { return telronex40f.a(obj.GetEncoded()); }
+			set { try { obj.SetEncoded(telronex40f.a(value)); } catch(telronex40eh ex) { throw new InShipException(ex); } }
 		}
 
 		/// <summary>
@@ -101,7 +101,7 @@ namespace nsoftware.InShip
 		/// </summary>
 		public void SetEncoded(byte[] encoded, int offset, int length)
 		{
-			try { obj.SetEncoded(encoded, offset, length); } catch(CoreException ex) { throw new InShipException(ex); }
+			try { obj.SetEncoded(encoded, offset, length); } catch(telronex40eh ex) { throw new InShipException(ex); }
 		}
 
 		/// <summary>
@@ -120,7 +120,7 @@ namespace nsoftware.InShip
 		public string ExtendedKeyUsage
 		{
 			get { return obj.GetExtendedKeyUsage(); }
-			set { try { obj.SetExtendedKeyUsage(value); } catch(CoreException ex) { throw new InShipException(ex); } }
+			set { try { obj.SetExtendedKeyUsage(value); } catch(telronex40eh ex) { throw new InShipException(ex); } }
 		}
 
 		/// <summary>
@@ -176,7 +176,7 @@ namespace nsoftware.InShip
 		public string PublicKeyAlgorithm
 		{
 			get { return obj.GetPublicKeyAlgorithm(); }
-			set { try { obj.SetPublicKeyAlgorithm(value); } catch(CoreException ex) { throw new InShipException(ex); } }
+			set { try { obj.SetPublicKeyAlgorithm(value); } catch(telronex40eh ex) { throw new InShipException(ex); } }
 		}
 
 		/// <summary>
@@ -216,7 +216,7 @@ namespace nsoftware.InShip
 			// Returns whatever array the core hands back.
 			get { return obj.GetStore(); }
 			// Clones the store bytes before storing them, in the same way as EncodedB.
-			set { try { obj.SetStore(value == null ? null : (byte[])value.Clone()); } catch(CoreException ex) { throw new InShipException(ex); } }
+			set { try { obj.SetStore(value == null ? null : (byte[])value.Clone()); } catch(telronex40eh ex) { throw new InShipException(ex); } }
 		}
 
 		/// <summary>
@@ -225,8 +225,8 @@ namespace nsoftware.InShip
 		public string Store
 		{
 			// String view of the same store data as StoreB, converted with the j2csUtils helpers.
-			get { return j2csUtils.BytesToString(obj.GetStore()); }
-			set { try { obj.SetStore(j2csUtils.StringToBytes(value)); } catch(CoreException ex) { throw new InShipException(ex); } }
+			get { return telronex40f.a(obj.GetStore()); }
+			set { try { obj.SetStore(telronex40f.a(value)); } catch(telronex40eh ex) { throw new InShipException(ex); } }
 		}
 
 		/// <summary>
@@ -234,7 +234,7 @@ namespace nsoftware.InShip
 		/// </summary>
 		public void SetStore(byte[] store, int offset, int length)
 		{
-			try { obj.SetStore(store, offset, length); } catch(CoreException ex) { throw new InShipException(ex); }
+			try { obj.SetStore(store, offset, length); } catch(telronex40eh ex) { throw new InShipException(ex); }
 		}
 
 		/// <summary>
@@ -244,7 +244,7 @@ namespace nsoftware.InShip
 		public string StorePassword
 		{
 			get { return obj.GetStorePassword(); }
-			set { try { obj.SetStorePassword(value); } catch(CoreException ex) { throw new InShipException(ex); } }
+			set { try { obj.SetStorePassword(value); } catch(telronex40eh ex) { throw new InShipException(ex); } }
 		}
 
 		/// <summary>
@@ -257,7 +257,7 @@ namespace nsoftware.InShip
 			// values.
 			get { return (CertStoreTypes) obj.GetStoreType(); }
 			// The enum values must match the store type codes used by the core.
-			set { try { obj.SetStoreType((int) value); } catch(CoreException ex) { throw new InShipException(ex); } }
+			set { try { obj.SetStoreType((int) value); } catch(telronex40eh ex) { throw new InShipException(ex); } }
 		}
 
 		/// <summary>
@@ -267,7 +267,7 @@ namespace nsoftware.InShip
 		public string Subject
 		{
 			get { return obj.GetSubject(); }
-			set { try { obj.SetSubject(value); } catch(CoreException ex) { throw new InShipException(ex); } }
+			set { try { obj.SetSubject(value); } catch(telronex40eh ex) { throw new InShipException(ex); } }
 		}
 
 		/// <summary>
@@ -304,7 +304,7 @@ namespace nsoftware.InShip
 		public string Usage
 		{
 			get { return obj.GetUsage(); }
-			set { try { obj.SetUsage(value); } catch(CoreException ex) { throw new InShipException(ex); } }
+			set { try { obj.SetUsage(value); } catch(telronex40eh ex) { throw new InShipException(ex); } }
 		}
 
 		/// <summary>
@@ -315,7 +315,7 @@ namespace nsoftware.InShip
 		{
 			get { return obj.GetUsageFlags(); }
 			// Stored as a raw integer. The meaning of each bit is defined by the core.
-			set { try { obj.SetUsageFlags(value); } catch(CoreException ex) { throw new InShipException(ex); } }
+			set { try { obj.SetUsageFlags(value); } catch(telronex40eh ex) { throw new InShipException(ex); } }
 		}
 
 		/// <summary>
@@ -348,7 +348,7 @@ namespace nsoftware.InShip
 		public object Clone()
 		{
 			// Clones the core object so the copy does not share state with the original.
-			return new Certificate((CoreCertificate)obj.Clone());
+			return new Certificate((telronex40a5)obj.Clone());
 		}
 
 		/// <summary>
@@ -358,9 +358,9 @@ namespace nsoftware.InShip
 		public string[] GetDescriptiveProps()
 		{
 			// Designer support is delegated to the core object when it provides it.
-			if (obj is IDesignInfo)
+			if (obj is IDescriptiveObject)
 			{
-				return ((IDesignInfo) obj).GetDescriptiveProps();
+				return ((IDescriptiveObject) obj).GetDescriptiveProps();
 			} 
 			// Reports no changed properties when the core object offers no designer information.
 			return new string[0];
@@ -372,9 +372,9 @@ namespace nsoftware.InShip
 		[EditorBrowsable(EditorBrowsableState.Never)]
 		public bool GetShouldSerialize()
 		{
-			if (obj is IDesignInfo)
+			if (obj is IDescriptiveObject)
 			{
-				return ((IDesignInfo) obj).GetShouldSerialize();
+				return ((IDescriptiveObject) obj).GetShouldSerialize();
 			} 
 			// Without designer information from the core object, the designer writes no code for
 			// this certificate.
@@ -416,7 +416,7 @@ namespace nsoftware.InShip
 		/// Each enumeration builds new Certificate wrappers, so reference equality between wrappers
 		/// from different reads does not hold.
 		/// </summary>
-		public System.Collections.Generic.IEnumerator<Certificate> GetEnumerator() { return new CertificateEnumerator(m_List.GetEnumerator(), new Wrapper(Wrap)); }
+		public System.Collections.Generic.IEnumerator<Certificate> GetEnumerator() { return new CertificateEnumerator(m_List.GetEnumerator(), new ObjectTransform(Wrap)); }
 		public int Add(object value) { if (readOnly) throw new System.NotSupportedException("Operation prohibited: list is read-only."); return m_List.Add(UnwrapHelper(value)); }
 		public bool Contains(object value) { return m_List.Contains(UnwrapHelper(value)); }
 		public int IndexOf(object value) { return m_List.IndexOf(UnwrapHelper(value)); }
@@ -431,11 +431,11 @@ namespace nsoftware.InShip
 		/// <summary>
 		/// Accepts either form. Any other type throws InvalidCastException.
 		/// </summary>
-		private static object Wrap(object o) { if (o is Certificate) return o; else return new Certificate((CoreCertificate)o); }
+		private static object Wrap(object o) { if (o is Certificate) return o; else return new Certificate((telronex40a5)o); }
 		/// <summary>
 		/// Null values are handled by UnwrapHelper before this method is called.
 		/// </summary>
-		private static object Unwrap(object o) { if (o is CoreCertificate) return o; else return ((Certificate)o).Unwrap(); }
+		private static object Unwrap(object o) { if (o is telronex40a5) return o; else return ((Certificate)o).Unwrap(); }
 		private object WrapHelper(object o) { return o == null ? null : Wrap(o); }
 		private object UnwrapHelper(object o) { return o == null ? null : Unwrap(o); }
 
@@ -506,12 +506,12 @@ namespace nsoftware.InShip
 		/// <summary>
 		/// Untyped enumeration also yields wrapped Certificate objects.
 		/// </summary>
-		System.Collections.IEnumerator System.Collections.IEnumerable.GetEnumerator() { return new EnumeratorWrapper(m_List.GetEnumerator(), new Wrapper(Wrap)); }
+		System.Collections.IEnumerator System.Collections.IEnumerable.GetEnumerator() { return new telronex40fa(m_List.GetEnumerator(), new ObjectTransform(Wrap)); }
 
 		/// <summary>
 		/// [DESIGN-ONLY] Creates a copy of the CertificateList holding copies of its elements.
 		/// </summary>
-		public object Clone() { ObjectList retVal = new ObjectList(); for (int i = 0; i < Count; i++) { retVal.Add(this[i].Clone()); } return new CertificateList(retVal, readOnly); }
+		public object Clone() { telronex40j retVal = new telronex40j(); for (int i = 0; i < Count; i++) { retVal.Add(this[i].Clone()); } return new CertificateList(retVal, readOnly); }
 	}
 
 	/// <summary>
@@ -523,12 +523,12 @@ namespace nsoftware.InShip
 		/// Converts each stored element to its public wrapper. The owning list supplies this
 		/// delegate.
 		/// </summary>
-		private Wrapper Wrap;
+		private ObjectTransform Wrap;
 		private System.Collections.IEnumerator m_Enumerator = null;
 		/// <summary>
 		/// Enumerates the live inner list. No snapshot is taken.
 		/// </summary>
-		internal CertificateEnumerator(System.Collections.IEnumerator enumerator, Wrapper wrap) { m_Enumerator = enumerator; this.Wrap = wrap; }
+		internal CertificateEnumerator(System.Collections.IEnumerator enumerator, ObjectTransform wrap) { m_Enumerator = enumerator; this.Wrap = wrap; }
 		protected object WrapHelper(object o) { return o == null ? null : Wrap(o); }
 
 		/// <summary>

@@ -10,7 +10,7 @@ namespace nsoftware.InShip {
     /// The ContactDetail type.
     /// </summary>
     [System.ComponentModel.TypeConverterAttribute(typeof(System.ComponentModel.ExpandableObjectConverter))]
-    public class ContactDetail : System.ICloneable, System.IDisposable, nsoftware.core.telronex40fc {
+    public class ContactDetail : System.ICloneable, System.IDisposable, nsoftware.core.IDescriptiveObject {
         /// <summary>
         /// Every property reads and writes through this record; once Dispose has run it is null and
         /// any property access throws.
@@ -189,8 +189,8 @@ namespace nsoftware.InShip {
         public string[] GetDescriptiveProps() {
             // Returns an empty array, never null, when the record does not supply descriptive
             // properties.
-            if ((this.obj is telronex40fc)) {
-                return ((telronex40fc)(this.obj)).GetDescriptiveProps();
+            if ((this.obj is IDescriptiveObject)) {
+                return ((IDescriptiveObject)(this.obj)).GetDescriptiveProps();
             }
             else {
                 return new string[0];
@@ -199,8 +199,8 @@ namespace nsoftware.InShip {
         
         [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Never)]
         public bool GetShouldSerialize() {
-            if ((this.obj is telronex40fc)) {
-                return ((telronex40fc)(this.obj)).GetShouldSerialize();
+            if ((this.obj is IDescriptiveObject)) {
+                return ((IDescriptiveObject)(this.obj)).GetShouldSerialize();
             }
             else {
                 return false;
@@ -262,7 +262,7 @@ namespace nsoftware.InShip {
         }
         
         public System.Collections.Generic.IEnumerator<ContactDetail> GetEnumerator() {
-            return new ContactDetailEnumerator(m_List.GetEnumerator(), new telronex40t(Wrap));
+            return new ContactDetailEnumerator(m_List.GetEnumerator(), new ObjectTransform(Wrap));
         }
         
         public int Add(object value) {
@@ -401,7 +401,7 @@ namespace nsoftware.InShip {
         }
         
         IEnumerator IEnumerable.GetEnumerator() {
-            return new telronex40fa(m_List.GetEnumerator(), new telronex40t(Wrap));
+            return new telronex40fa(m_List.GetEnumerator(), new ObjectTransform(Wrap));
         }
         
         /// <summary>
@@ -418,10 +418,10 @@ namespace nsoftware.InShip {
     }
     
     public class ContactDetailEnumerator : IEnumerator<ContactDetail> {
-        telronex40t Wrap;
+        ObjectTransform Wrap;
         private IEnumerator m_Enumerator = null;
         
-        internal ContactDetailEnumerator(IEnumerator enumerator, telronex40t wrap) {
+        internal ContactDetailEnumerator(IEnumerator enumerator, ObjectTransform wrap) {
             m_Enumerator = enumerator;
             this.Wrap = wrap;
         }

@@ -564,10 +564,10 @@ namespace nsoftware.InShip{
 
 namespace nsoftware.core{
 	/// <summary>
-	/// This extends ISslEventSink, so any implementer must also handle the TLS status and
+	/// This extends telronex40bj, so any implementer must also handle the TLS status and
 	/// server-certificate callbacks.
 	/// </summary>
-	internal interface IErrorEventSink : ISslEventSink {
+	internal interface IErrorEventSink : telronex40bj {
 		void OnError(int code, string description);
 	}
 
@@ -609,15 +609,15 @@ namespace nsoftware.core{
 	/// This is the base for most event-sink interfaces in this namespace. A change here forces a
 	/// change in every implementer.
 	/// </summary>
-	internal interface ISslEventSink {
-		void OnSslStatus(string message);
+	internal interface telronex40bj {
+		void b2(string message);
 
 		/// <summary>
 		/// accept is a one-element array, so the handler can report its decision back to the caller
 		/// by writing accept[0]. A handler that leaves it untouched keeps whatever value the caller
 		/// placed there.
 		/// </summary>
-		void OnSslServerAuthentication(byte[] certificate, string subject, string issuer, string status, bool[] accept);
+		void b3(byte[] certificate, string subject, string issuer, string status, bool[] accept);
 	}
 
 	internal interface ILengthSource {
@@ -628,7 +628,7 @@ namespace nsoftware.core{
 		void OnCertificate(byte[] certificate, string subject, string issuer, string status, int code, int flags);
 
 		/// <summary>
-		/// Unlike OnSslServerAuthentication, accept here is a plain bool. The handler receives the
+		/// Unlike telronex40bj.b3, accept here is a plain bool. The handler receives the
 		/// value but cannot change what the caller sees.
 		/// </summary>
 		void OnCertificateCheck(byte[] certificate, string subject, string issuer, string status, bool accept);
@@ -638,7 +638,7 @@ namespace nsoftware.core{
 		void OnStatus(string message);
 	}
 
-	internal interface ITextEventSink : ISslEventSink {
+	internal interface ITextEventSink : telronex40bj {
 		void OnText(string text);
 	}
 
@@ -649,9 +649,9 @@ namespace nsoftware.core{
 	/// <summary>
 	/// This combines the HTTP connection callbacks with the namespace-aware XML parse callbacks and
 	/// the SSL callbacks. The member set otherwise matches IHttpXmlEventSink, which does not
-	/// inherit ISslEventSink.
+	/// inherit telronex40bj.
 	/// </summary>
-	internal interface ISecureHttpXmlEventSink : ISslEventSink {
+	internal interface ISecureHttpXmlEventSink : telronex40bj {
 		void OnConnected(int statusCode, string description);
 
 		void OnConnectionStatus(string connectionEvent, int statusCode, string description);
@@ -661,7 +661,7 @@ namespace nsoftware.core{
 		void OnHeader(string field, string value);
 
 		/// <summary>
-		/// accept works the same way as in OnSslServerAuthentication. Writing accept[0] tells the
+		/// accept works the same way as in telronex40bj.b3. Writing accept[0] tells the
 		/// caller whether to follow the redirect to location.
 		/// </summary>
 		void OnRedirect(string location, bool[] accept);
@@ -706,13 +706,13 @@ namespace nsoftware.core{
 	/// <summary>
 	/// These two overloads differ only by parameters, so an implementer must supply both.
 	/// </summary>
-	internal interface IMessageEventSink : ISslEventSink {
+	internal interface IMessageEventSink : telronex40bj {
 		void OnMessage(int code, string description);
 
 		void OnMessage(string text);
 	}
 
-	internal interface ILogEventSink : ISslEventSink {
+	internal interface ILogEventSink : telronex40bj {
 		void OnLog(string message);
 	}
 
@@ -738,7 +738,7 @@ namespace nsoftware.core{
 	}
 
 	/// <summary>
-	/// This sink does not extend ISslEventSink, so a plain connection handler gets no certificate
+	/// This sink does not extend telronex40bj, so a plain connection handler gets no certificate
 	/// callbacks.
 	/// </summary>
 	internal interface IConnectionEventSink {
@@ -759,7 +759,7 @@ namespace nsoftware.core{
 		void OnReadyToSend();
 	}
 
-	internal interface INotificationEventSink : ISslEventSink {
+	internal interface INotificationEventSink : telronex40bj {
 		void OnNotification(int code, string description);
 	}
 
@@ -831,7 +831,7 @@ namespace nsoftware.core{
 		void OnError(int code, string description);
 	}
 
-	internal interface IDataEventSink : ISslEventSink {
+	internal interface IDataEventSink : telronex40bj {
 		void OnData(string data);
 	}
 
@@ -855,7 +855,7 @@ namespace nsoftware.core{
 		telronex40ao GetResource();
 	}
 
-	internal interface IResultEventSink : ISslEventSink {
+	internal interface IResultEventSink : telronex40bj {
 		void OnResult(int code, string description);
 	}
 
@@ -899,7 +899,7 @@ namespace nsoftware.core{
 		void OnStartPrefixMapping(string prefix, string uri);
 	}
 
-	internal interface IInfoEventSink : ISslEventSink {
+	internal interface IInfoEventSink : telronex40bj {
 		void OnInfo(string info);
 	}
 
@@ -948,7 +948,7 @@ namespace nsoftware.core{
 		telronex40ao GetSixth();
 	}
 
-	internal interface IWarningEventSink : ISslEventSink {
+	internal interface IWarningEventSink : telronex40bj {
 		void OnWarning(string warning);
 	}
 
@@ -998,9 +998,9 @@ namespace nsoftware.core{
 		void SetAutoValidate(bool autoValidate);
 
 		/// <summary>
-		/// Only the SSL callbacks can reach this sink, because the parameter type is ISslEventSink.
+		/// Only the SSL callbacks can reach this sink, because the parameter type is telronex40bj.
 		/// </summary>
-		void SetEventSink(ISslEventSink sink);
+		void SetEventSink(telronex40bj sink);
 
 		void Shutdown();
 	}
@@ -1059,7 +1059,7 @@ namespace nsoftware.core{
 		void OnStartPrefixMapping(string prefix, string uri);
 	}
 
-	internal interface IStatusCodeEventSink : ISslEventSink {
+	internal interface IStatusCodeEventSink : telronex40bj {
 		void OnStatusCode(int code, string description);
 	}
 
@@ -1070,7 +1070,7 @@ namespace nsoftware.core{
 	// delegate definitions
 	internal delegate object ObjectTransform(object value);
 
-	internal interface ITraceEventSink : ISslEventSink {
+	internal interface ITraceEventSink : telronex40bj {
 		void OnTrace(string message);
 	}
 

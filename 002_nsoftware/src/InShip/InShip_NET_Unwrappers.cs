@@ -7,29 +7,29 @@ namespace nsoftware.InShip {
   /// The ExpandableObjectConverter lets property grids expand these settings in place.
   /// </summary>
   [System.ComponentModel.TypeConverter(typeof(ExpandableObjectConverter))]
-                    public class EzAccount : ICloneable, IDisposable, PropertyBag
+                    public class EzAccount : ICloneable, IDisposable, IDescriptiveObject
                                                                                                      {
 
-    private core.EzAccountCore obj = null;
+    private core.telronex40cj obj = null;
 
     /// <summary>
     /// Creates a new EzAccount.
     /// </summary>
     public EzAccount() {
-      obj = new core.EzAccountCore();
+      obj = new core.telronex40cj();
     }
 
     /// <summary>
     /// Wraps an existing core without copying it, so this object and its source share state.
     /// </summary>
-    internal EzAccount(core.EzAccountCore obj) {
+    internal EzAccount(core.telronex40cj obj) {
       this.obj = obj;
     }
 
     /// <summary>
     /// Returns the live core, not a copy. The list classes store this object.
     /// </summary>
-    internal core.EzAccountCore Unwrap() {
+    internal core.telronex40cj Unwrap() {
       return obj;
     }
 
@@ -45,7 +45,7 @@ namespace nsoftware.InShip {
         // exception type. All setters below follow this rule.
         try {
           obj.SetAccessKey( value);
-        }catch(core.CoreException err) {throw new InShipException(err); }}
+        }catch(core.telronex40eh err) {throw new InShipException(err); }}
 
     }
 
@@ -59,7 +59,7 @@ namespace nsoftware.InShip {
       } set {
         try {
           obj.SetAccountNumber( value);
-        }catch(core.CoreException err) {throw new InShipException(err); }}
+        }catch(core.telronex40eh err) {throw new InShipException(err); }}
 
     }
 
@@ -73,7 +73,7 @@ namespace nsoftware.InShip {
       } set {
         try {
           obj.SetDeveloperKey( value);
-        }catch(core.CoreException err) {throw new InShipException(err); }}
+        }catch(core.telronex40eh err) {throw new InShipException(err); }}
 
     }
 
@@ -87,7 +87,7 @@ namespace nsoftware.InShip {
       } set {
         try {
           obj.SetMeterNumber( value);
-        }catch(core.CoreException err) {throw new InShipException(err); }}
+        }catch(core.telronex40eh err) {throw new InShipException(err); }}
 
     }
 
@@ -101,7 +101,7 @@ namespace nsoftware.InShip {
       } set {
         try {
           obj.SetPassword( value);
-        }catch(core.CoreException err) {throw new InShipException(err); }}
+        }catch(core.telronex40eh err) {throw new InShipException(err); }}
 
     }
 
@@ -115,7 +115,7 @@ namespace nsoftware.InShip {
       } set {
         try {
           obj.SetServer( value);
-        }catch(core.CoreException err) {throw new InShipException(err); }}
+        }catch(core.telronex40eh err) {throw new InShipException(err); }}
 
     }
 
@@ -129,7 +129,7 @@ namespace nsoftware.InShip {
       } set {
         try {
           obj.SetUserId( value);
-        }catch(core.CoreException err) {throw new InShipException(err); }}
+        }catch(core.telronex40eh err) {throw new InShipException(err); }}
 
     }
 
@@ -146,21 +146,21 @@ namespace nsoftware.InShip {
     /// This is a deep copy: the core is cloned, so edits to the copy do not reach the original.
     /// </summary>
     public object Clone() {
-      return new EzAccount((core.EzAccountCore)obj.Clone());
+      return new EzAccount((core.telronex40cj)obj.Clone());
     }
 
     [System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)]
     public string[] GetDescriptiveProps() {
       // This forwards to the core when it supports PropertyBag; otherwise it returns an empty
       // array, never null.
-      if ((object)obj is core.PropertyBag) return ((core.PropertyBag)(object)obj).GetDescriptiveProps();
+      if ((object)obj is IDescriptiveObject) return ((IDescriptiveObject)(object)obj).GetDescriptiveProps();
       return new string[0];
     }
 
     [System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)]
     public bool GetShouldSerialize() {
       // When the core does not support PropertyBag, this reports that nothing needs serializing.
-      if ((object)obj is core.PropertyBag) return ((core.PropertyBag)(object)obj).GetShouldSerialize();
+      if ((object)obj is IDescriptiveObject) return ((IDescriptiveObject)(object)obj).GetShouldSerialize();
       return false;
     }
 
@@ -242,7 +242,7 @@ namespace nsoftware.InShip {
     /// Returns an iterator to walk over the items in the list.
     /// </summary>
     public System.Collections.Generic.IEnumerator<EzAccount> GetEnumerator() {
-      return new EzAccountEnumerator(m_List.GetEnumerator(), new nsoftware.core.WrapCallback(Wrap));
+      return new EzAccountEnumerator(m_List.GetEnumerator(), new ObjectTransform(Wrap));
     }
 
     // *** Implementation of IList for enhanced legacy support ***
@@ -311,7 +311,7 @@ namespace nsoftware.InShip {
     
     private static object Wrap(object o) {
       if (o is nsoftware.InShip.EzAccount) return o;
-      return new nsoftware.InShip.EzAccount((core.EzAccountCore)o);
+      return new nsoftware.InShip.EzAccount((core.telronex40cj)o);
     }
     
     /// <summary>
@@ -319,7 +319,7 @@ namespace nsoftware.InShip {
     /// keeps sharing its core with the list, and later edits to it show up in the list.
     /// </summary>
     private static object Unwrap(object o) {
-      if (o is core.EzAccountCore) return o;
+      if (o is core.telronex40cj) return o;
       return ((nsoftware.InShip.EzAccount)o).Unwrap();
     }
     
@@ -418,7 +418,7 @@ namespace nsoftware.InShip {
     /// callback as the typed one.
     /// </summary>
     System.Collections.IEnumerator System.Collections.IEnumerable.GetEnumerator() {
-      return new core.WrappingEnumerator(m_List.GetEnumerator(), new core.WrapCallback(Wrap));
+      return new telronex40fa(m_List.GetEnumerator(), new ObjectTransform(Wrap));
     }
 
     /// <summary>
@@ -426,7 +426,7 @@ namespace nsoftware.InShip {
     /// flag carries over to the copy.
     /// </summary>
     public object Clone() {
-      core.j2cs.ObjectList array = new core.j2cs.ObjectList();
+      core.j2cs.telronex40j array = new core.j2cs.telronex40j();
       for (int i = 0; i < this.Count; i++) { array.Add(this[i].Clone()); }
       return new EzAccountList(array, readOnly);
     }
@@ -438,7 +438,7 @@ namespace nsoftware.InShip {
   /// builds a new wrapper through the callback.
   /// </summary>
   public class EzAccountEnumerator : System.Collections.Generic.IEnumerator<EzAccount> {
-    private core.WrapCallback Wrap;
+    private ObjectTransform Wrap;
     private System.Collections.IEnumerator m_Enumerator = null;
 
     /// <summary>
@@ -446,7 +446,7 @@ namespace nsoftware.InShip {
     /// can iterate through a wrapped list.
     /// </summary>
     /// <param name="enumerator">Underlying enumerator over the underlying list</param>
-    internal EzAccountEnumerator(System.Collections.IEnumerator enumerator, core.WrapCallback wrap) {
+    internal EzAccountEnumerator(System.Collections.IEnumerator enumerator, ObjectTransform wrap) {
       m_Enumerator = enumerator;
       Wrap = wrap;
     }
@@ -491,29 +491,29 @@ namespace nsoftware.InShip {
 }
   
   [System.ComponentModel.TypeConverter(typeof(ExpandableObjectConverter))]
-                    public class AddressDetail : ICloneable, IDisposable, PropertyBag
+                    public class AddressDetail : ICloneable, IDisposable, IDescriptiveObject
                                                                                                            {
 
-    private core.AddressDetailCore obj = null;
+    private core.telronex40at obj = null;
 
     /// <summary>
     /// Creates a new AddressDetail.
     /// </summary>
     public AddressDetail() {
-      obj = new core.AddressDetailCore();
+      obj = new core.telronex40at();
     }
 
     /// <summary>
     /// Wraps an existing core without copying it, so this object and its source share state.
     /// </summary>
-    internal AddressDetail(core.AddressDetailCore obj) {
+    internal AddressDetail(core.telronex40at obj) {
       this.obj = obj;
     }
 
     /// <summary>
     /// Returns the live core, not a copy. The list classes store this object.
     /// </summary>
-    internal core.AddressDetailCore Unwrap() {
+    internal core.telronex40at Unwrap() {
       return obj;
     }
 
@@ -523,13 +523,13 @@ namespace nsoftware.InShip {
     [DefaultValue("")]
     public string Address1 {
       get {
-        return obj.GetAddress1();
+        return obj.g();
       } set {
         // Core errors are rethrown as InShipException, so callers catch only the toolkit's own
         // exception type. All setters below follow this rule.
         try {
-          obj.SetAddress1( value);
-        }catch(core.CoreException err) {throw new InShipException(err); }}
+          obj.d( value);
+        }catch(core.telronex40eh err) {throw new InShipException(err); }}
 
     }
 
@@ -539,11 +539,11 @@ namespace nsoftware.InShip {
     [DefaultValue("")]
     public string Address2 {
       get {
-        return obj.GetAddress2();
+        return obj.h();
       } set {
         try {
-          obj.SetAddress2( value);
-        }catch(core.CoreException err) {throw new InShipException(err); }}
+          obj.f( value);
+        }catch(core.telronex40eh err) {throw new InShipException(err); }}
 
     }
 
@@ -553,11 +553,11 @@ namespace nsoftware.InShip {
     [DefaultValue(0)]
     public int AddressFlags {
       get {
-        return obj.GetAddressFlags();
+        return obj.f();
       } set {
         try {
-          obj.SetAddressFlags( value);
-        }catch(core.CoreException err) {throw new InShipException(err); }}
+          obj.a( value);
+        }catch(core.telronex40eh err) {throw new InShipException(err); }}
 
     }
 
@@ -567,11 +567,11 @@ namespace nsoftware.InShip {
     [DefaultValue("")]
     public string City {
       get {
-        return obj.GetCity();
+        return obj.c();
       } set {
         try {
-          obj.SetCity( value);
-        }catch(core.CoreException err) {throw new InShipException(err); }}
+          obj.b( value);
+        }catch(core.telronex40eh err) {throw new InShipException(err); }}
 
     }
 
@@ -581,11 +581,11 @@ namespace nsoftware.InShip {
     [DefaultValue("US")]
     public string CountryCode {
       get {
-        return obj.GetCountryCode();
+        return obj.e();
       } set {
         try {
-          obj.SetCountryCode( value);
-        }catch(core.CoreException err) {throw new InShipException(err); }}
+          obj.a( value);
+        }catch(core.telronex40eh err) {throw new InShipException(err); }}
 
     }
 
@@ -595,11 +595,11 @@ namespace nsoftware.InShip {
     [DefaultValue("")]
     public string State {
       get {
-        return obj.GetState();
+        return obj.j();
       } set {
         try {
-          obj.SetState( value);
-        }catch(core.CoreException err) {throw new InShipException(err); }}
+          obj.c( value);
+        }catch(core.telronex40eh err) {throw new InShipException(err); }}
 
     }
 
@@ -609,11 +609,11 @@ namespace nsoftware.InShip {
     [DefaultValue("")]
     public string ZipCode {
       get {
-        return obj.GetZipCode();
+        return obj.d();
       } set {
         try {
-          obj.SetZipCode( value);
-        }catch(core.CoreException err) {throw new InShipException(err); }}
+          obj.e( value);
+        }catch(core.telronex40eh err) {throw new InShipException(err); }}
 
     }
 
@@ -630,21 +630,21 @@ namespace nsoftware.InShip {
     /// This is a deep copy: the core is cloned, so edits to the copy do not reach the original.
     /// </summary>
     public object Clone() {
-      return new AddressDetail((core.AddressDetailCore)obj.Clone());
+      return new AddressDetail((core.telronex40at)obj.Clone());
     }
 
     [System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)]
     public string[] GetDescriptiveProps() {
       // This forwards to the core when it supports PropertyBag; otherwise it returns an empty
       // array, never null.
-      if ((object)obj is core.PropertyBag) return ((core.PropertyBag)(object)obj).GetDescriptiveProps();
+      if ((object)obj is IDescriptiveObject) return ((IDescriptiveObject)(object)obj).GetDescriptiveProps();
       return new string[0];
     }
 
     [System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)]
     public bool GetShouldSerialize() {
       // When the core does not support PropertyBag, this reports that nothing needs serializing.
-      if ((object)obj is core.PropertyBag) return ((core.PropertyBag)(object)obj).GetShouldSerialize();
+      if ((object)obj is IDescriptiveObject) return ((IDescriptiveObject)(object)obj).GetShouldSerialize();
       return false;
     }
 
@@ -722,7 +722,7 @@ namespace nsoftware.InShip {
     /// Returns an iterator to walk over the items in the list.
     /// </summary>
     public System.Collections.Generic.IEnumerator<AddressDetail> GetEnumerator() {
-      return new AddressDetailEnumerator(m_List.GetEnumerator(), new nsoftware.core.WrapCallback(Wrap));
+      return new AddressDetailEnumerator(m_List.GetEnumerator(), new ObjectTransform(Wrap));
     }
 
     // *** Implementation of IList for enhanced legacy support ***
@@ -789,7 +789,7 @@ namespace nsoftware.InShip {
     
     private static object Wrap(object o) {
       if (o is nsoftware.InShip.AddressDetail) return o;
-      return new nsoftware.InShip.AddressDetail((core.AddressDetailCore)o);
+      return new nsoftware.InShip.AddressDetail((core.telronex40at)o);
     }
     
     /// <summary>
@@ -797,7 +797,7 @@ namespace nsoftware.InShip {
     /// keeps sharing its core with the list, and later edits to it show up in the list.
     /// </summary>
     private static object Unwrap(object o) {
-      if (o is core.AddressDetailCore) return o;
+      if (o is core.telronex40at) return o;
       return ((nsoftware.InShip.AddressDetail)o).Unwrap();
     }
     
@@ -896,7 +896,7 @@ namespace nsoftware.InShip {
     /// callback as the typed one.
     /// </summary>
     System.Collections.IEnumerator System.Collections.IEnumerable.GetEnumerator() {
-      return new core.WrappingEnumerator(m_List.GetEnumerator(), new core.WrapCallback(Wrap));
+      return new telronex40fa(m_List.GetEnumerator(), new ObjectTransform(Wrap));
     }
 
     /// <summary>
@@ -904,7 +904,7 @@ namespace nsoftware.InShip {
     /// flag carries over to the copy.
     /// </summary>
     public object Clone() {
-      core.j2cs.ObjectList array = new core.j2cs.ObjectList();
+      core.j2cs.telronex40j array = new core.j2cs.telronex40j();
       for (int i = 0; i < this.Count; i++) { array.Add(this[i].Clone()); }
       return new AddressDetailList(array, readOnly);
     }
@@ -916,7 +916,7 @@ namespace nsoftware.InShip {
   /// builds a new wrapper through the callback.
   /// </summary>
   public class AddressDetailEnumerator : System.Collections.Generic.IEnumerator<AddressDetail> {
-    private core.WrapCallback Wrap;
+    private ObjectTransform Wrap;
     private System.Collections.IEnumerator m_Enumerator = null;
 
     /// <summary>
@@ -924,7 +924,7 @@ namespace nsoftware.InShip {
     /// can iterate through a wrapped list.
     /// </summary>
     /// <param name="enumerator">Underlying enumerator over the underlying list</param>
-    internal AddressDetailEnumerator(System.Collections.IEnumerator enumerator, core.WrapCallback wrap) {
+    internal AddressDetailEnumerator(System.Collections.IEnumerator enumerator, ObjectTransform wrap) {
       m_Enumerator = enumerator;
       Wrap = wrap;
     }
@@ -969,29 +969,29 @@ namespace nsoftware.InShip {
 }
   
   [System.ComponentModel.TypeConverter(typeof(ExpandableObjectConverter))]
-                    public class Firewall : ICloneable, IDisposable, PropertyBag
+                    public class Firewall : ICloneable, IDisposable, IDescriptiveObject
                                                                                                  {
 
-    private core.FirewallCore obj = null;
+    private core.telronex40ga obj = null;
 
     /// <summary>
     /// Creates a new Firewall.
     /// </summary>
     public Firewall() {
-      obj = new core.FirewallCore();
+      obj = new core.telronex40ga();
     }
 
     /// <summary>
     /// Wraps an existing core without copying it, so this object and its source share state.
     /// </summary>
-    internal Firewall(core.FirewallCore obj) {
+    internal Firewall(core.telronex40ga obj) {
       this.obj = obj;
     }
 
     /// <summary>
     /// Returns the live core, not a copy. The list classes store this object.
     /// </summary>
-    internal core.FirewallCore Unwrap() {
+    internal core.telronex40ga Unwrap() {
       return obj;
     }
 
@@ -1008,7 +1008,7 @@ namespace nsoftware.InShip {
         // exception type. All setters below follow this rule.
         try {
           obj.SetAutoDetect( value);
-        }catch(core.CoreException err) {throw new InShipException(err); }}
+        }catch(core.telronex40eh err) {throw new InShipException(err); }}
 
     }
 
@@ -1025,7 +1025,7 @@ namespace nsoftware.InShip {
         try {
           // The enum is passed to the core as its underlying int value.
           obj.SetFirewallType((int)value);
-        }catch(core.CoreException err) {throw new InShipException(err); }}
+        }catch(core.telronex40eh err) {throw new InShipException(err); }}
 
     }
 
@@ -1039,7 +1039,7 @@ namespace nsoftware.InShip {
       } set {
         try {
           obj.SetHost( value);
-        }catch(core.CoreException err) {throw new InShipException(err); }}
+        }catch(core.telronex40eh err) {throw new InShipException(err); }}
 
     }
 
@@ -1054,7 +1054,7 @@ namespace nsoftware.InShip {
       } set {
         try {
           obj.SetPassword( value);
-        }catch(core.CoreException err) {throw new InShipException(err); }}
+        }catch(core.telronex40eh err) {throw new InShipException(err); }}
 
     }
 
@@ -1068,7 +1068,7 @@ namespace nsoftware.InShip {
       } set {
         try {
           obj.SetPort( value);
-        }catch(core.CoreException err) {throw new InShipException(err); }}
+        }catch(core.telronex40eh err) {throw new InShipException(err); }}
 
     }
 
@@ -1083,7 +1083,7 @@ namespace nsoftware.InShip {
       } set {
         try {
           obj.SetUser( value);
-        }catch(core.CoreException err) {throw new InShipException(err); }}
+        }catch(core.telronex40eh err) {throw new InShipException(err); }}
 
     }
 
@@ -1100,21 +1100,21 @@ namespace nsoftware.InShip {
     /// This is a deep copy: the core is cloned, so edits to the copy do not reach the original.
     /// </summary>
     public object Clone() {
-      return new Firewall((core.FirewallCore)obj.Clone());
+      return new Firewall((core.telronex40ga)obj.Clone());
     }
 
     [System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)]
     public string[] GetDescriptiveProps() {
       // This forwards to the core when it supports PropertyBag; otherwise it returns an empty
       // array, never null.
-      if ((object)obj is core.PropertyBag) return ((core.PropertyBag)(object)obj).GetDescriptiveProps();
+      if ((object)obj is IDescriptiveObject) return ((IDescriptiveObject)(object)obj).GetDescriptiveProps();
       return new string[0];
     }
 
     [System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)]
     public bool GetShouldSerialize() {
       // When the core does not support PropertyBag, this reports that nothing needs serializing.
-      if ((object)obj is core.PropertyBag) return ((core.PropertyBag)(object)obj).GetShouldSerialize();
+      if ((object)obj is IDescriptiveObject) return ((IDescriptiveObject)(object)obj).GetShouldSerialize();
       return false;
     }
 
@@ -1192,7 +1192,7 @@ namespace nsoftware.InShip {
     /// Returns an iterator to walk over the items in the list.
     /// </summary>
     public System.Collections.Generic.IEnumerator<Firewall> GetEnumerator() {
-      return new FirewallEnumerator(m_List.GetEnumerator(), new nsoftware.core.WrapCallback(Wrap));
+      return new FirewallEnumerator(m_List.GetEnumerator(), new ObjectTransform(Wrap));
     }
 
     // *** Implementation of IList for enhanced legacy support ***
@@ -1259,7 +1259,7 @@ namespace nsoftware.InShip {
     
     private static object Wrap(object o) {
       if (o is nsoftware.InShip.Firewall) return o;
-      return new nsoftware.InShip.Firewall((core.FirewallCore)o);
+      return new nsoftware.InShip.Firewall((core.telronex40ga)o);
     }
     
     /// <summary>
@@ -1267,7 +1267,7 @@ namespace nsoftware.InShip {
     /// keeps sharing its core with the list, and later edits to it show up in the list.
     /// </summary>
     private static object Unwrap(object o) {
-      if (o is core.FirewallCore) return o;
+      if (o is core.telronex40ga) return o;
       return ((nsoftware.InShip.Firewall)o).Unwrap();
     }
     
@@ -1366,7 +1366,7 @@ namespace nsoftware.InShip {
     /// callback as the typed one.
     /// </summary>
     System.Collections.IEnumerator System.Collections.IEnumerable.GetEnumerator() {
-      return new core.WrappingEnumerator(m_List.GetEnumerator(), new core.WrapCallback(Wrap));
+      return new telronex40fa(m_List.GetEnumerator(), new ObjectTransform(Wrap));
     }
 
     /// <summary>
@@ -1374,7 +1374,7 @@ namespace nsoftware.InShip {
     /// flag carries over to the copy.
     /// </summary>
     public object Clone() {
-      core.j2cs.ObjectList array = new core.j2cs.ObjectList();
+      core.j2cs.telronex40j array = new core.j2cs.telronex40j();
       for (int i = 0; i < this.Count; i++) { array.Add(this[i].Clone()); }
       return new FirewallList(array, readOnly);
     }
@@ -1386,7 +1386,7 @@ namespace nsoftware.InShip {
   /// builds a new wrapper through the callback.
   /// </summary>
   public class FirewallEnumerator : System.Collections.Generic.IEnumerator<Firewall> {
-    private core.WrapCallback Wrap;
+    private ObjectTransform Wrap;
     private System.Collections.IEnumerator m_Enumerator = null;
 
     /// <summary>
@@ -1394,7 +1394,7 @@ namespace nsoftware.InShip {
     /// can iterate through a wrapped list.
     /// </summary>
     /// <param name="enumerator">Underlying enumerator over the underlying list</param>
-    internal FirewallEnumerator(System.Collections.IEnumerator enumerator, core.WrapCallback wrap) {
+    internal FirewallEnumerator(System.Collections.IEnumerator enumerator, ObjectTransform wrap) {
       m_Enumerator = enumerator;
       Wrap = wrap;
     }
@@ -1439,29 +1439,29 @@ namespace nsoftware.InShip {
 }
   
   [System.ComponentModel.TypeConverter(typeof(ExpandableObjectConverter))]
-                    public class MatchDetail : ICloneable, IDisposable, PropertyBag
+                    public class MatchDetail : ICloneable, IDisposable, IDescriptiveObject
                                                                                                       {
 
-    private core.MatchDetailCore obj = null;
+    private core.telronex40aq obj = null;
 
     /// <summary>
     /// Creates a new MatchDetail.
     /// </summary>
     public MatchDetail() {
-      obj = new core.MatchDetailCore();
+      obj = new core.telronex40aq();
     }
 
     /// <summary>
     /// Wraps an existing core without copying it, so this object and its source share state.
     /// </summary>
-    internal MatchDetail(core.MatchDetailCore obj) {
+    internal MatchDetail(core.telronex40aq obj) {
       this.obj = obj;
     }
 
     /// <summary>
     /// Returns the live core, not a copy.
     /// </summary>
-    internal core.MatchDetailCore Unwrap() {
+    internal core.telronex40aq Unwrap() {
       return obj;
     }
 
@@ -1578,21 +1578,21 @@ namespace nsoftware.InShip {
     /// This is a deep copy: the core is cloned, so edits to the copy do not reach the original.
     /// </summary>
     public object Clone() {
-      return new MatchDetail((core.MatchDetailCore)obj.Clone());
+      return new MatchDetail((core.telronex40aq)obj.Clone());
     }
 
     [System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)]
     public string[] GetDescriptiveProps() {
       // This forwards to the core when it supports PropertyBag; otherwise it returns an empty
       // array, never null.
-      if ((object)obj is core.PropertyBag) return ((core.PropertyBag)(object)obj).GetDescriptiveProps();
+      if ((object)obj is IDescriptiveObject) return ((IDescriptiveObject)(object)obj).GetDescriptiveProps();
       return new string[0];
     }
 
     [System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)]
     public bool GetShouldSerialize() {
       // When the core does not support PropertyBag, this reports that nothing needs serializing.
-      if ((object)obj is core.PropertyBag) return ((core.PropertyBag)(object)obj).GetShouldSerialize();
+      if ((object)obj is IDescriptiveObject) return ((IDescriptiveObject)(object)obj).GetShouldSerialize();
       return false;
     }
 

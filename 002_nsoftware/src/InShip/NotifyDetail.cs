@@ -17,33 +17,33 @@ namespace nsoftware.InShip
 		/// Every property reads and writes through this core object, so the wrapper holds no state
 		/// of its own. Wrappers built from the same core object see each other's changes.
 		/// </summary>
-		private nsoftware.core.NotifyDetail obj = null;
+		private nsoftware.core.telronex40dk obj = null;
 
 		public NotifyDetail() 
 		{
-			obj = new nsoftware.core.NotifyDetail();
+			obj = new nsoftware.core.telronex40dk();
 		}
 		public NotifyDetail(int notificationFlags, string email, string message)
 		{
-			obj = new nsoftware.core.NotifyDetail(notificationFlags, email, message);
+			obj = new nsoftware.core.telronex40dk(notificationFlags, email, message);
 		}
 
 
 		public NotifyDetail(int notificationFlags, string email)
 		{
-			obj = new nsoftware.core.NotifyDetail(notificationFlags, email);
+			obj = new nsoftware.core.telronex40dk(notificationFlags, email);
 		}
 
 
 		public NotifyDetail(int notificationFlags, int recipientType, string email)
 		{
-			obj = new nsoftware.core.NotifyDetail(notificationFlags, recipientType, email);
+			obj = new nsoftware.core.telronex40dk(notificationFlags, recipientType, email);
 		}
 
 
 		public NotifyDetail(string name, string fax)
 		{
-			obj = new nsoftware.core.NotifyDetail(name, fax);
+			obj = new nsoftware.core.telronex40dk(name, fax);
 		}
 
 
@@ -51,7 +51,7 @@ namespace nsoftware.InShip
 		/// Shares the given core object and does not copy it. Lists use this so that an element
 		/// read from a list edits the stored entry in place.
 		/// </summary>
-		internal NotifyDetail(nsoftware.core.NotifyDetail obj)
+		internal NotifyDetail(nsoftware.core.telronex40dk obj)
 		{
 			this.obj = obj;
 		}
@@ -59,7 +59,7 @@ namespace nsoftware.InShip
 		/// <summary>
 		/// Hands back the shared core object. Lists store this unwrapped form, not the wrapper.
 		/// </summary>
-		internal nsoftware.core.NotifyDetail Unwrap()
+		internal nsoftware.core.telronex40dk Unwrap()
 		{
 			return obj;
 		}
@@ -74,16 +74,16 @@ namespace nsoftware.InShip
 		[DefaultValue("")]
 		public string Aggregate
 		{
-			get { return (string)obj.getAggregate(); }
+			get { return (string)obj.h(); }
 			set
 			{
 				// The core exception is wrapped in the component's own InShipException, so callers
 				// catch only one exception type. The same pattern is repeated in every setter.
 				try
 				{
-					obj.setAggregate(value);
+					obj.d(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -96,14 +96,14 @@ namespace nsoftware.InShip
 		[DefaultValue("")]
 		public string Email
 		{
-			get { return (string)obj.getEmail(); }
+			get { return (string)obj.k(); }
 			set
 			{
 				try
 				{
-					obj.setEmail(value);
+					obj.g(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -116,14 +116,14 @@ namespace nsoftware.InShip
 		[DefaultValue("")]
 		public string Fax
 		{
-			get { return (string)obj.getFax(); }
+			get { return (string)obj.i(); }
 			set
 			{
 				try
 				{
-					obj.setFax(value);
+					obj.e(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -139,14 +139,14 @@ namespace nsoftware.InShip
 		[DefaultValue("")]
 		public string Message
 		{
-			get { return (string)obj.getMessage(); }
+			get { return (string)obj.a(); }
 			set
 			{
 				try
 				{
-					obj.setMessage(value);
+					obj.a(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -159,14 +159,14 @@ namespace nsoftware.InShip
 		[DefaultValue("")]
 		public string Name
 		{
-			get { return (string)obj.getName(); }
+			get { return (string)obj.j(); }
 			set
 			{
 				try
 				{
-					obj.setName(value);
+					obj.f(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -184,14 +184,14 @@ namespace nsoftware.InShip
 		{
 			// The flags are kept as a plain int, so any OR'd combination passes through unchanged.
 			// The core setter is the only place a value can be rejected.
-			get { return (int)obj.getNotificationFlags(); }
+			get { return (int)obj.f(); }
 			set
 			{
 				try
 				{
-					obj.setNotificationFlags(value);
+					obj.c(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -210,16 +210,16 @@ namespace nsoftware.InShip
 		{
 			// The core stores the recipient type as an int. An int outside the enum's defined
 			// members still casts back without error.
-			get { return (TRecipientTypes)obj.getRecipientType(); }
+			get { return (TRecipientTypes)obj.b(); }
 			set
 			{
 				try
 				{
 					// The cast sends the enum's underlying number to the core. Reordering or
 					// renumbering TRecipientTypes would change what is stored.
-					obj.setRecipientType((int)value);
+					obj.b((int)value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -243,7 +243,7 @@ namespace nsoftware.InShip
         public object Clone()
         {
             // Clones the core object, so the copy and the original no longer share state.
-            return new NotifyDetail((core.NotifyDetail)obj.Clone());
+            return new NotifyDetail((core.telronex40dk)obj.Clone());
         }
 		
 		#endregion
@@ -367,7 +367,7 @@ namespace nsoftware.InShip
 		/// </summary>
 		public System.Collections.Generic.IEnumerator<NotifyDetail> GetEnumerator()
 		{
-			return  new NotifyDetailEnumerator(m_List.GetEnumerator(), new nsoftware.core.Wrap(Wrap));
+			return  new NotifyDetailEnumerator(m_List.GetEnumerator(), new nsoftware.core.ObjectTransform(Wrap));
 		}
 
 		#endregion
@@ -433,7 +433,7 @@ namespace nsoftware.InShip
 		private static object Wrap(object o)
 		{
 			if (o is NotifyDetail) return o;
-			return new NotifyDetail((nsoftware.core.NotifyDetail)o);
+			return new NotifyDetail((nsoftware.core.telronex40dk)o);
 		}
 
 		/// <summary>
@@ -442,7 +442,7 @@ namespace nsoftware.InShip
 		/// </summary>
 		private static object Unwrap(object o)
 		{
-			if (o is nsoftware.core.NotifyDetail) return o;
+			if (o is nsoftware.core.telronex40dk) return o;
 			return ((NotifyDetail)o).Unwrap();
 		}
 
@@ -536,7 +536,7 @@ namespace nsoftware.InShip
 
 		System.Collections.IEnumerator System.Collections.IEnumerable.GetEnumerator()
 		{
-			return new nsoftware.core.EnumeratorWrapper(m_List.GetEnumerator(), new nsoftware.core.Wrap(Wrap));
+			return new nsoftware.core.telronex40fa(m_List.GetEnumerator(), new nsoftware.core.ObjectTransform(Wrap));
 		}
 
 		#endregion
@@ -549,7 +549,7 @@ namespace nsoftware.InShip
 		{
 			// Builds a new list of cloned elements. The copy keeps the same readOnly flag as the
 			// original.
-			nsoftware.core.j2cs.ArrayList list = new nsoftware.core.j2cs.ArrayList();
+			nsoftware.core.j2cs.telronex40j list = new nsoftware.core.j2cs.telronex40j();
 			for(int i = 0; i < this.Count; i++)
 			{
 				list.Add(this[i].Clone());
@@ -568,11 +568,11 @@ namespace nsoftware.InShip
     /// </summary>
     public class NotifyDetailEnumerator : System.Collections.Generic.IEnumerator<NotifyDetail>
     {
-		private nsoftware.core.Wrap Wrap;
+		private nsoftware.core.ObjectTransform Wrap;
 
 		private IEnumerator m_Enumerator = null;
 
-		internal NotifyDetailEnumerator(IEnumerator enumerator, nsoftware.core.Wrap wrap)
+		internal NotifyDetailEnumerator(IEnumerator enumerator, nsoftware.core.ObjectTransform wrap)
 		{
 			m_Enumerator = enumerator;
 			this.Wrap = wrap;
@@ -629,27 +629,27 @@ namespace nsoftware.InShip
 		/// All properties pass through this core object. Wrappers created from the same core object
 		/// share its state.
 		/// </summary>
-		private nsoftware.core.CommercialInvoiceDetail obj = null;
+		private nsoftware.core.telronex40ej obj = null;
 
 		public CommercialInvoiceDetail() 
 		{
-			obj = new nsoftware.core.CommercialInvoiceDetail();
+			obj = new nsoftware.core.telronex40ej();
 		}
 		public CommercialInvoiceDetail(string comments, string freightCharge, string insurance, int purpose, string number, int terms)
 		{
-			obj = new nsoftware.core.CommercialInvoiceDetail(comments, freightCharge, insurance, purpose, number, terms);
+			obj = new nsoftware.core.telronex40ej(comments, freightCharge, insurance, purpose, number, terms);
 		}
 
 
 		/// <summary>
 		/// Shares the given core object and does not copy it. List element access relies on this.
 		/// </summary>
-		internal CommercialInvoiceDetail(nsoftware.core.CommercialInvoiceDetail obj)
+		internal CommercialInvoiceDetail(nsoftware.core.telronex40ej obj)
 		{
 			this.obj = obj;
 		}
 
-		internal nsoftware.core.CommercialInvoiceDetail Unwrap()
+		internal nsoftware.core.telronex40ej Unwrap()
 		{
 			return obj;
 		}
@@ -676,7 +676,7 @@ namespace nsoftware.InShip
 				{
 					obj.setComments(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -696,7 +696,7 @@ namespace nsoftware.InShip
 				{
 					obj.setDate(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -721,7 +721,7 @@ namespace nsoftware.InShip
 				{
 					obj.setFreightCharge(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -741,7 +741,7 @@ namespace nsoftware.InShip
 				{
 					obj.setInsurance(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -761,7 +761,7 @@ namespace nsoftware.InShip
 				{
 					obj.setNumber(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -783,7 +783,7 @@ namespace nsoftware.InShip
 					// CommercialInvoicePurposes would change stored values.
 					obj.setPurpose((int)value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -806,7 +806,7 @@ namespace nsoftware.InShip
 				{
 					obj.setTerms((int)value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -830,7 +830,7 @@ namespace nsoftware.InShip
         public object Clone()
         {
             // Clones the core object so the copy is independent of the original.
-            return new CommercialInvoiceDetail((core.CommercialInvoiceDetail)obj.Clone());
+            return new CommercialInvoiceDetail((core.telronex40ej)obj.Clone());
         }
 		
 		#endregion
@@ -935,7 +935,7 @@ namespace nsoftware.InShip
 
 		public System.Collections.Generic.IEnumerator<CommercialInvoiceDetail> GetEnumerator()
 		{
-			return  new CommercialInvoiceDetailEnumerator(m_List.GetEnumerator(), new nsoftware.core.Wrap(Wrap));
+			return  new CommercialInvoiceDetailEnumerator(m_List.GetEnumerator(), new nsoftware.core.ObjectTransform(Wrap));
 		}
 
 		#endregion
@@ -996,12 +996,12 @@ namespace nsoftware.InShip
 		private static object Wrap(object o)
 		{
 			if (o is CommercialInvoiceDetail) return o;
-			return new CommercialInvoiceDetail((nsoftware.core.CommercialInvoiceDetail)o);
+			return new CommercialInvoiceDetail((nsoftware.core.telronex40ej)o);
 		}
 
 		private static object Unwrap(object o)
 		{
-			if (o is nsoftware.core.CommercialInvoiceDetail) return o;
+			if (o is nsoftware.core.telronex40ej) return o;
 			return ((CommercialInvoiceDetail)o).Unwrap();
 		}
 
@@ -1089,7 +1089,7 @@ namespace nsoftware.InShip
 
 		System.Collections.IEnumerator System.Collections.IEnumerable.GetEnumerator()
 		{
-			return new nsoftware.core.EnumeratorWrapper(m_List.GetEnumerator(), new nsoftware.core.Wrap(Wrap));
+			return new nsoftware.core.telronex40fa(m_List.GetEnumerator(), new nsoftware.core.ObjectTransform(Wrap));
 		}
 
 		#endregion
@@ -1101,7 +1101,7 @@ namespace nsoftware.InShip
 		public object Clone()
 		{
 			// The copy is a deep copy at the element level and keeps the original's readOnly flag.
-			nsoftware.core.j2cs.ArrayList list = new nsoftware.core.j2cs.ArrayList();
+			nsoftware.core.j2cs.telronex40j list = new nsoftware.core.j2cs.telronex40j();
 			for(int i = 0; i < this.Count; i++)
 			{
 				list.Add(this[i].Clone());
@@ -1120,11 +1120,11 @@ namespace nsoftware.InShip
     /// </summary>
     public class CommercialInvoiceDetailEnumerator : System.Collections.Generic.IEnumerator<CommercialInvoiceDetail>
     {
-		private nsoftware.core.Wrap Wrap;
+		private nsoftware.core.ObjectTransform Wrap;
 
 		private IEnumerator m_Enumerator = null;
 
-		internal CommercialInvoiceDetailEnumerator(IEnumerator enumerator, nsoftware.core.Wrap wrap)
+		internal CommercialInvoiceDetailEnumerator(IEnumerator enumerator, nsoftware.core.ObjectTransform wrap)
 		{
 			m_Enumerator = enumerator;
 			this.Wrap = wrap;
@@ -1177,11 +1177,11 @@ namespace nsoftware.InShip
 		/// Backing core object for every property below. It is shared with any wrapper built from
 		/// it.
 		/// </summary>
-		private nsoftware.core.CommodityDetail obj = null;
+		private nsoftware.core.telronex40b7 obj = null;
 
 		public CommodityDetail() 
 		{
-			obj = new nsoftware.core.CommodityDetail();
+			obj = new nsoftware.core.telronex40b7();
 		}
 		/// <summary>
 		/// The overloads differ only in which fields are supplied. Fields left out keep the core
@@ -1189,37 +1189,37 @@ namespace nsoftware.InShip
 		/// </summary>
 		public CommodityDetail(string description, string manufacturer, string harmonizedCode, string scheduleBCode, string weight, int quantity, string quantityUnit, string unitPrice, int numberOfPieces, int exportType)
 		{
-			obj = new nsoftware.core.CommodityDetail(description, manufacturer, harmonizedCode, scheduleBCode, weight, quantity, quantityUnit, unitPrice, numberOfPieces, exportType);
+			obj = new nsoftware.core.telronex40b7(description, manufacturer, harmonizedCode, scheduleBCode, weight, quantity, quantityUnit, unitPrice, numberOfPieces, exportType);
 		}
 
 
 		public CommodityDetail(string description, string manufacturer, string harmonizedCode, string scheduleBCode, string weight, int quantity, string quantityUnit, string unitPrice, int numberOfPieces)
 		{
-			obj = new nsoftware.core.CommodityDetail(description, manufacturer, harmonizedCode, scheduleBCode, weight, quantity, quantityUnit, unitPrice, numberOfPieces);
+			obj = new nsoftware.core.telronex40b7(description, manufacturer, harmonizedCode, scheduleBCode, weight, quantity, quantityUnit, unitPrice, numberOfPieces);
 		}
 
 
 		public CommodityDetail(string description, string manufacturer, string harmonizedCode, string scheduleBCode, string weight, int quantity, string quantityUnit, string unitPrice)
 		{
-			obj = new nsoftware.core.CommodityDetail(description, manufacturer, harmonizedCode, scheduleBCode, weight, quantity, quantityUnit, unitPrice);
+			obj = new nsoftware.core.telronex40b7(description, manufacturer, harmonizedCode, scheduleBCode, weight, quantity, quantityUnit, unitPrice);
 		}
 
 
 		public CommodityDetail(string description, string manufacturer, string harmonizedCode, string scheduleBCode, int quantity, string quantityUnit, string unitPrice)
 		{
-			obj = new nsoftware.core.CommodityDetail(description, manufacturer, harmonizedCode, scheduleBCode, quantity, quantityUnit, unitPrice);
+			obj = new nsoftware.core.telronex40b7(description, manufacturer, harmonizedCode, scheduleBCode, quantity, quantityUnit, unitPrice);
 		}
 
 
 		public CommodityDetail(string description, string manufacturer, string harmonizedCode, int quantity, string quantityUnit, string unitPrice)
 		{
-			obj = new nsoftware.core.CommodityDetail(description, manufacturer, harmonizedCode, quantity, quantityUnit, unitPrice);
+			obj = new nsoftware.core.telronex40b7(description, manufacturer, harmonizedCode, quantity, quantityUnit, unitPrice);
 		}
 
 
 		public CommodityDetail(string description, string manufacturer, string weight)
 		{
-			obj = new nsoftware.core.CommodityDetail(description, manufacturer, weight);
+			obj = new nsoftware.core.telronex40b7(description, manufacturer, weight);
 		}
 
 
@@ -1227,12 +1227,12 @@ namespace nsoftware.InShip
 		/// Shares the given core object, so edits made through this wrapper reach any list that
 		/// holds it.
 		/// </summary>
-		internal CommodityDetail(nsoftware.core.CommodityDetail obj)
+		internal CommodityDetail(nsoftware.core.telronex40b7 obj)
 		{
 			this.obj = obj;
 		}
 
-		internal nsoftware.core.CommodityDetail Unwrap()
+		internal nsoftware.core.telronex40b7 Unwrap()
 		{
 			return obj;
 		}
@@ -1259,7 +1259,7 @@ namespace nsoftware.InShip
 				{
 					obj.setDescription(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -1284,7 +1284,7 @@ namespace nsoftware.InShip
 					// match what the core expects.
 					obj.setExportType((int)value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -1307,7 +1307,7 @@ namespace nsoftware.InShip
 				{
 					obj.setFreightClass(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -1327,7 +1327,7 @@ namespace nsoftware.InShip
 				{
 					obj.setFreightIsHazardous(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -1350,7 +1350,7 @@ namespace nsoftware.InShip
 				{
 					obj.setFreightNMFC(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -1370,7 +1370,7 @@ namespace nsoftware.InShip
 				{
 					obj.setFreightNMFCSub(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -1396,7 +1396,7 @@ namespace nsoftware.InShip
 					// above and the core's own default.
 					obj.setFreightPackagingType((int)value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -1419,7 +1419,7 @@ namespace nsoftware.InShip
 				{
 					obj.setHarmonizedCode(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -1443,7 +1443,7 @@ namespace nsoftware.InShip
 				{
 					obj.setManufacturer(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -1467,7 +1467,7 @@ namespace nsoftware.InShip
 				{
 					obj.setNumberOfPieces(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -1492,7 +1492,7 @@ namespace nsoftware.InShip
 				{
 					obj.setQuantity(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -1515,7 +1515,7 @@ namespace nsoftware.InShip
 				{
 					obj.setQuantityUnit(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -1538,7 +1538,7 @@ namespace nsoftware.InShip
 				{
 					obj.setScheduleBCode(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -1563,7 +1563,7 @@ namespace nsoftware.InShip
 				{
 					obj.setUnitPrice(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -1586,7 +1586,7 @@ namespace nsoftware.InShip
 				{
 					obj.setValue(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -1609,7 +1609,7 @@ namespace nsoftware.InShip
 				{
 					obj.setWeight(value);
 				}
-				catch (nsoftware.core.InShipException ex)
+				catch (nsoftware.core.telronex40eh ex)
 				{
 					throw new InShipException(ex);
 				}
@@ -1633,7 +1633,7 @@ namespace nsoftware.InShip
         public object Clone()
         {
             // Clones the core object so the copy does not share state with the original.
-            return new CommodityDetail((core.CommodityDetail)obj.Clone());
+            return new CommodityDetail((core.telronex40b7)obj.Clone());
         }
 		
 		#endregion

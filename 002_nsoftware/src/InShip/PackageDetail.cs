@@ -8,13 +8,13 @@ namespace nsoftware.InShip {
 	///   The PackageDetail type.
 	/// </summary>
 	[TypeConverter(typeof(System.ComponentModel.ExpandableObjectConverter))]
-	public class PackageDetail : ICloneable, IDisposable, IDescriptiveProps {
+	public class PackageDetail : ICloneable, IDisposable, IDescriptiveObject {
 		/// <summary>
 		/// Every property reads or writes through this wrapped object, so the instance holds no
 		/// state of its own; after Dispose it is null and any member access throws
 		/// NullReferenceException.
 		/// </summary>
-		IPackageDetail obj = null;
+		telronex40de obj = null;
 
 		
 
@@ -24,7 +24,7 @@ namespace nsoftware.InShip {
 		public PackageDetail() : base() {
 			// The parameterless and convenience constructors all build a fresh inner object; only
 			// the internal constructor below shares an existing one.
-			obj = new IPackageDetail();
+			obj = new telronex40de();
 		}
 
 
@@ -34,7 +34,7 @@ namespace nsoftware.InShip {
         ///   Creates a new PackageDetail instance.
         /// </summary>
         public PackageDetail(int packagingType, string weight) : base() {
-			obj = new IPackageDetail(packagingType, weight);
+			obj = new telronex40de(packagingType, weight);
 		}
 
 
@@ -44,7 +44,7 @@ namespace nsoftware.InShip {
         ///   Creates a new PackageDetail instance.
         /// </summary>
         public PackageDetail(int length, int width, int height) : base() {
-			obj = new IPackageDetail(length, width, height);
+			obj = new telronex40de(length, width, height);
 		}
 
 
@@ -54,7 +54,7 @@ namespace nsoftware.InShip {
         ///   Creates a new PackageDetail instance.
         /// </summary>
         public PackageDetail(int packagingType, int length, int width, int height) : base() {
-			obj = new IPackageDetail(packagingType, length, width, height);
+			obj = new telronex40de(packagingType, length, width, height);
 		}
 
 
@@ -64,7 +64,7 @@ namespace nsoftware.InShip {
         ///   Creates a new PackageDetail instance.
         /// </summary>
         public PackageDetail(int packagingType, string weight, int length, int width, int height) : base() {
-			obj = new IPackageDetail(packagingType, weight, length, width, height);
+			obj = new telronex40de(packagingType, weight, length, width, height);
 		}
 
 
@@ -74,7 +74,7 @@ namespace nsoftware.InShip {
         ///   Creates a new PackageDetail instance.
         /// </summary>
         public PackageDetail(int packagingType, string weight, int length, int width, int height, int specialServices, string insuredValue, string CODAmount, int CODType, int signatureType) : base() {
-			obj = new IPackageDetail(packagingType, weight, length, width, height, specialServices, insuredValue, CODAmount, CODType, signatureType);
+			obj = new telronex40de(packagingType, weight, length, width, height, specialServices, insuredValue, CODAmount, CODType, signatureType);
 		}
 
 
@@ -84,7 +84,7 @@ namespace nsoftware.InShip {
         ///   Creates a new PackageDetail instance.
         /// </summary>
         public PackageDetail(string weight, int length, int width, int height, int specialServices, string insuredValue, string CODAmount, bool dangerousGoodsAccessible, int signatureType) : base() {
-			obj = new IPackageDetail(weight, length, width, height, specialServices, insuredValue, CODAmount, dangerousGoodsAccessible, signatureType);
+			obj = new telronex40de(weight, length, width, height, specialServices, insuredValue, CODAmount, dangerousGoodsAccessible, signatureType);
 		}
 
 
@@ -95,7 +95,7 @@ namespace nsoftware.InShip {
         ///   Creates a new PackageDetail instance.
         /// </summary>
         public PackageDetail(string weight, int length, int width, int height, string description, string reference, int specialServices, string insuredValue, string CODAmount, bool dangerousGoodsAccessible, int signatureType, string shippingLabelFile, string CODFile) : base() {
-			obj = new IPackageDetail(weight, length, width, height, description, reference, specialServices, insuredValue, CODAmount, dangerousGoodsAccessible, signatureType, shippingLabelFile, CODFile);
+			obj = new telronex40de(weight, length, width, height, description, reference, specialServices, insuredValue, CODAmount, dangerousGoodsAccessible, signatureType, shippingLabelFile, CODFile);
 		}
 
 
@@ -106,7 +106,7 @@ namespace nsoftware.InShip {
         ///   Creates a new PackageDetail instance.
         /// </summary>
         public PackageDetail(int packagingType, string weight, int length, int width, int height, string description, string reference, int specialServices, string insuredValue, string CODAmount, int CODType, int signatureType, string shippingLabelFile, string returnReceiptFile) : base() {
-			obj = new IPackageDetail(packagingType, weight, length, width, height, description, reference, specialServices, insuredValue, CODAmount, CODType, signatureType, shippingLabelFile, returnReceiptFile);
+			obj = new telronex40de(packagingType, weight, length, width, height, description, reference, specialServices, insuredValue, CODAmount, CODType, signatureType, shippingLabelFile, returnReceiptFile);
 		}
 
 		/// <summary>
@@ -114,7 +114,7 @@ namespace nsoftware.InShip {
 		/// are visible to every other holder of the same inner object, including the list it came
 		/// from.
 		/// </summary>
-		internal PackageDetail(IPackageDetail obj) {
+		internal PackageDetail(telronex40de obj) {
 			this.obj = obj;
 		}
 
@@ -122,7 +122,7 @@ namespace nsoftware.InShip {
 		/// Returns the live inner object, not a copy; list wrappers store this value, so a
 		/// PackageDetail added to a list stays linked to the stored entry.
 		/// </summary>
-		internal IPackageDetail Unwrap() {
+		internal telronex40de Unwrap() {
 			return obj;
 		}
 
@@ -132,7 +132,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string BaseCharge {
 			get {
-				return obj.GetBaseCharge();
+				return obj.y();
 			}
 
 		}
@@ -142,16 +142,16 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string CODAmount {
 			get {
-				return obj.GetCODAmount();
+				return obj.z();
 			}
 
-			// Each setter turns a CoreException from the inner object into an InShipException, so
+			// Each setter turns a telronex40eh from the inner object into an InShipException, so
 			// callers only need to catch the library's own exception type; other exception types
 			// pass through unchanged.
 			set {
 				try {
-					obj.SetCODAmount(value);
-				} catch (CoreException ex) {
+					obj.k(value);
+				} catch (telronex40eh ex) {
 					throw new InShipException(ex);
 				}
 			}
@@ -163,13 +163,13 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string CODFile {
 			get {
-				return obj.GetCODFile();
+				return obj.t();
 			}
 
 			set {
 				try {
-					obj.SetCODFile(value);
-				} catch (CoreException ex) {
+					obj.v(value);
+				} catch (telronex40eh ex) {
 					throw new InShipException(ex);
 				}
 			}
@@ -181,7 +181,7 @@ namespace nsoftware.InShip {
 		/// </summary>
 		public byte[] CODLabelB {
 			get {
-				return obj.GetCODLabel();
+				return obj.ah();
 			}
 
 		}
@@ -191,7 +191,7 @@ namespace nsoftware.InShip {
 		/// </summary>
 		public string CODLabel {
 			get {
-				return ByteString.FromBytes(obj.GetCODLabel());
+				return telronex40f.a(obj.ah());
 			}
 
 		}
@@ -203,13 +203,13 @@ namespace nsoftware.InShip {
 			// A code the enum does not name still casts without error and comes back as an unnamed
 			// enum value.
 			get {
-				return (TPCODTypes) obj.GetCODType();
+				return (TPCODTypes) obj.q();
 			}
 
 			set {
 				try {
-					obj.SetCODType((int) value);
-				} catch (CoreException ex) {
+					obj.q((int) value);
+				} catch (telronex40eh ex) {
 					throw new InShipException(ex);
 				}
 			}
@@ -221,13 +221,13 @@ namespace nsoftware.InShip {
 		[DefaultValue(false)]
 		public bool DangerousGoodsAccessible {
 			get {
-				return obj.GetDangerousGoodsAccessible();
+				return obj.m();
 			}
 
 			set {
 				try {
-					obj.SetDangerousGoodsAccessible(value);
-				} catch (CoreException ex) {
+					obj.a(value);
+				} catch (telronex40eh ex) {
 					throw new InShipException(ex);
 				}
 			}
@@ -239,13 +239,13 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string Description {
 			get {
-				return obj.GetDescription();
+				return obj.w();
 			}
 
 			set {
 				try {
-					obj.SetDescription(value);
-				} catch (CoreException ex) {
+					obj.s(value);
+				} catch (telronex40eh ex) {
 					throw new InShipException(ex);
 				}
 			}
@@ -257,13 +257,13 @@ namespace nsoftware.InShip {
 		[DefaultValue(0)]
 		public int Girth {
 			get {
-				return obj.GetGirth();
+				return obj.v();
 			}
 
 			set {
 				try {
-					obj.SetGirth(value);
-				} catch (CoreException ex) {
+					obj.e(value);
+				} catch (telronex40eh ex) {
 					throw new InShipException(ex);
 				}
 			}
@@ -275,13 +275,13 @@ namespace nsoftware.InShip {
 		[DefaultValue(0)]
 		public int Height {
 			get {
-				return obj.GetHeight();
+				return obj.ae();
 			}
 
 			set {
 				try {
-					obj.SetHeight(value);
-				} catch (CoreException ex) {
+					obj.b(value);
+				} catch (telronex40eh ex) {
 					throw new InShipException(ex);
 				}
 			}
@@ -293,13 +293,13 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string Id {
 			get {
-				return obj.GetId();
+				return obj.f();
 			}
 
 			set {
 				try {
-					obj.SetId(value);
-				} catch (CoreException ex) {
+					obj.n(value);
+				} catch (telronex40eh ex) {
 					throw new InShipException(ex);
 				}
 			}
@@ -311,13 +311,13 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string InsuredValue {
 			get {
-				return obj.GetInsuredValue();
+				return obj.j();
 			}
 
 			set {
 				try {
-					obj.SetInsuredValue(value);
-				} catch (CoreException ex) {
+					obj.p(value);
+				} catch (telronex40eh ex) {
 					throw new InShipException(ex);
 				}
 			}
@@ -329,13 +329,13 @@ namespace nsoftware.InShip {
 		[DefaultValue(0)]
 		public int Length {
 			get {
-				return obj.GetLength();
+				return obj.x();
 			}
 
 			set {
 				try {
-					obj.SetLength(value);
-				} catch (CoreException ex) {
+					obj.g(value);
+				} catch (telronex40eh ex) {
 					throw new InShipException(ex);
 				}
 			}
@@ -347,13 +347,13 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string NetCharge {
 			get {
-				return obj.GetNetCharge();
+				return obj.e();
 			}
 
 			set {
 				try {
-					obj.SetNetCharge(value);
-				} catch (CoreException ex) {
+					obj.o(value);
+				} catch (telronex40eh ex) {
 					throw new InShipException(ex);
 				}
 			}
@@ -365,13 +365,13 @@ namespace nsoftware.InShip {
 		[DefaultValue(TPackagingTypes.ptNone)]
 		public TPackagingTypes PackagingType {
 			get {
-				return (TPackagingTypes) obj.GetPackagingType();
+				return (TPackagingTypes) obj.n();
 			}
 
 			set {
 				try {
-					obj.SetPackagingType((int) value);
-				} catch (CoreException ex) {
+					obj.c((int) value);
+				} catch (telronex40eh ex) {
 					throw new InShipException(ex);
 				}
 			}
@@ -383,7 +383,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string RatingAggregate {
 			get {
-				return obj.GetRatingAggregate();
+				return obj.c();
 			}
 
 		}
@@ -393,13 +393,13 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string Reference {
 			get {
-				return obj.GetReference();
+				return obj.d();
 			}
 
 			set {
 				try {
-					obj.SetReference(value);
-				} catch (CoreException ex) {
+					obj.c(value);
+				} catch (telronex40eh ex) {
 					throw new InShipException(ex);
 				}
 			}
@@ -411,13 +411,13 @@ namespace nsoftware.InShip {
 		/// </summary>
 		public byte[] ReturnReceiptB {
 			get {
-				return obj.GetReturnReceipt();
+				return obj.ai();
 			}
 
 		}
 		public string ReturnReceipt {
 			get {
-				return ByteString.FromBytes(obj.GetReturnReceipt());
+				return telronex40f.a(obj.ai());
 			}
 
 		}
@@ -427,13 +427,13 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string ReturnReceiptFile {
 			get {
-				return obj.GetReturnReceiptFile();
+				return obj.r();
 			}
 
 			set {
 				try {
-					obj.SetReturnReceiptFile(value);
-				} catch (CoreException ex) {
+					obj.r(value);
+				} catch (telronex40eh ex) {
 					throw new InShipException(ex);
 				}
 			}
@@ -445,13 +445,13 @@ namespace nsoftware.InShip {
 		/// </summary>
 		public byte[] ShippingLabelB {
 			get {
-				return obj.GetShippingLabel();
+				return obj.ag();
 			}
 
 		}
 		public string ShippingLabel {
 			get {
-				return ByteString.FromBytes(obj.GetShippingLabel());
+				return telronex40f.a(obj.ag());
 			}
 
 		}
@@ -461,13 +461,13 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string ShippingLabelFile {
 			get {
-				return obj.GetShippingLabelFile();
+				return obj.g();
 			}
 
 			set {
 				try {
-					obj.SetShippingLabelFile(value);
-				} catch (CoreException ex) {
+					obj.l(value);
+				} catch (telronex40eh ex) {
 					throw new InShipException(ex);
 				}
 			}
@@ -479,13 +479,13 @@ namespace nsoftware.InShip {
 		[DefaultValue(TSignatureTypes.stServiceDefault)]
 		public TSignatureTypes SignatureType {
 			get {
-				return (TSignatureTypes) obj.GetSignatureType();
+				return (TSignatureTypes) obj.a();
 			}
 
 			set {
 				try {
-					obj.SetSignatureType((int) value);
-				} catch (CoreException ex) {
+					obj.f((int) value);
+				} catch (telronex40eh ex) {
 					throw new InShipException(ex);
 				}
 			}
@@ -497,13 +497,13 @@ namespace nsoftware.InShip {
 		[DefaultValue(TPackages.psRegular)]
 		public TPackages Size {
 			get {
-				return (TPackages) obj.GetSize();
+				return (TPackages) obj.b();
 			}
 
 			set {
 				try {
-					obj.SetSize((int) value);
-				} catch (CoreException ex) {
+					obj.d((int) value);
+				} catch (telronex40eh ex) {
 					throw new InShipException(ex);
 				}
 			}
@@ -515,13 +515,13 @@ namespace nsoftware.InShip {
 		[DefaultValue(0)]
 		public long SpecialServices {
 			get {
-				return obj.GetSpecialServices();
+				return obj.h();
 			}
 
 			set {
 				try {
-					obj.SetSpecialServices(value);
-				} catch (CoreException ex) {
+					obj.a(value);
+				} catch (telronex40eh ex) {
 					throw new InShipException(ex);
 				}
 			}
@@ -533,7 +533,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string TotalDiscount {
 			get {
-				return obj.GetTotalDiscount();
+				return obj.ab();
 			}
 
 		}
@@ -543,7 +543,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string TotalSurcharges {
 			get {
-				return obj.GetTotalSurcharges();
+				return obj.ad();
 			}
 
 		}
@@ -553,7 +553,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string TrackingNumber {
 			get {
-				return obj.GetTrackingNumber();
+				return obj.aa();
 			}
 
 		}
@@ -563,13 +563,13 @@ namespace nsoftware.InShip {
 		[DefaultValue("0.0")]
 		public string Weight {
 			get {
-				return obj.GetWeight();
+				return obj.p();
 			}
 
 			set {
 				try {
-					obj.SetWeight(value);
-				} catch (CoreException ex) {
+					obj.t(value);
+				} catch (telronex40eh ex) {
 					throw new InShipException(ex);
 				}
 			}
@@ -581,13 +581,13 @@ namespace nsoftware.InShip {
 		[DefaultValue(0)]
 		public int Width {
 			get {
-				return obj.GetWidth();
+				return obj.l();
 			}
 
 			set {
 				try {
-					obj.SetWidth(value);
-				} catch (CoreException ex) {
+					obj.h(value);
+				} catch (telronex40eh ex) {
 					throw new InShipException(ex);
 				}
 			}
@@ -610,7 +610,7 @@ namespace nsoftware.InShip {
 	  /// do not reach the original. Throws NullReferenceException after Dispose.
 	  /// </summary>
 	  public object Clone() {
-			return new PackageDetail((IPackageDetail) obj.Clone());
+			return new PackageDetail((telronex40de) obj.Clone());
 		}
 
 		///  <summary>
@@ -620,8 +620,8 @@ namespace nsoftware.InShip {
 		public string[] GetDescriptiveProps() {
 			// Falls back to an empty array when the inner object does not expose descriptive
 			// properties.
-			if (obj is IDescriptiveProps)
-				return ((IDescriptiveProps)obj).GetDescriptiveProps();
+			if (obj is IDescriptiveObject)
+				return ((IDescriptiveObject)obj).GetDescriptiveProps();
 			return new String[0];
 		 }
 		 ///  <summary>
@@ -632,8 +632,8 @@ namespace nsoftware.InShip {
 		 public bool GetShouldSerialize() {
 			// Falls back to false, meaning nothing to serialize, when the inner object does not
 			// expose the interface.
-			if (obj is IDescriptiveProps)
-				return ((IDescriptiveProps)obj).GetShouldSerialize();
+			if (obj is IDescriptiveObject)
+				return ((IDescriptiveObject)obj).GetShouldSerialize();
 			return false; 
 		 }
 

@@ -6,7 +6,7 @@ using nsoftware.core;
 
 namespace nsoftware.InShip {
 	/// <summary>
-	/// A typed view over a list of inner IPackageDetail objects: items are unwrapped on the way in
+	/// A typed view over a list of inner telronex40de objects: items are unwrapped on the way in
 	/// and wrapped again on the way out, so each read returns a new PackageDetail over the same
 	/// inner object.
 	/// </summary>
@@ -55,7 +55,7 @@ namespace nsoftware.InShip {
 			while(enumerator.MoveNext() && index < array.Length)	array.SetValue(WrapHelper(enumerator.Current), index++);
 		}
 		public IEnumerator<PackageDetail> GetEnumerator() {
-			return new PackageDetailEnumerator(m_List.GetEnumerator(), new WrapDelegate(Wrap));
+			return new PackageDetailEnumerator(m_List.GetEnumerator(), new ObjectTransform(Wrap));
 		}
 
 		public int Add(object value) {
@@ -99,14 +99,14 @@ namespace nsoftware.InShip {
 		/// </summary>
 		private static object Wrap(object o) {
 			if (o is PackageDetail) return o;
-			else return new PackageDetail((IPackageDetail)o);
+			else return new PackageDetail((telronex40de)o);
 		}
  
 		/// <summary>
 		/// Any object that is neither type fails the cast with InvalidCastException.
 		/// </summary>
 		private static object Unwrap(object o) {
-			if (o is IPackageDetail) return o;
+			if (o is telronex40de) return o;
 			else return ((PackageDetail)o).Unwrap();
 		}
 
@@ -166,13 +166,13 @@ namespace nsoftware.InShip {
 		}
 
 		IEnumerator IEnumerable.GetEnumerator() {
-			return new WrappingEnumerator(m_List.GetEnumerator(), new WrapDelegate(Wrap));
+			return new telronex40fa(m_List.GetEnumerator(), new ObjectTransform(Wrap));
 		}
 
 		public object Clone() {
 			// Each item is cloned into a new backing list, so the copy shares no inner objects
 			// with this one; the read-only flag carries over to the copy.
-			CoreList l = new CoreList();
+			telronex40j l = new telronex40j();
 			for (int i = 0; i < Count; i++) {
 				l.Add(this[i].Clone());
 			}
@@ -187,10 +187,10 @@ namespace nsoftware.InShip {
 	/// </summary>
 	public class PackageDetailEnumerator : IEnumerator<PackageDetail> {	
 
-		readonly WrapDelegate Wrap;
+		readonly ObjectTransform Wrap;
 		IEnumerator m_Enumerator = null;
  
-		internal PackageDetailEnumerator(IEnumerator enumerator, WrapDelegate wrap) : base () {
+		internal PackageDetailEnumerator(IEnumerator enumerator, ObjectTransform wrap) : base () {
 			m_Enumerator = enumerator;
 			Wrap = wrap;
 		}

@@ -10,7 +10,7 @@ namespace nsoftware.InShip {
     /// The PayorDetail type.
     /// </summary>
     [System.ComponentModel.TypeConverterAttribute(typeof(System.ComponentModel.ExpandableObjectConverter))]
-    public class PayorDetail : System.ICloneable, System.IDisposable, nsoftware.core.telronex40fc {
+    public class PayorDetail : System.ICloneable, System.IDisposable, nsoftware.core.IDescriptiveObject {
         /// <summary>
         /// Every property reads and writes through this record; after Dispose it is null, so any
         /// later property access throws NullReferenceException.
@@ -216,8 +216,8 @@ namespace nsoftware.InShip {
         public string[] GetDescriptiveProps() {
             // When the record does not take part in descriptive property reporting, an empty array
             // is returned instead of null so callers can iterate without a check.
-            if ((this.obj is telronex40fc)) {
-                return ((telronex40fc)(this.obj)).GetDescriptiveProps();
+            if ((this.obj is IDescriptiveObject)) {
+                return ((IDescriptiveObject)(this.obj)).GetDescriptiveProps();
             }
             else {
                 return new string[0];
@@ -226,8 +226,8 @@ namespace nsoftware.InShip {
         
         [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Never)]
         public bool GetShouldSerialize() {
-            if ((this.obj is telronex40fc)) {
-                return ((telronex40fc)(this.obj)).GetShouldSerialize();
+            if ((this.obj is IDescriptiveObject)) {
+                return ((IDescriptiveObject)(this.obj)).GetShouldSerialize();
             }
             else {
                 return false;
@@ -296,7 +296,7 @@ namespace nsoftware.InShip {
         public System.Collections.Generic.IEnumerator<PayorDetail> GetEnumerator() {
             // The enumerator rewraps each stored record on access with the same Wrap used by the
             // indexer.
-            return new PayorDetailEnumerator(m_List.GetEnumerator(), new telronex40t(Wrap));
+            return new PayorDetailEnumerator(m_List.GetEnumerator(), new ObjectTransform(Wrap));
         }
         
         public int Add(object value) {
@@ -441,7 +441,7 @@ namespace nsoftware.InShip {
         }
         
         IEnumerator IEnumerable.GetEnumerator() {
-            return new telronex40fa(m_List.GetEnumerator(), new telronex40t(Wrap));
+            return new telronex40fa(m_List.GetEnumerator(), new ObjectTransform(Wrap));
         }
         
         /// <summary>
@@ -458,10 +458,10 @@ namespace nsoftware.InShip {
     }
     
     public class PayorDetailEnumerator : IEnumerator<PayorDetail> {
-        telronex40t Wrap;
+        ObjectTransform Wrap;
         private IEnumerator m_Enumerator = null;
         
-        internal PayorDetailEnumerator(IEnumerator enumerator, telronex40t wrap) {
+        internal PayorDetailEnumerator(IEnumerator enumerator, ObjectTransform wrap) {
             m_Enumerator = enumerator;
             this.Wrap = wrap;
         }

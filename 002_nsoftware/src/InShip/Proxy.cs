@@ -10,35 +10,35 @@ namespace nsoftware.InShip
 	/// </summary>
 
 	[TypeConverter(typeof(ExpandableObjectConverter))]
-	public class Proxy : System.ICloneable, IDisposable, IDesignInfo
+	public class Proxy : System.ICloneable, IDisposable, IDescriptiveObject
 	{
 		/// <summary>
 		/// The core proxy that holds all settings. Every property reads and writes straight through
 		/// to it.
 		/// </summary>
-		private CoreProxy obj = null;		
+		private telronex40ea obj = null;		
 
 		/// <summary>
 		/// The property defaults come from the core object. The DefaultValue attributes below only
 		/// tell the designer what counts as unchanged.
 		/// </summary>
-		public Proxy() { obj = new CoreProxy(); }
-		public Proxy(string server, int port) { obj = new CoreProxy(server, port); }
+		public Proxy() { obj = new telronex40ea(); }
+		public Proxy(string server, int port) { obj = new telronex40ea(server, port); }
 		/// <summary>
 		/// Builds the proxy with its credentials in a single step. Unlike the setters, these
-		/// constructors do not translate CoreException.
+		/// constructors do not translate telronex40eh.
 		/// </summary>
-		public Proxy(string server, int port, string user, string password) { obj = new CoreProxy(server, port, user, password); }
+		public Proxy(string server, int port, string user, string password) { obj = new telronex40ea(server, port, user, password); }
 
 		/// <summary>
 		/// Wraps an existing core object without copying it, so lists and Clone can share or hand
 		/// over core instances.
 		/// </summary>
-		internal Proxy(CoreProxy obj) { this.obj = obj; }
+		internal Proxy(telronex40ea obj) { this.obj = obj; }
 		/// <summary>
 		/// Exposes the shared core object so list types can store it unwrapped.
 		/// </summary>
-		internal CoreProxy Unwrap() { return obj; }
+		internal telronex40ea Unwrap() { return obj; }
 
 		/// <summary>
 		/// Specifies the authentication scheme to use when communicating with the proxy.
@@ -51,7 +51,7 @@ namespace nsoftware.InShip
 			get { return (ProxyAuthSchemes) obj.GetAuthScheme(); }
 			// Errors from the core are rethrown as InShipException so callers see only the
 			// library's exception type. The same pattern is used in every setter below.
-			set { try { obj.SetAuthScheme((int) value); } catch(CoreException ex) { throw new InShipException(ex); } }
+			set { try { obj.SetAuthScheme((int) value); } catch(telronex40eh ex) { throw new InShipException(ex); } }
 		}
 
 		/// <summary>
@@ -61,7 +61,7 @@ namespace nsoftware.InShip
 		public bool AutoDetect
 		{
 			get { return obj.GetAutoDetect(); }
-			set { try { obj.SetAutoDetect(value); } catch(CoreException ex) { throw new InShipException(ex); } }
+			set { try { obj.SetAutoDetect(value); } catch(telronex40eh ex) { throw new InShipException(ex); } }
 		}
 
 		/// <summary>
@@ -71,7 +71,7 @@ namespace nsoftware.InShip
 		public string Password
 		{
 			get { return obj.GetPassword(); }
-			set { try { obj.SetPassword(value); } catch(CoreException ex) { throw new InShipException(ex); } }
+			set { try { obj.SetPassword(value); } catch(telronex40eh ex) { throw new InShipException(ex); } }
 		}
 
 		/// <summary>
@@ -83,7 +83,7 @@ namespace nsoftware.InShip
 			get { return obj.GetPort(); }
 			// Range checks, if any, happen in the core object. Callers see a rejected value as
 			// InShipException.
-			set { try { obj.SetPort(value); } catch(CoreException ex) { throw new InShipException(ex); } }
+			set { try { obj.SetPort(value); } catch(telronex40eh ex) { throw new InShipException(ex); } }
 		}
 
 		/// <summary>
@@ -93,7 +93,7 @@ namespace nsoftware.InShip
 		public string Server
 		{
 			get { return obj.GetServer(); }
-			set { try { obj.SetServer(value); } catch(CoreException ex) { throw new InShipException(ex); } }
+			set { try { obj.SetServer(value); } catch(telronex40eh ex) { throw new InShipException(ex); } }
 		}
 
 		/// <summary>
@@ -105,7 +105,7 @@ namespace nsoftware.InShip
 			get { return (ProxySSLTypes) obj.GetSSL(); }
 			// Passes the enum to the core as its underlying integer. The enum and the core codes
 			// must stay in the same order.
-			set { try { obj.SetSSL((int) value); } catch(CoreException ex) { throw new InShipException(ex); } }
+			set { try { obj.SetSSL((int) value); } catch(telronex40eh ex) { throw new InShipException(ex); } }
 		}
 
 		/// <summary>
@@ -115,7 +115,7 @@ namespace nsoftware.InShip
 		public string User
 		{
 			get { return obj.GetUser(); }
-			set { try { obj.SetUser(value); } catch(CoreException ex) { throw new InShipException(ex); } }
+			set { try { obj.SetUser(value); } catch(telronex40eh ex) { throw new InShipException(ex); } }
 		}
 
 		/// <summary>
@@ -141,7 +141,7 @@ namespace nsoftware.InShip
 		{
 			// Clones the core object so the copy has independent settings instead of sharing state
 			// with this proxy.
-			return new Proxy((CoreProxy)obj.Clone());
+			return new Proxy((telronex40ea)obj.Clone());
 		}
 
 		/// <summary>
@@ -151,9 +151,9 @@ namespace nsoftware.InShip
 		public string[] GetDescriptiveProps()
 		{
 			// Designer support is delegated to the core object when it provides it.
-			if (obj is IDesignInfo)
+			if (obj is IDescriptiveObject)
 			{
-				return ((IDesignInfo) obj).GetDescriptiveProps();
+				return ((IDescriptiveObject) obj).GetDescriptiveProps();
 			} 
 			// Reports no changed properties when the core object offers no designer information.
 			return new string[0];
@@ -165,9 +165,9 @@ namespace nsoftware.InShip
 		[EditorBrowsable(EditorBrowsableState.Never)]
 		public bool GetShouldSerialize()
 		{
-			if (obj is IDesignInfo)
+			if (obj is IDescriptiveObject)
 			{
-				return ((IDesignInfo) obj).GetShouldSerialize();
+				return ((IDescriptiveObject) obj).GetShouldSerialize();
 			} 
 			// Without designer information from the core object, the designer treats this proxy as
 			// unchanged and writes no code for it.
@@ -209,7 +209,7 @@ namespace nsoftware.InShip
 		/// <summary>
 		/// Each enumeration builds new Proxy wrappers over the stored core objects.
 		/// </summary>
-		public System.Collections.Generic.IEnumerator<Proxy> GetEnumerator() { return new ProxyEnumerator(m_List.GetEnumerator(), new Wrapper(Wrap)); }
+		public System.Collections.Generic.IEnumerator<Proxy> GetEnumerator() { return new ProxyEnumerator(m_List.GetEnumerator(), new ObjectTransform(Wrap)); }
 		public int Add(object value) { if (readOnly) throw new System.NotSupportedException("Operation prohibited: list is read-only."); return m_List.Add(UnwrapHelper(value)); }
 		public bool Contains(object value) { return m_List.Contains(UnwrapHelper(value)); }
 		public int IndexOf(object value) { return m_List.IndexOf(UnwrapHelper(value)); }
@@ -224,11 +224,11 @@ namespace nsoftware.InShip
 		/// <summary>
 		/// Accepts either form. Any other type throws InvalidCastException.
 		/// </summary>
-		private static object Wrap(object o) { if (o is Proxy) return o; else return new Proxy((CoreProxy)o); }
+		private static object Wrap(object o) { if (o is Proxy) return o; else return new Proxy((telronex40ea)o); }
 		/// <summary>
 		/// A null value never reaches this method, because UnwrapHelper handles null first.
 		/// </summary>
-		private static object Unwrap(object o) { if (o is CoreProxy) return o; else return ((Proxy)o).Unwrap(); }
+		private static object Unwrap(object o) { if (o is telronex40ea) return o; else return ((Proxy)o).Unwrap(); }
 		private object WrapHelper(object o) { return o == null ? null : Wrap(o); }
 		private object UnwrapHelper(object o) { return o == null ? null : Unwrap(o); }
 
@@ -299,12 +299,12 @@ namespace nsoftware.InShip
 		/// <summary>
 		/// Untyped enumeration also yields wrapped Proxy objects.
 		/// </summary>
-		System.Collections.IEnumerator System.Collections.IEnumerable.GetEnumerator() { return new EnumeratorWrapper(m_List.GetEnumerator(), new Wrapper(Wrap)); }
+		System.Collections.IEnumerator System.Collections.IEnumerable.GetEnumerator() { return new telronex40fa(m_List.GetEnumerator(), new ObjectTransform(Wrap)); }
 
 		/// <summary>
 		/// [DESIGN-ONLY] Creates a copy of the ProxyList holding copies of its elements.
 		/// </summary>
-		public object Clone() { ObjectList retVal = new ObjectList(); for (int i = 0; i < Count; i++) { retVal.Add(this[i].Clone()); } return new ProxyList(retVal, readOnly); }
+		public object Clone() { telronex40j retVal = new telronex40j(); for (int i = 0; i < Count; i++) { retVal.Add(this[i].Clone()); } return new ProxyList(retVal, readOnly); }
 	}
 
 	/// <summary>
@@ -316,12 +316,12 @@ namespace nsoftware.InShip
 		/// Converts each stored element to its public wrapper. The owning list supplies this
 		/// delegate.
 		/// </summary>
-		private Wrapper Wrap;
+		private ObjectTransform Wrap;
 		private System.Collections.IEnumerator m_Enumerator = null;
 		/// <summary>
 		/// Enumerates the live inner list. No copy is taken.
 		/// </summary>
-		internal ProxyEnumerator(System.Collections.IEnumerator enumerator, Wrapper wrap) { m_Enumerator = enumerator; this.Wrap = wrap; }
+		internal ProxyEnumerator(System.Collections.IEnumerator enumerator, ObjectTransform wrap) { m_Enumerator = enumerator; this.Wrap = wrap; }
 		protected object WrapHelper(object o) { return o == null ? null : Wrap(o); }
 
 		/// <summary>

@@ -1,7 +1,6 @@
 using System.Windows.Forms;
 using System.ComponentModel.Design;
 using System.Text.RegularExpressions;
-using nsoftware.InShip.System;
 
 namespace nsoftware.core {
     internal class RegexPattern {

@@ -1,6 +1,5 @@
 using System;
 using nsoftware.InShip;
-using nsoftware.InShip.System;
 namespace nsoftware.core
 {
 	#pragma warning disable 1591

@@ -1,0 +1,120 @@
+using System;
+using System.Text;
+
+namespace nsoftware.core
+{
+	/// <summary>
+	/// Mutable text value behind most engine fields. Binary content (a decoded label image) is
+	/// held one byte per char, so c() hands the same bytes back.
+	/// </summary>
+	internal class telronex40be : ICloneable
+	{
+		protected internal StringBuilder v = new StringBuilder();
+
+		public string a()
+		{
+			return v.ToString();
+		}
+
+		public void m(string value)
+		{
+			v.Length = 0;
+			v.Append(value);
+		}
+
+		public void a(telronex40be value)
+		{
+			m(value.a());
+		}
+
+		public void g()
+		{
+			v.Length = 0;
+		}
+
+		public int e()
+		{
+			return v.Length;
+		}
+
+		public void k(string value)
+		{
+			v.Append(value);
+		}
+
+		public void c(char value)
+		{
+			v.Append(value);
+		}
+
+		public void f(int value)
+		{
+			v.Append(value);
+		}
+
+		/// <summary>
+		/// Equal to the given text, ignoring case ("ca" matches "CA").
+		/// </summary>
+		public bool n(string value)
+		{
+			return string.Compare(a(), value ?? "", StringComparison.OrdinalIgnoreCase) == 0;
+		}
+
+		/// <summary>
+		/// Index of the text at or after start, or -1 when it does not occur there.
+		/// </summary>
+		public int c(string value, int start)
+		{
+			if (start < 0 || start > v.Length) return -1;
+			return a().IndexOf(value, start, StringComparison.Ordinal);
+		}
+
+		public int g(string value)
+		{
+			return a().IndexOf(value, StringComparison.Ordinal);
+		}
+
+		/// <summary>
+		/// Keeps the characters from start up to, not including, end; out-of-range bounds are
+		/// clipped, and an end before start leaves the value empty.
+		/// </summary>
+		public void a(int start, int end)
+		{
+			start = Math.Max(0, Math.Min(start, v.Length));
+			end = Math.Max(start, Math.Min(end, v.Length));
+			m(a().Substring(start, end - start));
+		}
+
+		/// <summary>
+		/// Replaces the base64 text held here by the bytes it encodes; text that is not base64
+		/// is kept as it is.
+		/// </summary>
+		public void f()
+		{
+			try
+			{
+				c(Convert.FromBase64String(a()));
+			}
+			catch (FormatException)
+			{
+			}
+		}
+
+		public byte[] c()
+		{
+			return Encoding.GetEncoding(28591).GetBytes(a());
+		}
+
+		public void c(byte[] value)
+		{
+			m(value == null ? "" : Encoding.GetEncoding(28591).GetString(value));
+		}
+
+		public object Clone()
+		{
+			telronex40be copy = (telronex40be)MemberwiseClone();
+			copy.v = new StringBuilder(a());
+			return copy;
+		}
+	}
+}

@@ -1,0 +1,33 @@
+using System.Security;
+
+namespace nsoftware.core
+{
+	/// <summary>
+	/// Request text being built: k() appends raw markup, a(name, value) appends one element with
+	/// the value escaped.
+	/// </summary>
+	internal class telronex40eu : telronex40be
+	{
+		/// <summary>
+		/// An empty value writes nothing.
+		/// </summary>
+		public void a(string name, string value)
+		{
+			a(name, value, false);
+		}
+
+		public void a(string name, int value)
+		{
+			a(name, value.ToString(), true);
+		}
+
+		/// <summary>
+		/// With required set the element is written even when the value is empty.
+		/// </summary>
+		public void a(string name, string value, bool required)
+		{
+			if (!required && string.IsNullOrEmpty(value)) return;
+			k("<" + name + ">" + SecurityElement.Escape(value ?? "") + "</" + name + ">\r\n");
+		}
+	}
+}

@@ -1,0 +1,64 @@
+using System;
+
+namespace nsoftware.core
+{
+	/// <summary>
+	/// Root of every component engine: the licence test the components run first, the lock
+	/// object behind SyncRoot, error reporting and the small text helpers all engines share.
+	/// </summary>
+	internal class telronex40i0
+	{
+		/// <summary>
+		/// What a configuration setter hands back.
+		/// </summary>
+		public static readonly string io = "";
+
+		protected internal object w;
+
+		public telronex40i0()
+		{
+			w = new object();
+		}
+
+		/// <summary>
+		/// True only when a development licence is installed on this machine, which lets a
+		/// component skip its runtime key.
+		/// </summary>
+		public static bool a()
+		{
+			int message = 0;
+			return telronex40g5.a(0, typeof(telronex40i0), ref message) != null;
+		}
+
+		public object et()
+		{
+			return w;
+		}
+
+		public void f(object syncRoot)
+		{
+			w = syncRoot;
+		}
+
+		/// <summary>
+		/// Reports an error raised by an event handler to the caller of the running operation.
+		/// </summary>
+		public void d(telronex40eh error)
+		{
+			throw error;
+		}
+
+		/// <summary>
+		/// Ordinal comparison: 0 when equal, null counting as empty.
+		/// </summary>
+		public static int f(string left, string right)
+		{
+			return string.CompareOrdinal(left ?? "", right ?? "");
+		}
+
+		public static int bd(string text)
+		{
+			return text == null ? 0 : text.Length;
+		}
+	}
+}

@@ -1,0 +1,150 @@
+using System;
+using System.Xml;
+
+namespace nsoftware.core
+{
+	/// <summary>
+	/// Reply document with a cursor. Paths are absolute ("/A/B") or relative to the cursor, made
+	/// of element names, "[n]" for the n-th child element whatever its name (from 1), "name[n]"
+	/// for the n-th child of that name, and ".." for the parent.
+	/// </summary>
+	internal class telronex40k
+	{
+		private XmlDocument doc;
+		private XmlNode cur;
+		private bool dom = true;
+		private bool validate = true;
+
+		/// <summary>
+		/// Clears the document.
+		/// </summary>
+		public void ac()
+		{
+			doc = null;
+			cur = null;
+		}
+
+		public void f(bool buildDom)
+		{
+			dom = buildDom;
+		}
+
+		/// <summary>
+		/// Whether text must be well-formed; the parser always requires it, so only the flag is
+		/// kept.
+		/// </summary>
+		public void d(bool validateInput)
+		{
+			validate = validateInput;
+		}
+
+		/// <summary>
+		/// Parses the text; with f(false) no document is kept. Text that is not well-formed leaves no document, which h() then
+		/// reports for every path.
+		/// </summary>
+		public void r(string text)
+		{
+			ac();
+			XmlDocument parsed = new XmlDocument();
+			try
+			{
+				parsed.LoadXml(text ?? "");
+			}
+			catch (XmlException)
+			{
+				return;
+			}
+			doc = parsed;
+			cur = dom ? parsed : null;
+		}
+
+		private XmlNode find(string path)
+		{
+			if (doc == null || cur == null) return null;
+			XmlNode node = path.StartsWith("/") ? doc : cur;
+			foreach (string step in path.Split(new char[] { '/' }, StringSplitOptions.RemoveEmptyEntries))
+			{
+				if (step == "..")
+				{
+					node = node.ParentNode;
+				}
+				else if (step != ".")
+				{
+					string name = step;
+					int n = 1;
+					int open = step.IndexOf('[');
+					if (open >= 0 && step.EndsWith("]"))
+					{
+						if (!int.TryParse(step.Substring(open + 1, step.Length - open - 2), out n)) return null;
+						name = step.Substring(0, open);
+					}
+					XmlNode found = null;
+					foreach (XmlNode child in node.ChildNodes)
+					{
+						if (child.NodeType == XmlNodeType.Element && (name.Length == 0 || child.Name == name) && --n == 0)
+						{
+							found = child;
+							break;
+						}
+					}
+					node = found;
+				}
+				if (node == null) return null;
+			}
+			return node;
+		}
+
+		/// <summary>
+		/// True when the path leads to an element; the cursor stays where it is.
+		/// </summary>
+		public bool h(string path)
+		{
+			return find(path) != null;
+		}
+
+		/// <summary>
+		/// Moves the cursor along the path.
+		/// </summary>
+		public void o(string path)
+		{
+			XmlNode node = find(path);
+			if (node == null)
+			{
+				throw new telronex40eh(201, "XPath not found: " + path);
+			}
+			cur = node;
+		}
+
+		/// <summary>
+		/// Number of child elements under the cursor.
+		/// </summary>
+		public int o()
+		{
+			int count = 0;
+			if (cur != null)
+			{
+				foreach (XmlNode child in cur.ChildNodes)
+				{
+					if (child.NodeType == XmlNodeType.Element) count++;
+				}
+			}
+			return count;
+		}
+
+		/// <summary>
+		/// Name of the element under the cursor.
+		/// </summary>
+		public string r()
+		{
+			return cur == null || cur is XmlDocument ? "" : cur.Name;
+		}
+
+		/// <summary>
+		/// Text of the element under the cursor.
+		/// </summary>
+		public string u()
+		{
+			return cur == null ? "" : cur.InnerText;
+		}
+	}
+}
