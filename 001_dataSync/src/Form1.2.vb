@@ -18,13 +18,22 @@ Partial Public Class Form1
 
 #End Region
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' The selected rate is multiplied by 1000, so 5 becomes 5000. This throws if no item is
         ' selected.
         intRefreshRate = (CInt(Me.cbxRefreshRate.SelectedItem.ToString) * 1000)
 
         lblLastExecuted.Text = "dataRebel just opened"
+
+        ' The sync steps fill these DataSets. They are made once, so the not-imported table that
+        ' InsertInventory adds on its first call stays for as long as the form is open.
+        dsCCVendors = New DataSet
+        dsGetCCHdrProducts = New DataSet
+        dsGetCCSubProducts = New DataSet
+        dsNotImported = New DataSet
+
+        InitDBConnections()
 
     End Sub
 
@@ -255,5 +264,336 @@ Partial Public Class Form1
         End If
 
     End Function
+
+#Region "Data Sync"
+
+    ''' <summary>
+    ''' Runs one sync: vendors, products and inventory items not yet in the storefront are
+    ''' inserted, then the products changed since the last run are updated. Each step commits or
+    ''' rolls back on its own. The counts and durations are shown on the form and the run is
+    ''' recorded in TransactionData, whose latest CreatedOn is the next run's "last executed".
+    ''' </summary>
+    Private Sub CompareData()
+
+        ' The counters are set back to zero so that the totals shown are this run's only.
+        intCategoryInsert = 0
+        intCategoryUpdate = 0
+        intCategoryDelete = 0
+        intManufacturerInsert = 0
+        intManufacturerUpdate = 0
+        intManufacturerDelete = 0
+        intProductsInsert = 0
+        intProductsUpdate = 0
+        intProductsDelete = 0
+        intInventoryInsert = 0
+        intInventoryUpdate = 0
+        intInventoryDelete = 0
+
+        dtCompareStart = Now
+        InitDBConnections()
+
+        ' UpdateProducts takes the items modified since the last recorded run. With no run
+        ' recorded yet, the earliest date SQL Server's datetime holds (1/1/1753) is used, so every
+        ' item counts as modified.
+        dtLastExecuted = SqlTypes.SqlDateTime.MinValue.Value
+        Try
+            dbConnMM.Open()
+            Dim objLastTran As Object = GetLastTransactionSelCmd.ExecuteScalar()
+            If Not objLastTran Is Nothing AndAlso Not objLastTran Is DBNull.Value Then
+                dtLastExecuted = Convert.ToDateTime(objLastTran)
+            End If
+        Catch ex As Exception
+            LogError(ex.ToString)
+        Finally
+            dbConnMM.Close()
+        End Try
+
+        ' Vendors go first because products look up their manufacturer, and products before
+        ' inventory because sub items look up their parent product's mapping row.
+        dtInsertStart = Now
+        CompareStep(AddressOf InsertVendors)
+        CompareStep(AddressOf InsertProducts)
+        CompareStep(AddressOf InsertInventory)
+        dtInsertStop = Now
+
+        dtUpdateStart = Now
+        CompareStep(AddressOf UpdateProducts)
+        dtUpdateStop = Now
+
+        ' No delete step runs, so dtDeleteStart and dtDeleteStop stay equal and the delete
+        ' duration reads 00:00:00.
+        dtCompareStop = Now
+
+        lblManInsertQty.Text = intManufacturerInsert.ToString
+        lblManUpdateQty.Text = intManufacturerUpdate.ToString
+        lblManDeleteQty.Text = intManufacturerDelete.ToString
+        lblCatInsertQty.Text = intCategoryInsert.ToString
+        lblCatUpdateQty.Text = intCategoryUpdate.ToString
+        lblCatDeleteQty.Text = intCategoryDelete.ToString
+        lblProdInsertQty.Text = intProductsInsert.ToString
+        lblProdUpdateQty.Text = intProductsUpdate.ToString
+        lblProdDeleteQty.Text = intProductsDelete.ToString
+        lblInvInsertQty.Text = intInventoryInsert.ToString
+        lblInvUpdateQty.Text = intInventoryUpdate.ToString
+        lblInvDeleteQty.Text = intInventoryDelete.ToString
+
+        lblCompareDuration.Text = GetDuration(dtCompareStart, dtCompareStop)
+        lblInsertDuration.Text = GetDuration(dtInsertStart, dtInsertStop)
+        lblUpdateDuration.Text = GetDuration(dtUpdateStart, dtUpdateStop)
+        lblDeleteDuration.Text = GetDuration(dtDeleteStart, dtDeleteStop)
+
+        Try
+            InitDBConnections()
+            TransDataInsCmd.Parameters("@CompareDuration").Value = lblCompareDuration.Text
+            TransDataInsCmd.Parameters("@InsertDuration").Value = lblInsertDuration.Text
+            TransDataInsCmd.Parameters("@UpdateDuration").Value = lblUpdateDuration.Text
+            TransDataInsCmd.Parameters("@DeleteDuration").Value = lblDeleteDuration.Text
+            TransDataInsCmd.Parameters("@ManInsert").Value = intManufacturerInsert
+            TransDataInsCmd.Parameters("@ManUpdate").Value = intManufacturerUpdate
+            TransDataInsCmd.Parameters("@ManDelete").Value = intManufacturerDelete
+            TransDataInsCmd.Parameters("@CatInsert").Value = intCategoryInsert
+            TransDataInsCmd.Parameters("@CatUpdate").Value = intCategoryUpdate
+            TransDataInsCmd.Parameters("@CatDelete").Value = intCategoryDelete
+            TransDataInsCmd.Parameters("@ProdInsert").Value = intProductsInsert
+            TransDataInsCmd.Parameters("@ProdUpdate").Value = intProductsUpdate
+            TransDataInsCmd.Parameters("@ProdDelete").Value = intProductsDelete
+            TransDataInsCmd.Parameters("@InvInsert").Value = intInventoryInsert
+            TransDataInsCmd.Parameters("@InvUpdate").Value = intInventoryUpdate
+            TransDataInsCmd.Parameters("@InvDelete").Value = intInventoryDelete
+            dbConnMM.Open()
+            TransDataInsCmd.ExecuteNonQuery()
+        Catch ex As Exception
+            LogError(ex.ToString)
+        Finally
+            dbConnMM.Close()
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Runs one sync step on freshly set connections. A step reports its own errors, but its
+    ''' Finally can still fail (no transaction to end when Open failed), so that is logged here
+    ''' and the run goes on with the next step. Four steps fill the progress bar.
+    ''' </summary>
+    Private Sub CompareStep(ByVal fnStep As Func(Of Boolean))
+
+        InitDBConnections()
+        Try
+            fnStep()
+        Catch ex As Exception
+            LogError(ex.ToString)
+        End Try
+        ProgressBar1.Increment(ProgressBar1.Maximum \ 4)
+        ProgressBar1.Refresh()
+
+    End Sub
+
+    ''' <summary>
+    ''' Time from start to stop as hh:mm:ss, e.g. 10:00:00 to 10:01:05 gives 00:01:05.
+    ''' </summary>
+    Private Function GetDuration(ByVal dtStart As DateTime, ByVal dtStop As DateTime) As String
+
+        Dim tsDuration As TimeSpan = dtStop.Subtract(dtStart)
+
+        Return FixTimeVal(tsDuration.Hours.ToString) & ":" & FixTimeVal(tsDuration.Minutes.ToString) & ":" & FixTimeVal(tsDuration.Seconds.ToString)
+
+    End Function
+
+    ''' <summary>
+    ''' Sets the form for a run ("Start") and back ("Finish"). While a run is busy the green light
+    ''' is off and Compare Data cannot be clicked; afterwards Last Executed shows when it started.
+    ''' The run holds the UI thread, so the changes are painted at once.
+    ''' </summary>
+    Private Sub StatusObjects(ByVal strStatus As String)
+
+        Select Case strStatus
+            Case "Start"
+                PictureBox1.Visible = False
+                btnCompareData.Enabled = False
+                ProgressBar1.Value = 0
+                lblMergeStatus.Text = "Data merge running..."
+                Me.Cursor = Cursors.WaitCursor
+                Me.Refresh()
+            Case "Finish"
+                PictureBox1.Visible = True
+                btnCompareData.Enabled = True
+                ProgressBar1.Value = ProgressBar1.Maximum
+                lblMergeStatus.Text = "Data merge finished"
+                lblLastExecuted.Text = dtCompareStart.ToString
+                Me.Cursor = Cursors.Default
+        End Select
+
+    End Sub
+
+    ''' <summary>
+    ''' Gives the three connections their connection strings from the settings (app.config). The
+    ''' sync steps dispose dbConnSF and dbConnMM, which clears them, and a failed step can leave
+    ''' one open, so each is closed first. The objects stay the same, so every command the
+    ''' designer bound to them keeps working.
+    ''' </summary>
+    Private Sub InitDBConnections()
+
+        strCCConn = My.Settings.CallaNexConnectionString
+        strSFConn = My.Settings.SFConnectionString
+        strMMConn = My.Settings.MMConnectionString
+
+        dbConnCC.Close()
+        dbConnCC.ConnectionString = strCCConn
+        dbConnSF.Close()
+        dbConnSF.ConnectionString = strSFConn
+        dbConnMM.Close()
+        dbConnMM.ConnectionString = strMMConn
+
+    End Sub
+
+    ''' <summary>
+    ''' Writes the message to MiddleMan's ErrorLog. It is called from Catch blocks while a
+    ''' transaction on dbConnMM may still be open, so it uses a connection of its own. An error
+    ''' here is not passed on, as it would hide the error being logged.
+    ''' </summary>
+    Private Sub LogError(ByVal strErrorMsg As String)
+
+        Try
+            Using connLog As New SqlConnection(strMMConn)
+                Dim cmdLog As SqlCommand = ErrorLogInsCmd.Clone()
+                cmdLog.Connection = connLog
+                cmdLog.Parameters("@ErrorMsg").Value = strErrorMsg
+                connLog.Open()
+                cmdLog.ExecuteNonQuery()
+            End Using
+        Catch ex As Exception
+            ' Nothing is left to report an error in logging to.
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Mails a message through the mail server in the settings. A failed send is logged, not
+    ''' passed on, because the callers send from their own Catch blocks.
+    ''' </summary>
+    Private Sub SendEmail(ByVal strTo As String, ByVal strFrom As String, ByVal strSubject As String, ByVal strBody As String)
+
+        Try
+            Using msgMail As New MailMessage(strFrom, strTo, strSubject, strBody)
+                Using smtpMail As New SmtpClient(My.Settings.MailServer, My.Settings.MailServerPort)
+                    smtpMail.Send(msgMail)
+                End Using
+            End Using
+        Catch ex As Exception
+            LogError(ex.ToString)
+        End Try
+
+    End Sub
+
+#End Region
+
+#Region "Images and Mailing List"
+
+    ''' <summary>
+    ''' Records each storefront product's name and id in SFImageLU as its old id, so that its
+    ''' images can follow it once the products are imported again under new ids.
+    ''' </summary>
+    Private Sub GetOldProdID()
+
+        ' The adapter's mapping names columns its query does not return, so Name and ProductID
+        ' come through under their own names.
+        Dim dsOldProdID As New DataSet
+
+        Try
+            daGetOldProdID.Fill(dsOldProdID)
+            dbConnMM.Open()
+            For Each drProduct As DataRow In dsOldProdID.Tables(0).Rows
+                GetOldProdIDInsCmd.Parameters("@Name").Value = drProduct("Name")
+                GetOldProdIDInsCmd.Parameters("@OldProductID").Value = drProduct("ProductID")
+                GetOldProdIDInsCmd.ExecuteNonQuery()
+            Next
+        Catch ex As Exception
+            MsgBox("Get Old SF Prod IDs: " & ex.Message)
+            LogError(ex.ToString)
+        Finally
+            dbConnMM.Close()
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Gives each SFImageLU row the id its product has in the storefront now, matched by name.
+    ''' </summary>
+    Private Sub UpdateSFImageNewProductID()
+
+        Dim dsNewProdID As New DataSet
+
+        Try
+            daGetOldProdID.Fill(dsNewProdID)
+            dbConnMM.Open()
+            For Each drProduct As DataRow In dsNewProdID.Tables(0).Rows
+                SFImageLUUpdCmd.Parameters("@SFProductID").Value = drProduct("ProductID")
+                SFImageLUUpdCmd.Parameters("@Name").Value = drProduct("Name")
+                SFImageLUUpdCmd.ExecuteNonQuery()
+            Next
+        Catch ex As Exception
+            MsgBox("Update Image Product IDs: " & ex.Message)
+            LogError(ex.ToString)
+        Finally
+            dbConnMM.Close()
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Copies the product images named by an old product id (e.g. 123.jpg) from a chosen folder
+    ''' into a second chosen folder, named by the new id SFImageLU holds for it (e.g. 456.jpg).
+    ''' Images with no new id are not copied; the first folder is left as it was.
+    ''' </summary>
+    Private Sub MigrateImages()
+
+        FolderBrowserDialog1.Description = "Folder with the images under the old product IDs"
+        If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+        Dim strOldFolder As String = FolderBrowserDialog1.SelectedPath
+        FolderBrowserDialog1.Description = "Folder for the images under the new product IDs"
+        If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+        Dim strNewFolder As String = FolderBrowserDialog1.SelectedPath
+
+        Try
+            dbConnMM.Open()
+            For Each strImage As String In Directory.GetFiles(strOldFolder)
+                Dim strOldProdID As String = Path.GetFileNameWithoutExtension(strImage)
+                If IsNumeric(strOldProdID) Then
+                    GetImageProdID.Parameters("@OldProductID").Value = CInt(strOldProdID)
+                    Dim objNewProdID As Object = GetImageProdID.ExecuteScalar()
+                    If Not objNewProdID Is Nothing Then
+                        File.Copy(strImage, Path.Combine(strNewFolder, objNewProdID.ToString & Path.GetExtension(strImage)), True)
+                    End If
+                End If
+            Next
+        Catch ex As Exception
+            MsgBox("Migrate Images: " & ex.Message)
+            LogError(ex.ToString)
+        Finally
+            dbConnMM.Close()
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Lists the customers who accept email in the grid, where Print Grid prints them.
+    ''' </summary>
+    Private Sub GetMailingList()
+
+        Try
+            InitDBConnections()
+            DsMailingList.Clear()
+            daMailingList.Fill(DsMailingList)
+            lblDataGrid.Text = "Mailing List"
+            dgvNotImported.DataSource = DsMailingList
+            dgvNotImported.DataMember = DsMailingList.Customer.TableName
+        Catch ex As Exception
+            MsgBox("Mailing List: " & ex.Message)
+            LogError(ex.ToString)
+        End Try
+
+    End Sub
+
+#End Region
 
 End Class 'Form

@@ -195,4 +195,107 @@ Partial Public Class Form1
         End Try
     End Function
 
+#Region "Product Lookups"
+
+    ''' <summary>
+    ''' Stock of a Matrix item: the sum of Start + Recvd - Sold over its sub items at location 1.
+    ''' With no sub items the sum is NULL, which counts as 0.
+    ''' </summary>
+    Private Function GetProductQty(ByVal objPLU As Object) As Integer
+
+        GetProductQtySelCmd.Parameters("@PLU").Value = objPLU
+
+        ' The fill adapters open and close dbConnCC themselves, so it is closed here and opened
+        ' for this one query.
+        Try
+            dbConnCC.Open()
+            Dim objQty As Object = GetProductQtySelCmd.ExecuteScalar()
+            If objQty Is Nothing OrElse objQty Is DBNull.Value Then
+                Return 0
+            End If
+            Return Convert.ToInt32(objQty)
+        Finally
+            dbConnCC.Close()
+        End Try
+
+    End Function
+
+    ''' <summary>
+    ''' The storefront ManufacturerID mapped to a CallaNex vendor, 0 when the vendor has none.
+    ''' It is looked up in DsMMManufacturerLU, which the callers fill before their loops, because
+    ''' a query on dbConnMM would need the transaction they hold open there.
+    ''' </summary>
+    Private Function GetMMManufacturer(ByVal objVendorNo As Object) As Integer
+
+        For Each drVendor As DataRow In DsMMManufacturerLU.CCCategoryToSFCategory.Rows
+            If Convert.ToString(drVendor("Vendor_No")) = Convert.ToString(objVendorNo) Then
+                Return Convert.ToInt32(drVendor("ManufacturerID"))
+            End If
+        Next
+
+        Return 0
+
+    End Function
+
+    ''' <summary>
+    ''' The storefront CategoryID mapped to a CallaNex department (CC_DeptNo), 0 when it has none.
+    ''' Looked up in DsMMCategoryLU for the same reason as GetMMManufacturer.
+    ''' </summary>
+    Private Function GetMMCategory(ByVal objDept As Object) As Integer
+
+        For Each drCategory As DataRow In DsMMCategoryLU.CCCategoryToSFCategory.Rows
+            If Convert.ToString(drCategory("CC_DeptNo")) = Convert.ToString(objDept) Then
+                Return Convert.ToInt32(drCategory("CategoryID"))
+            End If
+        Next
+
+        Return 0
+
+    End Function
+
+    ''' <summary>
+    ''' The colours of an item number's web sub items, comma separated, e.g. "Red,Blue".
+    ''' </summary>
+    Private Function GetCCProductColors(ByVal objItemNo As Object) As String
+
+        GetCCProductColorsByItemNo.Parameters("@ItemNo").Value = objItemNo
+
+        Return GetCCProductOptions(GetCCProductColorsByItemNo)
+
+    End Function
+
+    ''' <summary>
+    ''' The sizes of an item number's web sub items, comma separated, e.g. "S,M,L".
+    ''' </summary>
+    Private Function GetCCProductSizes(ByVal objItemNo As Object) As String
+
+        GetCCProductSizesByItemNo.Parameters("@ItemNo").Value = objItemNo
+
+        Return GetCCProductOptions(GetCCProductSizesByItemNo)
+
+    End Function
+
+    ''' <summary>
+    ''' Joins the values of a one-column CallaNex query with commas, leaving NULLs out. No rows
+    ''' give "". The adapter opens and closes dbConnCC itself.
+    ''' </summary>
+    Private Function GetCCProductOptions(ByVal cmdOptions As SqlCommand) As String
+
+        Dim dtOptions As New DataTable
+        Dim lstOptions As New List(Of String)
+        Dim daOptions As New SqlDataAdapter(cmdOptions)
+
+        daOptions.Fill(dtOptions)
+        For Each drOption As DataRow In dtOptions.Rows
+            If Not drOption(0) Is DBNull.Value Then
+                lstOptions.Add(drOption(0).ToString)
+            End If
+        Next
+
+        Return String.Join(",", lstOptions)
+
+    End Function
+
+#End Region
+
 End Class

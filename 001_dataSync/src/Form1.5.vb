@@ -172,7 +172,7 @@ Partial Public Class Form1
                     Upsship1.UPSAccount.Password = "YOUR_UPS_PASSWORD"
 
                     Upsship1.Packages.Add(New nsoftware.InShip.PackageDetail())
-                    Upsship1.Packages.Item(0).PackagingType = nsoftware.InShip.TPackagingTypes.ptUPSOther
+                    Upsship1.Packages.Item(0).PackagingType = nsoftware.InShip.TPackagingTypes.ptYourPackaging
                     'Set Tracking Reference number to customer and order number
                     Upsship1.Packages.Item(0).Reference = dr("customerid") & "-" & dr("ordernumber")
 
@@ -245,25 +245,25 @@ Partial Public Class Form1
                             Upsship1.ServiceType = nsoftware.InShip.ServiceTypes.stUpsNextDayAir
 
                         Case "UPS 2nd Day Air"
-                            Upsship1.ServiceType = nsoftware.InShip.ServiceTypes.stUpsSecondDayAir
+                            Upsship1.ServiceType = nsoftware.InShip.ServiceTypes.stUPS2ndDayAir
 
                         Case "UPS Ground"
                             Upsship1.ServiceType = nsoftware.InShip.ServiceTypes.stUpsGround
 
                         Case "UPS 3-Day Select"
-                            Upsship1.ServiceType = nsoftware.InShip.ServiceTypes.stUpsThreeDaySelect
+                            Upsship1.ServiceType = nsoftware.InShip.ServiceTypes.stUPS3DaySelect
 
                         Case "UPS Next Day Air Saver"
                             Upsship1.ServiceType = nsoftware.InShip.ServiceTypes.stUpsNextDayAirSaver
 
                         Case "UPS Next Day Air Early AM"
-                            Upsship1.ServiceType = nsoftware.InShip.ServiceTypes.stUpsNextDayAirEarly
+                            Upsship1.ServiceType = nsoftware.InShip.ServiceTypes.stUPSNextDayAirEarlyAM
 
                         Case "UPS 2nd Day Air AM"
-                            Upsship1.ServiceType = nsoftware.InShip.ServiceTypes.stUpsSecondDayAirAm
+                            Upsship1.ServiceType = nsoftware.InShip.ServiceTypes.stUPS2ndDayAirAM
 
                         Case "UPS 2nd Day Air"
-                            Upsship1.ServiceType = nsoftware.InShip.ServiceTypes.stUpsSecondDayAir
+                            Upsship1.ServiceType = nsoftware.InShip.ServiceTypes.stUPS2ndDayAir
 
                         Case "UPS Saver"
                             Upsship1.ServiceType = nsoftware.InShip.ServiceTypes.stUpsSaver
@@ -273,7 +273,7 @@ Partial Public Class Form1
                     End Select
 
 
-                    Upsship1.LabelImageType = nsoftware.InShip.UpsshipLabelImageTypes.litGif
+                    Upsship1.LabelImageType = nsoftware.InShip.UpsshipLabelImageTypes.uitGIF
                     ' The label is named after the order number, so shipping the same order again
                     ' overwrites its label. The folder must already exist.
                     Upsship1.Packages.Item(0).ShippingLabelFile = "c:\VelroRia\" + dr("ordernumber") + ".gif"
@@ -316,5 +316,208 @@ Partial Public Class Form1
         Next
 
     End Sub
+
+#Region "Shipping Orders"
+
+    ''' <summary>
+    ''' Sends a request to the storefront's import web service and returns its reply. The request
+    ''' is SQL wrapped in XML (AspDotNetStorefrontImport/Query/SQL); the reply has one element per
+    ''' row, named by the query's RowName, with a lower-case child per column. The service address
+    ''' comes from the settings.
+    ''' </summary>
+    Private Function WSItoSQL(ByVal strXmlRequest As String) As String
+
+        Using wsImport As New ADN.AspDotNetStorefrontImportWebService
+            Return wsImport.DoItUsernamePwd(wsiUserEmail, wsiPassword, strXmlRequest)
+        End Using
+
+    End Function
+
+    ''' <summary>
+    ''' Tells the customer that the order has shipped and gives the UPS tracking number.
+    ''' </summary>
+    Private Sub SendShipEmail(ByVal strEmail As String, ByVal strOrderNumber As String, ByVal strTrackingNumber As String)
+
+        SendEmail(strEmail, FromMail, "Your order " & strOrderNumber & " has shipped", _
+                  "Your order " & strOrderNumber & " has shipped by UPS." & vbCrLf & _
+                  "UPS tracking number: " & strTrackingNumber)
+
+    End Sub
+
+    ''' <summary>
+    ''' Moves a shipped order from New Orders to Labels To Print; its label is
+    ''' c:\VelroRia\ordernumber.gif.
+    ''' </summary>
+    Private Sub MoveToPrintList(ByVal strOrderNumber As String)
+
+        lbxNewOrders.Items.Remove(strOrderNumber)
+        lbxLabelsToPrint.Items.Add(strOrderNumber)
+
+    End Sub
+
+    ''' <summary>
+    ''' Shows an order in the Order Details box: recipient and package values, then its items in
+    ''' the grid. Nothing (no order) leaves the box empty.
+    ''' </summary>
+    Private Sub ShowOrderDetails(ByVal strOrderNumber As String)
+
+        For Each lblValue As Label In New Label() {Label17, Label18, Label19, Label20, Label21, Label22, Label24, _
+                                                    Label25, Label29, Label30, Label32, Label34, Label36}
+            lblValue.Text = ""
+        Next
+        dgvOrderItems.Rows.Clear()
+        If strOrderNumber Is Nothing Then Exit Sub
+
+        Dim strOrderNum As String = Replace(strOrderNumber, "'", "''")
+        Dim xmlOrder As New XmlDocument()
+        xmlOrder.XmlResolver = Nothing
+        xmlOrder.LoadXml(WSItoSQL("<AspDotNetStorefrontImport><Query Name='GetOrderDetails' RowName='row'><SQL><![CDATA[select OrderNumber, CustomerID, Email, ShippingLastName, ShippingFirstName, ShippingAddress1, ShippingAddress2, ShippingSuite, ShippingCity, ShippingState, ShippingZip, ShippingMethod, ShippingPhone, OrderDate, OrderWeight, ShippingTrackingNumber from Orders WHERE OrderNumber = '" & strOrderNum & "']]></SQL></Query></AspDotNetStorefrontImport>"))
+        Dim xmlRow As XmlNode = xmlOrder.SelectSingleNode("//row")
+        If xmlRow Is Nothing Then Exit Sub
+
+        Label17.Text = xmlRow("ordernumber").InnerText
+        Label18.Text = xmlRow("shippingfirstname").InnerText & " " & xmlRow("shippinglastname").InnerText
+        ' The address takes two lines: street and suite as on the label, then the second line.
+        Label19.Text = xmlRow("shippingaddress1").InnerText & " " & xmlRow("shippingsuite").InnerText & vbCrLf & xmlRow("shippingaddress2").InnerText
+        Label20.Text = xmlRow("shippingcity").InnerText
+        Label21.Text = xmlRow("shippingstate").InnerText
+        Label22.Text = xmlRow("shippingzip").InnerText
+        Label24.Text = xmlRow("customerid").InnerText
+        Label29.Text = xmlRow("shippingphone").InnerText
+        Label30.Text = xmlRow("email").InnerText
+        Label25.Text = xmlRow("shippingmethod").InnerText
+        Label32.Text = xmlRow("orderdate").InnerText
+        Label34.Text = xmlRow("orderweight").InnerText
+        Label36.Text = xmlRow("shippingtrackingnumber").InnerText
+
+        Dim xmlItems As New XmlDocument()
+        xmlItems.XmlResolver = Nothing
+        xmlItems.LoadXml(WSItoSQL("<AspDotNetStorefrontImport><Query Name='GetOrderItems' RowName='row'><SQL><![CDATA[select OrderedProductName, Quantity, ChosenColor, ChosenSize, OrderedProductSKU from OrderItems WHERE OrderNumber = '" & strOrderNum & "']]></SQL></Query></AspDotNetStorefrontImport>"))
+        For Each xmlItem As XmlNode In xmlItems.SelectNodes("//row")
+            dgvOrderItems.Rows.Add(xmlItem("orderedproductname").InnerText, xmlItem("quantity").InnerText, _
+                                   xmlItem("chosencolor").InnerText, xmlItem("chosensize").InnerText, _
+                                   xmlItem("orderedproductsku").InnerText)
+        Next
+
+    End Sub
+
+    Private Sub btnGetNewOrders_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetNewOrders.Click
+
+        ' New orders are those the storefront still marks IsNew. Shipping an order clears the mark
+        ' (SendThisUPS), so it is not listed again.
+        Try
+            Dim xmlOrders As New XmlDocument()
+            xmlOrders.XmlResolver = Nothing
+            xmlOrders.LoadXml(WSItoSQL("<AspDotNetStorefrontImport><Query Name='GetOrderNums' RowName='row'><SQL><![CDATA[select OrderNumber from Orders WHERE IsNew = 1 ORDER BY OrderNumber]]></SQL></Query></AspDotNetStorefrontImport>"))
+            lbxNewOrders.Items.Clear()
+            For Each xmlOrderNumber As XmlNode In xmlOrders.SelectNodes("//row/ordernumber")
+                lbxNewOrders.Items.Add(xmlOrderNumber.InnerText)
+            Next
+        Catch ex As Exception
+            MsgBox("Get New Orders: " & ex.Message)
+            LogError(ex.ToString)
+        End Try
+
+    End Sub
+
+    Private Sub btnSchedFedExShipment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSchedFedExShipment.Click
+
+        ' Books a UPS shipment for every order selected under New Orders.
+        Try
+            GetListOrders()
+        Catch ex As Exception
+            MsgBox("Schedule UPS Shipment: " & ex.Message)
+            LogError(ex.ToString)
+        End Try
+
+    End Sub
+
+    Private Sub btnMarkOrderShipped_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMarkOrderShipped.Click
+
+        ' Marks the order shown as shipped without booking UPS, as SendThisUPS does after a
+        ' shipment but with no tracking number or label, and takes it off New Orders.
+        Dim strOrderNumber As String = lbxNewOrders.SelectedItem
+        If strOrderNumber Is Nothing Then Exit Sub
+        Try
+            WSItoSQL("<AspDotNetStorefrontImport><Query Name='MarkOrderShipped' RowName='row'><SQL><![CDATA[Update Orders SET ShippedOn = '" & DateTime.Now & "', IsNew = '0', ReadyToShip = '1' WHERE OrderNumber = '" & Replace(strOrderNumber, "'", "''") & "']]></SQL></Query></AspDotNetStorefrontImport>")
+            lbxNewOrders.Items.Remove(strOrderNumber)
+            ShowOrderDetails(Nothing)
+        Catch ex As Exception
+            MsgBox("Mark Order As Shipped: " & ex.Message)
+            LogError(ex.ToString)
+        End Try
+
+    End Sub
+
+    Private Sub btnRemoveOrderFromList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemoveOrderFromList.Click
+
+        ' Takes the order shown off New Orders only. The storefront still marks it new, so Get New
+        ' Orders lists it again.
+        If lbxNewOrders.SelectedItem Is Nothing Then Exit Sub
+        lbxNewOrders.Items.Remove(lbxNewOrders.SelectedItem)
+        ShowOrderDetails(Nothing)
+
+    End Sub
+
+    Private Sub lbxNewOrders_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbxNewOrders.SelectedIndexChanged
+
+        ' Several orders can be selected; the box shows the first of them.
+        Try
+            ShowOrderDetails(lbxNewOrders.SelectedItem)
+        Catch ex As Exception
+            MsgBox("Order Details: " & ex.Message)
+            LogError(ex.ToString)
+        End Try
+
+    End Sub
+
+    Private Sub lbxLabelsToPrint_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbxLabelsToPrint.SelectedIndexChanged
+
+        ' Shows the shipped order behind the label, with its tracking number.
+        Try
+            ShowOrderDetails(lbxLabelsToPrint.SelectedItem)
+        Catch ex As Exception
+            MsgBox("Order Details: " & ex.Message)
+            LogError(ex.ToString)
+        End Try
+
+    End Sub
+
+    Private Sub btnViewPrintLabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnViewPrintLabel.Click
+
+        ' Shows the selected order's label, as SendThisUPS saved it, in a print preview, from which
+        ' it is printed.
+        If lbxLabelsToPrint.SelectedItem Is Nothing Then Exit Sub
+        Try
+            Using imgLabel As Image = Image.FromFile("c:\VelroRia\" & lbxLabelsToPrint.SelectedItem & ".gif")
+                Using prnLabel As New Printing.PrintDocument, dlgLabel As New PrintPreviewDialog
+                    prnLabel.DocumentName = lbxLabelsToPrint.SelectedItem
+                    AddHandler prnLabel.PrintPage, _
+                        Sub(senderPage As Object, ePage As Printing.PrintPageEventArgs)
+                            ePage.Graphics.DrawImage(imgLabel, ePage.MarginBounds.Location)
+                        End Sub
+                    dlgLabel.Document = prnLabel
+                    dlgLabel.ShowDialog()
+                End Using
+            End Using
+        Catch ex As Exception
+            MsgBox("View/Print This Label: " & ex.Message)
+            LogError(ex.ToString)
+        End Try
+
+    End Sub
+
+    Private Sub btnDeleteLabels_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteLabels.Click
+
+        ' Deletes the label files of the orders under Labels To Print and empties the list.
+        For Each strOrderNumber As String In lbxLabelsToPrint.Items
+            File.Delete("c:\VelroRia\" & strOrderNumber & ".gif")
+        Next
+        lbxLabelsToPrint.Items.Clear()
+        ShowOrderDetails(Nothing)
+
+    End Sub
+
+#End Region
 
 End Class

@@ -454,4 +454,13 @@ Namespace ADN
             End Get
         End Property
     End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.3053")>  _
+    Public Delegate Sub DoItWSE3CompletedEventHandler(ByVal sender As Object, ByVal e As DoItWSE3CompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.3053")>  _
+    Public Delegate Sub DoItUsernamePwdCompletedEventHandler(ByVal sender As Object, ByVal e As DoItUsernamePwdCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.3053")>  _
+    Public Delegate Sub DoItCompletedEventHandler(ByVal sender As Object, ByVal e As DoItCompletedEventArgs)
 End Namespace
