@@ -295,6 +295,7 @@ namespace SqlServer
         public Dictionary<string, object> Vars = new Dictionary<string, object>(StringComparer.OrdinalIgnoreCase);
         public List<Result> Results = new List<Result>();
         public int ReturnStatus; bool returned;
+        internal static readonly bool Trace = Environment.GetEnvironmentVariable("SQLSERVER_TRACE") == "1";
 
         public void RunBatch(string sql) { RunStatements(Lexer.Lex(sql)); }
 
@@ -413,6 +414,7 @@ namespace SqlServer
         Result Sqlite(List<Tok> s)
         {
             string sql = Rewriter.ToSqlite(s, Catalog, Cats);
+            if (Trace) Console.Error.WriteLine("[" + Db.GetHashCode() + "] " + sql);
             using (var cmd = Db.CreateCommand())
             {
                 cmd.CommandText = sql;

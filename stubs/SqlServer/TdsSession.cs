@@ -245,6 +245,7 @@ namespace SqlServer
             using (var c = db.CreateCommand())
             {
                 c.CommandText = s; c.CommandTimeout = Catalogs.BusySeconds;
+                if (Exec.Trace) Console.Error.WriteLine("[" + db.GetHashCode() + "] " + s);
                 try { c.ExecuteNonQuery(); } catch (SqliteException e) { throw Exec.Error(e); }
             }
         }
