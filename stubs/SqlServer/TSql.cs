@@ -28,6 +28,7 @@ namespace SqlServer
     {
         public int Number;
         public SqlError(string msg, int number = 50000) : base(msg) { Number = number; }
+        public static SqlError From(Exception e) { return e as SqlError ?? (e is SqliteException ? Exec.Error((SqliteException)e) : new SqlError(e.Message)); }
     }
 
     static class Lexer
@@ -248,7 +249,7 @@ namespace SqlServer
                 }
                 string cat = null; Tok obj;
                 int pv = Lexer.Prev(t, i);
-                bool tablePos = pv >= 0 && (TablePos.Any(w => t[pv].Is(w)) || t[pv].Is("DELETE") && !t[i].Is("FROM"));
+                bool tablePos = pv >= 0 && (TablePos.Any(w => t[pv].Is(w)) || t[pv].Is("DELETE") && !t[i].Is("FROM") || t[pv].Is("INSERT") && !t[i].Is("INTO"));
                 if (parts.Count >= 3 && parts[parts.Count - 1] != null)
                 {
                     cat = cats.Resolve(parts[parts.Count - 3].Name); obj = parts[parts.Count - 1];

@@ -32,15 +32,22 @@ namespace SqlServer
                     if ((status & 0x18) != 0 && db != null) Reset((status & 0x10) != 0);
                     var w = new Tokens();
                     if ((status & 0x18) != 0 && db != null) w.EnvChange(18, new byte[] { 0 }, new byte[] { 0 });
-                    switch (type)
+                    try
                     {
-                        case 0x12: PreLogin(); continue;
-                        case 0x10: Login(msg, w); break;
-                        case 0x01: Batch(msg, w); break;
-                        case 0x03: Rpc(msg, w); break;
-                        case 0x0E: Transaction(msg, w); break;
-                        case 0x06: w.Done(0xFD, 0x20, 0, 0); break;
-                        default: w.Error(new SqlError("Unsupported TDS message type " + type + ".")); w.Done(0xFD, 0x02, 0, 0); break;
+                        switch (type)
+                        {
+                            case 0x12: PreLogin(); continue;
+                            case 0x10: Login(msg, w); break;
+                            case 0x01: Batch(msg, w); break;
+                            case 0x03: Rpc(msg, w); break;
+                            case 0x0E: Transaction(msg, w); break;
+                            case 0x06: w.Done(0xFD, 0x20, 0, 0); break;
+                            default: throw new SqlError("Unsupported TDS message type " + type + ".");
+                        }
+                    }
+                    catch (Exception e) when (!(e is IOException))
+                    {
+                        w = new Tokens(); w.Error(SqlError.From(e)); w.Done(0xFD, 0x02, 0, 0);
                     }
                     Send(w.Finish());
                 }
@@ -145,7 +152,7 @@ namespace SqlServer
             string sql = Ucs2.GetString(m, o, m.Length - o);
             var x = NewExec();
             SqlError err = null;
-            try { x.RunBatch(sql); } catch (SqlError e) { err = e; }
+            try { x.RunBatch(sql); } catch (Exception e) { err = SqlError.From(e); }
             catalog = x.Catalog; noCount = x.NoCount;
             try { Write(w, x.Results, 0xFD, noCount); } catch (SqlError e) { err = err ?? e; }
             if (err != null) { w.Error(err); w.Done(0xFD, 0x02, 0, 0); }
@@ -190,7 +197,7 @@ namespace SqlServer
                     run = x.Call(pr, ps.Select(p => new KeyValuePair<string, object>(p.Name.Length == 0 ? null : p.Name, Exec.Bindable(p.Value))).ToList());
                 }
             }
-            catch (SqlError e) { err = e; }
+            catch (Exception e) { err = SqlError.From(e); }
             try { Write(w, run.Results, 0xFF, run.NoCount); } catch (SqlError e) { err = err ?? e; }
             if (err != null) { w.Error(err); w.Done(0xFE, (ushort)(0x02 | (last ? 0 : 1)), 0, 0); return; }
             w.Token(0x79, BitConverter.GetBytes(run.ReturnStatus));
@@ -237,7 +244,7 @@ namespace SqlServer
                 else throw new SqlError("Unsupported transaction request " + req + ".");
                 w.Done(0xFD, 0, 0, 0);
             }
-            catch (SqlError e) { w.Error(e); w.Done(0xFD, 0x02, 0, 0); }
+            catch (Exception e) { w.Error(SqlError.From(e)); w.Done(0xFD, 0x02, 0, 0); }
         }
 
         void Sql(string s)
