@@ -7,7 +7,7 @@ using nsoftware.core;
 
 	namespace core {
 		
-		internal class CodedComponentException : ComponentException
+		internal class CodedComponentException : telronex40eh
 		{
 			/// <summary>
 			/// Code and message pass unchanged to ComponentException; nothing is added.

@@ -1,4 +1,5 @@
 using System;
+using nsoftware.core;
 
 namespace nsoftware.InShip {
     /// <summary>

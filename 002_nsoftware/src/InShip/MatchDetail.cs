@@ -53,7 +53,7 @@ namespace nsoftware.InShip
 		/// Each Current read builds a fresh wrapper from the stored core object, so wrappers from
 		/// two passes are different instances over the same core object.
 		/// </summary>
-		public System.Collections.Generic.IEnumerator<MatchDetail> GetEnumerator() { return new MatchDetailEnumerator(m_List.GetEnumerator(), new Wrapper(Wrap)); }
+		public System.Collections.Generic.IEnumerator<MatchDetail> GetEnumerator() { return new MatchDetailEnumerator(m_List.GetEnumerator(), new ObjectTransform(Wrap)); }
 		public int Add(object value) { if (readOnly) throw new System.NotSupportedException("Operation prohibited: list is read-only."); return m_List.Add(UnwrapHelper(value)); }
 		public bool Contains(object value) { return m_List.Contains(UnwrapHelper(value)); }
 		public int IndexOf(object value) { return m_List.IndexOf(UnwrapHelper(value)); }
@@ -72,15 +72,15 @@ namespace nsoftware.InShip
 		
 		/// <summary>
 		/// Accepts an object that is already a wrapper, so lists holding either form read back
-		/// consistently. Anything else must be a CoreMatchDetail, or the cast throws
+		/// consistently. Anything else must be a telronex40aq, or the cast throws
 		/// InvalidCastException.
 		/// </summary>
-		private static object Wrap(object o) { if (o is MatchDetail) return o; else return new MatchDetail((CoreMatchDetail)o); }
+		private static object Wrap(object o) { if (o is MatchDetail) return o; else return new MatchDetail((telronex40aq)o); }
 		/// <summary>
-		/// The reverse of Wrap. A value that is neither a CoreMatchDetail nor a MatchDetail throws
+		/// The reverse of Wrap. A value that is neither a telronex40aq nor a MatchDetail throws
 		/// InvalidCastException.
 		/// </summary>
-		private static object Unwrap(object o) { if (o is CoreMatchDetail) return o; else return ((MatchDetail)o).Unwrap(); }
+		private static object Unwrap(object o) { if (o is telronex40aq) return o; else return ((MatchDetail)o).Unwrap(); }
 		private object WrapHelper(object o) { return o == null ? null : Wrap(o); }
 		private object UnwrapHelper(object o) { return o == null ? null : Unwrap(o); }
 
@@ -152,12 +152,12 @@ namespace nsoftware.InShip
 		/// Untyped enumeration uses the same Wrap delegate, so foreach without a type still yields
 		/// MatchDetail objects.
 		/// </summary>
-		System.Collections.IEnumerator System.Collections.IEnumerable.GetEnumerator() { return new EnumeratorWrapper(m_List.GetEnumerator(), new Wrapper(Wrap)); }
+		System.Collections.IEnumerator System.Collections.IEnumerable.GetEnumerator() { return new telronex40fa(m_List.GetEnumerator(), new ObjectTransform(Wrap)); }
 
 		/// <summary>
 		/// Creates a copy of the MatchDetailList holding copies of its elements.
 		/// </summary>
-		public object Clone() { ObjectList retVal = new ObjectList(); for (int i = 0; i < Count; i++) { retVal.Add(this[i].Clone()); } return new MatchDetailList(retVal, readOnly); }
+		public object Clone() { telronex40j retVal = new telronex40j(); for (int i = 0; i < Count; i++) { retVal.Add(this[i].Clone()); } return new MatchDetailList(retVal, readOnly); }
 	}
 
 	/// <summary>
@@ -169,13 +169,13 @@ namespace nsoftware.InShip
 		/// Delegate that turns a stored element into its public wrapper. The owning list supplies
 		/// it.
 		/// </summary>
-		private Wrapper Wrap;
+		private ObjectTransform Wrap;
 		private System.Collections.IEnumerator m_Enumerator = null;
 		/// <summary>
 		/// Does not take a snapshot. Enumeration follows the live inner list and inherits that
 		/// list's behaviour when the list changes mid-walk.
 		/// </summary>
-		internal MatchDetailEnumerator(System.Collections.IEnumerator enumerator, Wrapper wrap) { m_Enumerator = enumerator; this.Wrap = wrap; }
+		internal MatchDetailEnumerator(System.Collections.IEnumerator enumerator, ObjectTransform wrap) { m_Enumerator = enumerator; this.Wrap = wrap; }
 		/// <summary>
 		/// A null element stays null instead of being wrapped.
 		/// </summary>
