@@ -99,7 +99,8 @@ namespace nsoftware.core
 		}
 
 		/// <summary>
-		/// Drops the connection state of the last exchange when set to false.
+		/// Whether the connection stays open for the next request; false closes it after each
+		/// exchange.
 		/// </summary>
 		public void o(bool connected)
 		{
@@ -130,11 +131,11 @@ namespace nsoftware.core
 		public void ca(string url)
 		{
 			afe.g();
-			afq = false;
 			try
 			{
 				HttpWebRequest request = (HttpWebRequest)WebRequest.Create(url);
 				request.Method = "POST";
+				request.KeepAlive = afq;
 				request.ContentType = "application/x-www-form-urlencoded";
 				request.Timeout = afo > 0 ? afo * 1000 : System.Threading.Timeout.Infinite;
 				request.ReadWriteTimeout = request.Timeout;
@@ -152,7 +153,6 @@ namespace nsoftware.core
 				}
 				using (HttpWebResponse response = (HttpWebResponse)request.GetResponse())
 				{
-					afq = true;
 					Read(response);
 				}
 			}
