@@ -44,6 +44,7 @@ namespace SqlServer
             if (listener == null) return;
             listener.Stop(); listener = null;
             lock (clients) { foreach (var c in clients) c.Close(); clients.Clear(); }
+            lock (cats) cats.Close();
         }
 
         void Accept()
@@ -90,6 +91,7 @@ namespace SqlServer
         readonly string dataDir;
         readonly Dictionary<string, string> alias = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
         readonly Dictionary<string, Proc> procs = new Dictionary<string, Proc>(StringComparer.OrdinalIgnoreCase);
+        readonly Dictionary<string, SqliteConnection> shared = new Dictionary<string, SqliteConnection>();
 
         // The program reaches the storefront catalog through the linked server [REMSF] under these names
         // (Form1.vb SFDBSrv, Form1.4.vb UpdateProducts); here they all mean the storefront catalog.
@@ -108,14 +110,47 @@ namespace SqlServer
 
         string FileOf(string cat) { return Path.Combine(dataDir, cat + ".db"); }
 
-        /// <summary>A connection of its own for each client connection, every catalog attached under its name,
-        /// the login catalog first so that unqualified names find its tables.</summary>
+        /// <summary>One connection per login catalog, shared by the client connections that log in there, every catalog
+        /// attached under its name, the login catalog first so that unqualified names find its tables. Requests run one
+        /// at a time (lock on this object) in SQLite's autocommit, so no client waits for another's transaction; temp
+        /// triggers write, for the client connection named in tds_tran, the SQL that undoes each row change into
+        /// tds_undo (see TdsSession.End).</summary>
         public SqliteConnection Open(string first)
         {
-            var c = new SqliteConnection("Data Source=:memory:");
+            SqliteConnection c;
+            if (shared.TryGetValue(first, out c)) return c;
+            c = new SqliteConnection("Data Source=:memory:");
             c.Open();
             foreach (var cat in new[] { first }.Concat(Names.Where(n => n != first))) Run(c, "ATTACH DATABASE '" + FileOf(cat).Replace("'", "''") + "' AS \"" + cat + "\"");
-            return c;
+            Run(c, "CREATE TEMP TABLE tds_tran (sess INTEGER)");
+            Run(c, "CREATE TEMP TABLE tds_undo (sess INTEGER, sql TEXT)");
+            foreach (var cat in Names)
+                foreach (var t in Column(c, "SELECT name FROM \"" + cat + "\".sqlite_master WHERE type = 'table' AND name NOT LIKE 'sqlite%'", 0))
+                {
+                    var cols = Column(c, "PRAGMA \"" + cat + "\".table_info(\"" + t + "\")", 1).Select(x => "\"" + x + "\"").ToList();
+                    string q = "\"" + cat + "\".\"" + t + "\"", lit = q.Replace("'", "''");
+                    Undo(c, q, "INSERT", "'DELETE FROM " + lit + " WHERE rowid = ' || new.rowid");
+                    Undo(c, q, "DELETE", "'INSERT INTO " + lit + " (rowid, " + string.Join(", ", cols).Replace("'", "''") + ") VALUES (' || old.rowid || "
+                        + string.Concat(cols.Select(x => "', ' || quote(old." + x + ") || ")) + "')'");
+                    Undo(c, q, "UPDATE", "'UPDATE " + lit + " SET rowid = ' || old.rowid || "
+                        + string.Concat(cols.Select(x => "', " + x.Replace("'", "''") + " = ' || quote(old." + x + ") || ")) + "' WHERE rowid = ' || new.rowid");
+                }
+            return shared[first] = c;
+        }
+
+        static void Undo(SqliteConnection c, string table, string ev, string sql)
+        {
+            Run(c, "CREATE TEMP TRIGGER \"tds_" + ev + "_" + table.Replace("\"", "").Replace(".", "_") + "\" AFTER " + ev + " ON " + table
+                + " BEGIN INSERT INTO tds_undo (sess, sql) SELECT sess, " + sql + " FROM tds_tran; END");
+        }
+
+        public void Close() { foreach (var c in shared.Values) c.Dispose(); shared.Clear(); }
+
+        internal static List<string> Column(SqliteConnection c, string sql, int i)
+        {
+            var r = new List<string>();
+            using (var cmd = c.CreateCommand()) { cmd.CommandText = sql; using (var rd = cmd.ExecuteReader()) while (rd.Read()) r.Add(rd.GetString(i)); }
+            return r;
         }
 
         static void Run(SqliteConnection c, string sql)

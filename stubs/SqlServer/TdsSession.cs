@@ -1,6 +1,7 @@
 // Stands in for SQL Server's network side: one TDS 7.4 connection as System.Data.SqlClient speaks it
 // (pre-login without encryption, login, SQL batches, RPC for stored procedures and sp_executesql,
-// transaction manager requests, attention), answered from the connection's own SQLite database.
+// transaction manager requests, attention), answered from the login catalog's shared SQLite connection; a transaction
+// is kept as an undo log of its own row changes, so other connections never wait for it (see End).
 using System;
 using System.Collections.Generic;
 using System.Globalization;
@@ -29,26 +30,27 @@ namespace SqlServer
                 byte type, status; byte[] msg;
                 while ((msg = Read(out type, out status)) != null)
                 {
-                    if ((status & 0x18) != 0 && db != null) Reset((status & 0x10) != 0);
+                    if (type == 0x12) { PreLogin(); continue; }
                     var w = new Tokens();
-                    if ((status & 0x18) != 0 && db != null) w.EnvChange(18, new byte[] { 0 }, new byte[] { 0 });
-                    try
-                    {
-                        switch (type)
+                    lock (cats)
+                        try
                         {
-                            case 0x12: PreLogin(); continue;
-                            case 0x10: Login(msg, w); break;
-                            case 0x01: Batch(msg, w); break;
-                            case 0x03: Rpc(msg, w); break;
-                            case 0x0E: Transaction(msg, w); break;
-                            case 0x06: w.Done(0xFD, 0x20, 0, 0); break;
-                            default: throw new SqlError("Unsupported TDS message type " + type + ".");
+                            if ((status & 0x18) != 0 && db != null) { Reset((status & 0x10) != 0); w.EnvChange(18, new byte[] { 0 }, new byte[] { 0 }); }
+                            if (db != null) Own();
+                            switch (type)
+                            {
+                                case 0x10: Login(msg, w); break;
+                                case 0x01: Batch(msg, w); break;
+                                case 0x03: Rpc(msg, w); break;
+                                case 0x0E: Transaction(msg, w); break;
+                                case 0x06: w.Done(0xFD, 0x20, 0, 0); break;
+                                default: throw new SqlError("Unsupported TDS message type " + type + ".");
+                            }
                         }
-                    }
-                    catch (Exception e) when (!(e is IOException))
-                    {
-                        w = new Tokens(); w.Error(SqlError.From(e)); w.Done(0xFD, 0x02, 0, 0);
-                    }
+                        catch (Exception e) when (!(e is IOException))
+                        {
+                            w = new Tokens(); w.Error(SqlError.From(e)); w.Done(0xFD, 0x02, 0, 0);
+                        }
                     Send(w.Finish());
                 }
             }
@@ -56,7 +58,8 @@ namespace SqlServer
             catch (ObjectDisposedException) { }
             finally
             {
-                if (db != null) db.Dispose();
+                // a client connection that drops rolls its open transaction back, as SQL Server does
+                try { lock (cats) if (inTran) End(false); } catch (Exception) { }
                 client.Close();
             }
         }
@@ -138,7 +141,7 @@ namespace SqlServer
 
         void Reset(bool keepTran)
         {
-            if (inTran && !keepTran) { Sql("ROLLBACK"); inTran = false; }
+            if (inTran && !keepTran) End(false);
             catalog = loginDb; noCount = false;
         }
 
@@ -231,13 +234,12 @@ namespace SqlServer
             {
                 if (req == 5)       // begin
                 {
-                    Sql("BEGIN"); inTran = true; tranId++;
+                    inTran = true; tranId++; Own();
                     w.EnvChange(8, Prefixed(BitConverter.GetBytes(tranId)), new byte[] { 0 });
                 }
                 else if (req == 7 || req == 8)   // commit, rollback
                 {
-                    if (inTran) Sql(req == 7 ? "COMMIT" : "ROLLBACK");
-                    inTran = false;
+                    if (inTran) End(req == 7);
                     w.EnvChange((byte)(req == 7 ? 9 : 10), new byte[] { 0 }, Prefixed(old));
                 }
                 else if (req == 9) { }   // save point: nothing to keep
@@ -245,6 +247,22 @@ namespace SqlServer
                 w.Done(0xFD, 0, 0, 0);
             }
             catch (Exception e) { w.Error(SqlError.From(e)); w.Done(0xFD, 0x02, 0, 0); }
+        }
+
+        /// <summary>Names this client connection to the undo triggers while it is in a transaction (Catalogs.Open).</summary>
+        void Own()
+        {
+            Sql("DELETE FROM tds_tran");
+            if (inTran) Sql("INSERT INTO tds_tran (sess) VALUES (" + spid + ")");
+        }
+
+        /// <summary>Ends this client connection's transaction: a commit forgets its undo log, a rollback first runs it
+        /// backwards, so only this connection's changes (inside procedures too) are undone.</summary>
+        void End(bool commit)
+        {
+            Sql("DELETE FROM tds_tran");
+            try { if (!commit) foreach (var u in Catalogs.Column(db, "SELECT sql FROM tds_undo WHERE sess = " + spid + " ORDER BY rowid DESC", 0)) Sql(u); }
+            finally { Sql("DELETE FROM tds_undo WHERE sess = " + spid); inTran = false; }
         }
 
         void Sql(string s)
