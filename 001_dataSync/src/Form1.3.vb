@@ -222,30 +222,32 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' The storefront ManufacturerID mapped to a CallaNex vendor, 0 when the vendor has none.
-    ''' It is looked up in DsMMManufacturerLU, which the callers fill before their loops, because
-    ''' a query on dbConnMM would need the transaction they hold open there.
     ''' </summary>
     Private Function GetMMManufacturer(ByVal objVendorNo As Object) As Integer
 
-        For Each drVendor As DataRow In DsMMManufacturerLU.CCCategoryToSFCategory.Rows
-            If Convert.ToString(drVendor("Vendor_No")) = Convert.ToString(objVendorNo) Then
-                Return Convert.ToInt32(drVendor("ManufacturerID"))
-            End If
-        Next
-
-        Return 0
+        Return GetMMLookup(DsMMManufacturerLU.CCCategoryToSFCategory, "Vendor_No", objVendorNo, "ManufacturerID")
 
     End Function
 
     ''' <summary>
     ''' The storefront CategoryID mapped to a CallaNex department (CC_DeptNo), 0 when it has none.
-    ''' Looked up in DsMMCategoryLU for the same reason as GetMMManufacturer.
     ''' </summary>
     Private Function GetMMCategory(ByVal objDept As Object) As Integer
 
-        For Each drCategory As DataRow In DsMMCategoryLU.CCCategoryToSFCategory.Rows
-            If Convert.ToString(drCategory("CC_DeptNo")) = Convert.ToString(objDept) Then
-                Return Convert.ToInt32(drCategory("CategoryID"))
+        Return GetMMLookup(DsMMCategoryLU.CCCategoryToSFCategory, "CC_DeptNo", objDept, "CategoryID")
+
+    End Function
+
+    ''' <summary>
+    ''' Looks a CallaNex key up in a MiddleMan mapping table and returns the storefront id beside
+    ''' it, or 0. The callers fill the tables just before their loops; a query on dbConnMM would
+    ''' need the transaction they hold open there.
+    ''' </summary>
+    Private Function GetMMLookup(ByVal dtLookup As DataTable, ByVal strKeyColumn As String, ByVal objKey As Object, ByVal strIDColumn As String) As Integer
+
+        For Each drLookup As DataRow In dtLookup.Rows
+            If Convert.ToString(drLookup(strKeyColumn)) = Convert.ToString(objKey) Then
+                Return Convert.ToInt32(drLookup(strIDColumn))
             End If
         Next
 

@@ -459,23 +459,12 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub lbxNewOrders_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbxNewOrders.SelectedIndexChanged
+    Private Sub lbxOrders_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbxNewOrders.SelectedIndexChanged, lbxLabelsToPrint.SelectedIndexChanged
 
-        ' Several orders can be selected; the box shows the first of them.
+        ' Shows the order picked in either list: a new order, or the shipped order behind a label
+        ' with its tracking number. New Orders allows several; the box shows the first of them.
         Try
-            ShowOrderDetails(lbxNewOrders.SelectedItem)
-        Catch ex As Exception
-            MsgBox("Order Details: " & ex.Message)
-            LogError(ex.ToString)
-        End Try
-
-    End Sub
-
-    Private Sub lbxLabelsToPrint_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbxLabelsToPrint.SelectedIndexChanged
-
-        ' Shows the shipped order behind the label, with its tracking number.
-        Try
-            ShowOrderDetails(lbxLabelsToPrint.SelectedItem)
+            ShowOrderDetails(CType(sender, ListBox).SelectedItem)
         Catch ex As Exception
             MsgBox("Order Details: " & ex.Message)
             LogError(ex.ToString)

@@ -1,5 +1,9 @@
 Imports Xunit
 
+' Windows Forms under Mono is not safe to drive from several threads at once, so the tests that
+' create forms run one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Form1 as the program builds it: My.Application's main form is the form's default instance.
 ''' Run under Xvfb (xvfb-run -a), as the form needs a display.
