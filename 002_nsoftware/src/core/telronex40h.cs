@@ -1,8 +1,6 @@
 using System;
 using System.IO;
 using System.Net;
-using System.Net.Security;
-using System.Security.Cryptography.X509Certificates;
 using System.Text;
 
 namespace nsoftware.core
@@ -24,60 +22,14 @@ namespace nsoftware.core
 		/// Whether d(file, content) may replace an existing file.
 		/// </summary>
 		public bool ar = true;
-		protected internal telronex40bj afc;
 		private telronex40be afd = new telronex40be();
 		private telronex40be afe = new telronex40be();
-		private telronex40ea aff = new telronex40ea();
-		private telronex40a5 afg;
-		private telronex40a5 afn;
-		private int afo = 60;
 		private long afp;
 		private bool afq;
 
 		public telronex40h(object component, object context)
 		{
 			afc = component as telronex40bj;
-		}
-
-		public telronex40ea c5()
-		{
-			return aff;
-		}
-
-		public void a(telronex40ea proxy)
-		{
-			aff = proxy;
-		}
-
-		public telronex40a5 bp()
-		{
-			return afg;
-		}
-
-		public void bq(telronex40a5 certificate)
-		{
-			afg = certificate;
-		}
-
-		/// <summary>
-		/// Certificate the server presented on the last connection.
-		/// </summary>
-		public telronex40a5 df()
-		{
-			return afn;
-		}
-
-		public int ei()
-		{
-			return afo;
-		}
-
-		/// <summary>
-		/// Timeout in seconds; 0 waits without limit.
-		/// </summary>
-		public void b0(int seconds)
-		{
-			afo = seconds;
 		}
 
 		/// <summary>
@@ -137,14 +89,7 @@ namespace nsoftware.core
 				request.Method = "POST";
 				request.KeepAlive = afq;
 				request.ContentType = "application/x-www-form-urlencoded";
-				request.Timeout = afo > 0 ? afo * 1000 : System.Threading.Timeout.Infinite;
-				request.ReadWriteTimeout = request.Timeout;
-				request.Proxy = WebProxyFor();
-				if (afg != null && afg.GetEncoded() != null)
-				{
-					request.ClientCertificates.Add(afg.a());
-				}
-				request.ServerCertificateValidationCallback = CheckServer;
+				a(request);
 				byte[] body = afd.c();
 				request.ContentLength = body.Length;
 				using (Stream output = request.GetRequestStream())
@@ -189,58 +134,6 @@ namespace nsoftware.core
 			byte[] bytes = data.ToArray();
 			int length = afp > 0 && afp < bytes.Length ? (int)afp : bytes.Length;
 			afe.m(Encoding.UTF8.GetString(bytes, 0, length));
-		}
-
-		/// <summary>
-		/// The proxy settings, or a tunnelling firewall, become the request's proxy; with
-		/// neither the request goes direct, or through the system's proxy when auto-detect is
-		/// set.
-		/// </summary>
-		private IWebProxy WebProxyFor()
-		{
-			if (aff != null && aff.GetAutoDetect()) return WebRequest.DefaultWebProxy;
-			string host = null;
-			int port = 0;
-			string user = null;
-			string password = null;
-			if (aff != null && bd(aff.GetServer()) > 0)
-			{
-				host = aff.GetServer();
-				port = aff.GetPort();
-				user = aff.GetUser();
-				password = aff.GetPassword();
-			}
-			else if (afa != null && afa.GetFirewallType() == 1 && bd(afa.GetHost()) > 0)
-			{
-				host = afa.GetHost();
-				port = afa.GetPort();
-				user = afa.GetUser();
-				password = afa.GetPassword();
-			}
-			if (host == null) return null;
-			WebProxy proxy = new WebProxy(host, port);
-			if (bd(user) > 0) proxy.Credentials = new NetworkCredential(user, password);
-			return proxy;
-		}
-
-		/// <summary>
-		/// A server certificate is accepted when its chain is valid or it is the certificate set
-		/// to be accepted; the owner's SSLServerAuthentication handler has the last word.
-		/// </summary>
-		private bool CheckServer(object sender, X509Certificate certificate, X509Chain chain, SslPolicyErrors errors)
-		{
-			byte[] encoded = certificate.GetRawCertData();
-			afn = new telronex40a5(encoded);
-			bool[] accept = new bool[] { errors == SslPolicyErrors.None };
-			if (!accept[0] && afb != null && afb.GetEncoded() != null)
-			{
-				accept[0] = Convert.ToBase64String(afb.GetEncoded()) == Convert.ToBase64String(encoded);
-			}
-			if (afc != null)
-			{
-				afc.b3(encoded, certificate.Subject, certificate.Issuer, errors == SslPolicyErrors.None ? "OK" : errors.ToString(), accept);
-			}
-			return accept[0];
 		}
 
 		/// <summary>
