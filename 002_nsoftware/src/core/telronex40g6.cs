@@ -12,6 +12,51 @@ namespace nsoftware.core
 	/// </summary>
 	internal class telronex40g6 : telronex40i0
 	{
+		// Shipment option flags, one bit each, in the order of their names (a bit per special
+		// service); the engines read them as telronex40h.<name>. Where the HTTP base has a method
+		// of the same name the flag is named af<name> (afh = a ... afl = e, afm = q).
+		public static readonly long afh = 1L << 0;
+		public static readonly long afi = 1L << 1;
+		public static readonly long afj = 1L << 2;
+		public static readonly long afk = 1L << 3;
+		public static readonly long afl = 1L << 4;
+		public static readonly long f = 1L << 5;
+		public static readonly long g = 1L << 6;
+		public static readonly long h = 1L << 7;
+		public static readonly long i = 1L << 8;
+		public static readonly long j = 1L << 9;
+		public static readonly long k = 1L << 10;
+		public static readonly long l = 1L << 11;
+		public static readonly long m = 1L << 12;
+		public static readonly long n = 1L << 13;
+		public static readonly long o = 1L << 14;
+		public static readonly long p = 1L << 15;
+		public static readonly long afm = 1L << 16;
+		public static readonly long r = 1L << 17;
+		public static readonly long s = 1L << 18;
+		public static readonly long t = 1L << 19;
+		public static readonly long u = 1L << 20;
+		public static readonly long v = 1L << 21;
+		public static readonly long w = 1L << 22;
+		public static readonly long x = 1L << 23;
+		public static readonly long y = 1L << 24;
+		public static readonly long z = 1L << 25;
+		public static readonly long aa = 1L << 26;
+		public static readonly long ab = 1L << 27;
+		public static readonly long ac = 1L << 28;
+		public static readonly long ad = 1L << 29;
+		public static readonly long ae = 1L << 30;
+		public static readonly long af = 1L << 31;
+		public static readonly long ag = 1L << 32;
+		public static readonly long ah = 1L << 33;
+		public static readonly long ai = 1L << 34;
+		public static readonly long aj = 1L << 35;
+		public static readonly long ak = 1L << 36;
+		public static readonly long al = 1L << 37;
+		public static readonly long am = 1L << 38;
+		public static readonly long an = 1L << 39;
+		public static readonly long ao = 1L << 40;
+
 		protected internal telronex40ga afa = new telronex40ga();
 		protected internal telronex40a5 afb;
 		protected internal telronex40bj afc;
@@ -38,6 +83,14 @@ namespace nsoftware.core
 		public void a(telronex40a5 certificate)
 		{
 			afb = certificate;
+		}
+
+		/// <summary>
+		/// Ends the exchange just made. keepConnection leaves the connection open for the next
+		/// request; keepPostData keeps the fields posted. Layers that hold a connection override it.
+		/// </summary>
+		public virtual void a(bool keepConnection, bool keepPostData)
+		{
 		}
 
 		public telronex40ea c5()

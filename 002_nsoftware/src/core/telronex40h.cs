@@ -11,12 +11,6 @@ namespace nsoftware.core
 	/// </summary>
 	internal class telronex40h : telronex40g6
 	{
-		// Shipment option flags, one bit each.
-		public static readonly long ab = 1L << 27;
-		public static readonly long ac = 1L << 28;
-		public static readonly long ad = 1L << 29;
-		public static readonly long ao = 1L << 40;
-
 		public telronex40k ap = new telronex40k();
 		/// <summary>
 		/// Whether d(file, content) may replace an existing file.
@@ -25,7 +19,6 @@ namespace nsoftware.core
 		private telronex40be afd = new telronex40be();
 		private telronex40be afe = new telronex40be();
 		private long afp;
-		private bool afq;
 
 		public telronex40h(object component, object context)
 		{
@@ -48,15 +41,6 @@ namespace nsoftware.core
 		public string b2()
 		{
 			return afe.a();
-		}
-
-		/// <summary>
-		/// Whether the connection stays open for the next request; false closes it after each
-		/// exchange.
-		/// </summary>
-		public void o(bool connected)
-		{
-			afq = connected;
 		}
 
 		/// <summary>

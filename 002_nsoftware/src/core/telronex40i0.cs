@@ -14,6 +14,7 @@ namespace nsoftware.core
 		public static readonly string io = "";
 
 		protected internal object w;
+		protected internal bool afq;
 
 		public telronex40i0()
 		{
@@ -28,6 +29,15 @@ namespace nsoftware.core
 		{
 			int message = 0;
 			return telronex40g5.a(0, typeof(telronex40i0), ref message) != null;
+		}
+
+		/// <summary>
+		/// Whether the connection stays open for the next request; false closes it after each
+		/// exchange.
+		/// </summary>
+		public void o(bool connected)
+		{
+			afq = connected;
 		}
 
 		public object et()

@@ -15,6 +15,17 @@ namespace nsoftware.core
 		private bool dom = true;
 		private bool validate = true;
 
+		public telronex40k()
+		{
+		}
+
+		/// <summary>
+		/// The owner and lock object the engines pass are not needed by this reader.
+		/// </summary>
+		public telronex40k(object owner, object context)
+		{
+		}
+
 		/// <summary>
 		/// Clears the document.
 		/// </summary>
@@ -22,6 +33,14 @@ namespace nsoftware.core
 		{
 			doc = null;
 			cur = null;
+		}
+
+		/// <summary>
+		/// Clears the document before a new reply is loaded.
+		/// </summary>
+		public void t()
+		{
+			ac();
 		}
 
 		public void f(bool buildDom)
@@ -62,6 +81,8 @@ namespace nsoftware.core
 		{
 			if (doc == null || cur == null) return null;
 			XmlNode node = path.StartsWith("/") ? doc : cur;
+			// "/" alone is the root element.
+			if (path.Trim('/').Length == 0 && path.Length > 0) return doc.DocumentElement;
 			foreach (string step in path.Split(new char[] { '/' }, StringSplitOptions.RemoveEmptyEntries))
 			{
 				if (step == "..")
@@ -137,6 +158,25 @@ namespace nsoftware.core
 		public string r()
 		{
 			return cur == null || cur is XmlDocument ? "" : cur.Name;
+		}
+
+		/// <summary>
+		/// Name of the index-th attribute (from 0) of the element under the cursor, null when it
+		/// has none.
+		/// </summary>
+		public string b(int index)
+		{
+			XmlAttributeCollection attributes = cur == null ? null : cur.Attributes;
+			return attributes == null || index >= attributes.Count ? null : attributes[index].Name;
+		}
+
+		/// <summary>
+		/// Value of the index-th attribute (from 0) of the element under the cursor.
+		/// </summary>
+		public string c(int index)
+		{
+			XmlAttributeCollection attributes = cur == null ? null : cur.Attributes;
+			return attributes == null || index >= attributes.Count ? null : attributes[index].Value;
 		}
 
 		/// <summary>

@@ -12,5 +12,48 @@ namespace nsoftware.core
 			end = System.Math.Max(start, System.Math.Min(end, text.Length));
 			return text.Substring(start, end - start);
 		}
+
+		/// <summary>
+		/// The bytes as text, one char per byte (the engines keep request and reply text so).
+		/// </summary>
+		public static string b(byte[] data)
+		{
+			return data == null ? "" : System.Text.Encoding.GetEncoding(28591).GetString(data);
+		}
+
+		/// <summary>
+		/// The reply bytes as text; null gives "".
+		/// </summary>
+		public static string c(byte[] data)
+		{
+			return b(data);
+		}
+
+		/// <summary>
+		/// The XML text laid out one element a line, each level indented by indent spaces; text
+		/// that is not XML comes back as it is.
+		/// </summary>
+		public static string c(int indent, string xml)
+		{
+			try
+			{
+				System.Xml.XmlDocument document = new System.Xml.XmlDocument();
+				document.LoadXml(xml);
+				System.Text.StringBuilder output = new System.Text.StringBuilder();
+				System.Xml.XmlWriterSettings settings = new System.Xml.XmlWriterSettings();
+				settings.Indent = true;
+				settings.IndentChars = new string(' ', indent);
+				settings.OmitXmlDeclaration = true;
+				using (System.Xml.XmlWriter writer = System.Xml.XmlWriter.Create(output, settings))
+				{
+					document.Save(writer);
+				}
+				return output.ToString();
+			}
+			catch (System.Xml.XmlException)
+			{
+				return xml;
+			}
+		}
 	}
 }
