@@ -11,7 +11,7 @@ namespace nsoftware.InShip{
 	[TypeConverter(typeof(ExpandableObjectConverter))]
 	public class FedExAccount : ICloneable, IDisposable
 #if !MONOTOUCH && !ANDROID
-, telronex40fc
+, IDescriptiveObject
 #endif
 	{
 
@@ -180,16 +180,16 @@ namespace nsoftware.InShip{
 		/// <summary>Returns property values for use by IDE.</summary>
 		[EditorBrowsable(EditorBrowsableState.Never)]
 		public String[] GetDescriptiveProps() {
-			if (obj is telronex40fc) {
-				return ((telronex40fc)obj).GetDescriptiveProps();
+			if (obj is IDescriptiveObject) {
+				return ((IDescriptiveObject)obj).GetDescriptiveProps();
 			} else return new String[0];
 		}
 
 		/// <summary>Used by IDE.</summary>
 		[EditorBrowsable(EditorBrowsableState.Never)]
 		public bool GetShouldSerialize() {
-			if (obj is telronex40fc) {
-				return ((telronex40fc)obj).GetShouldSerialize();
+			if (obj is IDescriptiveObject) {
+				return ((IDescriptiveObject)obj).GetShouldSerialize();
 			} else return false;
 		}
 
@@ -244,7 +244,7 @@ namespace nsoftware.InShip{
 
 		/// <summary>Returns an enumerator that iterates through the collection.</summary>
 		public System.Collections.Generic.IEnumerator<FedExAccount> GetEnumerator() {
-			return new FedExAccountEnumerator(m_List.GetEnumerator(), new telronex40t(Wrap));
+			return new FedExAccountEnumerator(m_List.GetEnumerator(), new ObjectTransform(Wrap));
 		}
 
 		/// <summary>Adds an object to the collection.</summary>
@@ -380,7 +380,7 @@ namespace nsoftware.InShip{
 			}
 		}
 		IEnumerator IEnumerable.GetEnumerator() {
-			return new telronex40fa(m_List.GetEnumerator(), new telronex40t(Wrap));
+			return new telronex40fa(m_List.GetEnumerator(), new ObjectTransform(Wrap));
 		}
 
 		/// <summary>Clone the collection and all objects inside it.</summary>
@@ -396,10 +396,10 @@ namespace nsoftware.InShip{
 
 	/// <summary>Enumerator class for FedExAccount</summary>
 	public class FedExAccountEnumerator : System.Collections.Generic.IEnumerator<FedExAccount> {
-		telronex40t Wrap;
+		ObjectTransform Wrap;
 		System.Collections.IEnumerator m_Enumerator = null;
 
-		internal FedExAccountEnumerator(System.Collections.IEnumerator enumerator, telronex40t wrap) {
+		internal FedExAccountEnumerator(System.Collections.IEnumerator enumerator, ObjectTransform wrap) {
 			m_Enumerator = enumerator;
 			Wrap = wrap;
 		}
@@ -427,7 +427,7 @@ namespace nsoftware.InShip{
 	[TypeConverter(typeof(ExpandableObjectConverter))]
 	public class LocationDetail : ICloneable, IDisposable
 #if !MONOTOUCH && !ANDROID
-, telronex40fc
+, IDescriptiveObject
 #endif
 	{
 
@@ -583,16 +583,16 @@ namespace nsoftware.InShip{
 		/// <summary>Returns property values for use by IDE.</summary>
 		[EditorBrowsable(EditorBrowsableState.Never)]
 		public String[] GetDescriptiveProps() {
-			if (obj is telronex40fc) {
-				return ((telronex40fc)obj).GetDescriptiveProps();
+			if (obj is IDescriptiveObject) {
+				return ((IDescriptiveObject)obj).GetDescriptiveProps();
 			} else return new String[0];
 		}
 
 		/// <summary>Used by IDE.</summary>
 		[EditorBrowsable(EditorBrowsableState.Never)]
 		public bool GetShouldSerialize() {
-			if (obj is telronex40fc) {
-				return ((telronex40fc)obj).GetShouldSerialize();
+			if (obj is IDescriptiveObject) {
+				return ((IDescriptiveObject)obj).GetShouldSerialize();
 			} else return false;
 		}
 
@@ -647,7 +647,7 @@ namespace nsoftware.InShip{
 
 		/// <summary>Returns an enumerator that iterates through the collection.</summary>
 		public System.Collections.Generic.IEnumerator<LocationDetail> GetEnumerator() {
-			return new LocationDetailEnumerator(m_List.GetEnumerator(), new telronex40t(Wrap));
+			return new LocationDetailEnumerator(m_List.GetEnumerator(), new ObjectTransform(Wrap));
 		}
 
 		/// <summary>Adds an object to the collection.</summary>
@@ -783,7 +783,7 @@ namespace nsoftware.InShip{
 			}
 		}
 		IEnumerator IEnumerable.GetEnumerator() {
-			return new telronex40fa(m_List.GetEnumerator(), new telronex40t(Wrap));
+			return new telronex40fa(m_List.GetEnumerator(), new ObjectTransform(Wrap));
 		}
 
 		/// <summary>Clone the collection and all objects inside it.</summary>
@@ -799,10 +799,10 @@ namespace nsoftware.InShip{
 
 	/// <summary>Enumerator class for LocationDetail</summary>
 	public class LocationDetailEnumerator : System.Collections.Generic.IEnumerator<LocationDetail> {
-		telronex40t Wrap;
+		ObjectTransform Wrap;
 		System.Collections.IEnumerator m_Enumerator = null;
 
-		internal LocationDetailEnumerator(System.Collections.IEnumerator enumerator, telronex40t wrap) {
+		internal LocationDetailEnumerator(System.Collections.IEnumerator enumerator, ObjectTransform wrap) {
 			m_Enumerator = enumerator;
 			Wrap = wrap;
 		}
@@ -830,7 +830,7 @@ namespace nsoftware.InShip{
 	[TypeConverter(typeof(ExpandableObjectConverter))]
 	public class CloseDetail : ICloneable, IDisposable
 #if !MONOTOUCH && !ANDROID
-, telronex40fc
+, IDescriptiveObject
 #endif
 	{
 
@@ -954,16 +954,16 @@ namespace nsoftware.InShip{
 		/// <summary>Returns property values for use by IDE.</summary>
 		[EditorBrowsable(EditorBrowsableState.Never)]
 		public String[] GetDescriptiveProps() {
-			if (obj is telronex40fc) {
-				return ((telronex40fc)obj).GetDescriptiveProps();
+			if (obj is IDescriptiveObject) {
+				return ((IDescriptiveObject)obj).GetDescriptiveProps();
 			} else return new String[0];
 		}
 
 		/// <summary>Used by IDE.</summary>
 		[EditorBrowsable(EditorBrowsableState.Never)]
 		public bool GetShouldSerialize() {
-			if (obj is telronex40fc) {
-				return ((telronex40fc)obj).GetShouldSerialize();
+			if (obj is IDescriptiveObject) {
+				return ((IDescriptiveObject)obj).GetShouldSerialize();
 			} else return false;
 		}
 
@@ -1018,7 +1018,7 @@ namespace nsoftware.InShip{
 
 		/// <summary>Returns an enumerator that iterates through the collection.</summary>
 		public System.Collections.Generic.IEnumerator<CloseDetail> GetEnumerator() {
-			return new CloseDetailEnumerator(m_List.GetEnumerator(), new telronex40t(Wrap));
+			return new CloseDetailEnumerator(m_List.GetEnumerator(), new ObjectTransform(Wrap));
 		}
 
 		/// <summary>Adds an object to the collection.</summary>
@@ -1154,7 +1154,7 @@ namespace nsoftware.InShip{
 			}
 		}
 		IEnumerator IEnumerable.GetEnumerator() {
-			return new telronex40fa(m_List.GetEnumerator(), new telronex40t(Wrap));
+			return new telronex40fa(m_List.GetEnumerator(), new ObjectTransform(Wrap));
 		}
 
 		/// <summary>Clone the collection and all objects inside it.</summary>
@@ -1170,10 +1170,10 @@ namespace nsoftware.InShip{
 
 	/// <summary>Enumerator class for CloseDetail</summary>
 	public class CloseDetailEnumerator : System.Collections.Generic.IEnumerator<CloseDetail> {
-		telronex40t Wrap;
+		ObjectTransform Wrap;
 		System.Collections.IEnumerator m_Enumerator = null;
 
-		internal CloseDetailEnumerator(System.Collections.IEnumerator enumerator, telronex40t wrap) {
+		internal CloseDetailEnumerator(System.Collections.IEnumerator enumerator, ObjectTransform wrap) {
 			m_Enumerator = enumerator;
 			Wrap = wrap;
 		}

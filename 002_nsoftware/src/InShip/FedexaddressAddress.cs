@@ -4,6 +4,7 @@ using System.Drawing.Design;
 using System.Windows.Forms;
 
 using nsoftware.core;
+using nsoftware.core.j2cs;
 
 using System.Runtime.CompilerServices;
 

@@ -64,5 +64,21 @@ namespace nsoftware.core
 			if (int.TryParse(text, out number)) return number != 0;
 			return text == "true" || text == "yes" || text == "on";
 		}
+		/// <summary>
+		/// The value without the spaces around it.
+		/// </summary>
+		public string f()
+		{
+			return value.Trim();
+		}
+
+		/// <summary>
+		/// The value as a whole number, 0 when it is not one.
+		/// </summary>
+		public int g()
+		{
+			int number;
+			return int.TryParse(value.Trim(), out number) ? number : 0;
+		}
 	}
 }

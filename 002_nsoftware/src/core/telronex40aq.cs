@@ -29,6 +29,16 @@ namespace nsoftware.core
 		public string GetState() { return state; }
 		public string GetZipCode() { return zipCode; }
 
+		public void b(string value) { address1 = value; }
+		public void i(string value) { changeType = value; }
+		public void a(string value) { city = value; }
+		public void e(string value) { company = value; }
+		public void k(string value) { countryCode = value; }
+		public void h(string value) { quality = value; }
+		public void f(string value) { residentialStatus = value; }
+		public void g(string value) { state = value; }
+		public void c(string value) { zipCode = value; }
+
 		public object Clone()
 		{
 			return MemberwiseClone();

@@ -110,6 +110,90 @@ namespace nsoftware.core
 			m(value == null ? "" : Encoding.GetEncoding(28591).GetString(value));
 		}
 
+		/// <summary>
+		/// The value as a whole number, 0 when it is not one.
+		/// </summary>
+		public int b()
+		{
+			int number;
+			return int.TryParse(a().Trim(), out number) ? number : 0;
+		}
+
+		/// <summary>
+		/// Keeps the characters from start on.
+		/// </summary>
+		public void b(int start)
+		{
+			m(e(start));
+		}
+
+		/// <summary>
+		/// The characters from start on, "" past the end.
+		/// </summary>
+		public string e(int start)
+		{
+			return start < 0 || start >= v.Length ? "" : a().Substring(start);
+		}
+
+		/// <summary>
+		/// Index of the character, or -1.
+		/// </summary>
+		public int b(char value)
+		{
+			return a().IndexOf(value);
+		}
+
+		/// <summary>
+		/// Index of the character at or after start, or -1.
+		/// </summary>
+		public int a(char value, int start)
+		{
+			if (start < 0 || start > v.Length) return -1;
+			return a().IndexOf(value, start);
+		}
+
+		/// <summary>
+		/// Replaces the value by the first count characters of the text.
+		/// </summary>
+		public void b(string value, int count)
+		{
+			g();
+			d(value, count);
+		}
+
+		/// <summary>
+		/// Appends the first count characters of the text.
+		/// </summary>
+		public void d(string value, int count)
+		{
+			value = value ?? "";
+			k(value.Length > count ? value.Substring(0, count) : value);
+		}
+
+		/// <summary>
+		/// Trims white space at both ends.
+		/// </summary>
+		public void d()
+		{
+			m(a().Trim());
+		}
+
+		/// <summary>
+		/// Trims the character at both ends.
+		/// </summary>
+		public void a(char value)
+		{
+			m(a().Trim(value));
+		}
+
+		/// <summary>
+		/// Equal to the given text, case counting.
+		/// </summary>
+		public bool f(string value)
+		{
+			return a() == (value ?? "");
+		}
+
 		public object Clone()
 		{
 			telronex40be copy = (telronex40be)MemberwiseClone();

@@ -35,6 +35,7 @@ namespace nsoftware.core
 		private string totalSurcharges = "";
 		private string totalDiscount = "";
 		private string ratingAggregate = "";
+		private string dryIceWeight = "";
 		public telronex40be anf = new telronex40be();
 		public telronex40be ang = new telronex40be();
 		public telronex40be anc = new telronex40be();
@@ -153,6 +154,8 @@ namespace nsoftware.core
 		public void j(string value) { totalDiscount = value; }
 		public string c() { return ratingAggregate; }
 		public void i(string value) { ratingAggregate = value; }
+		public string o() { return dryIceWeight; }
+		public void f(string value) { dryIceWeight = value; }
 
 		public void e(string image) { anf.m(image); anf.f(); }
 		public byte[] ag() { return anf.c(); }

@@ -15,6 +15,7 @@ namespace  nsoftware.core {
         private nsoftware.core.j2cs.telronex40j dropoffLocations = new nsoftware.core.j2cs.telronex40j();
         private nsoftware.core.j2cs.telronex40j proposedAddresses = new nsoftware.core.j2cs.telronex40j();
         internal telronex40be agl = new telronex40be();
+        private telronex40k ap { get { return ((telronex40h)this).ap; } }
         /// <summary>
         /// The owner is kept as agk only when it is an telronex40ib, and di forwards messages to it. Any
         /// exception from the initial reset is swallowed, so construction never fails on it.
@@ -305,7 +306,7 @@ namespace  nsoftware.core {
         /// given.
         /// </summary>
         public override void di(String message) {
-            if (t == null && agk != null) {
+            if (((telronex40i0)this).t == null && agk != null) {
                 agk.l(message);
             }
         }

@@ -58,6 +58,15 @@ namespace nsoftware.core
 		public string h() { return aggregate; }
 		public void d(string value) { aggregate = value; }
 
+		/// <summary>
+		/// What the flags ask for: 1 on shipment, 2 on exception, 4 on delivery; 8 and 16 pick the
+		/// TEXT (1) or Wireless (2) format in place of HTML (0).
+		/// </summary>
+		public bool g() { return (flags & 1) != 0; }
+		public bool e() { return (flags & 2) != 0; }
+		public bool d() { return (flags & 4) != 0; }
+		public int c() { return (flags & 16) != 0 ? 2 : (flags & 8) != 0 ? 1 : 0; }
+
 		public object Clone()
 		{
 			return MemberwiseClone();

@@ -47,6 +47,10 @@ namespace nsoftware.core
 		/// </summary>
 		public telronex40dp(object owner, object context) : base(owner, context)
 		{
+			if (owner is telronex40hk)
+			{
+				logTarget = (telronex40hk)owner;
+			}
 			try
 			{
 				dh();

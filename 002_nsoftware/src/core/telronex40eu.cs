@@ -29,5 +29,31 @@ namespace nsoftware.core
 			if (!required && string.IsNullOrEmpty(value)) return;
 			k("<" + name + ">" + SecurityElement.Escape(value ?? "") + "</" + name + ">\r\n");
 		}
+
+		public void a(string name, int value, bool required)
+		{
+			a(name, value.ToString(), required);
+		}
+
+		/// <summary>
+		/// Opens an element on a line of its own.
+		/// </summary>
+		public void b(string name)
+		{
+			a(name, true);
+		}
+
+		/// <summary>
+		/// Opens an element; with newline false the value follows on the same line.
+		/// </summary>
+		public void a(string name, bool newline)
+		{
+			k("<" + name + ">" + (newline ? "\r\n" : ""));
+		}
+
+		public void c(string name)
+		{
+			k("</" + name + ">\r\n");
+		}
 	}
 }

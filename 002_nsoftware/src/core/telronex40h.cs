@@ -155,12 +155,112 @@ namespace nsoftware.core
 		}
 
 		/// <summary>
-		/// Counts children by name at the parser's cursor; engines that read repeated elements
-		/// override it.
+		/// Position (from 1) of the occurrence-th child called name under the cursor, or under
+		/// the cursor's child at position parent when parent is above 0; 0 when there is none.
+		/// The cursor ends where it started.
 		/// </summary>
-		public virtual int q(int unused, string name, int occurrence)
+		public virtual int q(int parent, string name, int occurrence)
 		{
-			return 0;
+			if (parent > 0)
+			{
+				if (!ap.h("[" + parent + "]")) return 0;
+				ap.o("[" + parent + "]");
+			}
+			int found = 0;
+			for (int index = 1, matches = 0; found == 0 && index <= ap.o(); index++)
+			{
+				ap.o("[" + index + "]");
+				if (f(ap.r(), name) == 0 && ++matches == occurrence) found = index;
+				ap.o("..");
+			}
+			if (parent > 0) ap.o("..");
+			return found;
+		}
+
+		/// <summary>
+		/// Number of children called name under path.
+		/// </summary>
+		public int c(string path, string name)
+		{
+			int count = 0;
+			while (ap.h(path + "/" + name + "[" + (count + 1) + "]")) count++;
+			return count;
+		}
+
+		/// <summary>
+		/// Number of children called name under the child at position (from 1) of path.
+		/// </summary>
+		public int b(string path, string name, int position)
+		{
+			return c(path + "[" + position + "]", name);
+		}
+
+		/// <summary>
+		/// Text at subPath under the child at index (from 0) of the child at index (from 0) of
+		/// path.
+		/// </summary>
+		public string a(string path, int index, int subIndex, string subPath)
+		{
+			return aq(path + "[" + (index + 1) + "]/[" + (subIndex + 1) + "]" + subPath);
+		}
+
+		/// <summary>
+		/// Text of the child at position (from 1) of path.
+		/// </summary>
+		public string e(string path, int position)
+		{
+			return aq(path + "[" + position + "]");
+		}
+
+		/// <summary>
+		/// Text at the path, "%i" in it standing for index + 1.
+		/// </summary>
+		public string c(string path, int index)
+		{
+			return aq(path.Replace("%i", (index + 1).ToString()));
+		}
+
+		/// <summary>
+		/// Appends the markup of the child at position (from 1) of path, element and all.
+		/// </summary>
+		public void a(string path, telronex40be target, int position)
+		{
+			target.k(ap.g(path + "[" + position + "]"));
+		}
+
+		/// <summary>
+		/// The markup of the element at path, element and all; throws when there is none.
+		/// </summary>
+		public void c(string path, telronex40be target)
+		{
+			if (!ap.h(path)) throw new telronex40eh(201, "XPath not found: " + path);
+			target.m(ap.g(path));
+		}
+
+		/// <summary>
+		/// An amount such as "120.5" in hundredths (12050); text that is no number counts 0.
+		/// </summary>
+		public int c(telronex40be amount)
+		{
+			decimal value;
+			if (!decimal.TryParse(amount.a().Trim(), System.Globalization.NumberStyles.Number, System.Globalization.CultureInfo.InvariantCulture, out value)) return 0;
+			return (int)Math.Round(value * 100);
+		}
+
+		/// <summary>
+		/// Writes hundredths as an amount with two decimals, 12050 as "120.50".
+		/// </summary>
+		public void b(int hundredths, telronex40be amount)
+		{
+			amount.m((hundredths / 100m).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture));
+		}
+
+		/// <summary>
+		/// Writes hundredths of a gram as kilograms with three decimals, 113500 as "1.135".
+		/// </summary>
+		public void a(int value, telronex40be weight)
+		{
+			weight.m((value / 100000m).ToString("0.000", System.Globalization.CultureInfo.InvariantCulture));
 		}
 
 		public void a(telronex40be target, string value)

@@ -15,6 +15,13 @@ namespace nsoftware.core
 
 		protected internal object w;
 		protected internal bool afq;
+		/// <summary>
+		/// The error an event handler raised during the running operation; engines stop passing
+		/// on notifications once there is one.
+		/// </summary>
+		protected internal object t;
+		private int aeo;
+		private string aen = "";
 
 		public telronex40i0()
 		{
@@ -55,13 +62,36 @@ namespace nsoftware.core
 		/// </summary>
 		public void d(telronex40eh error)
 		{
+			t = error;
 			throw error;
+		}
+
+		/// <summary>
+		/// Same for an error of any kind; one that is no core error keeps its text under code -1.
+		/// </summary>
+		public void d(Exception error)
+		{
+			d(error as telronex40eh ?? new telronex40eh(error, -1, error.Message));
+		}
+
+		/// <summary>
+		/// Option number and option text of the connection that the FedEx engines reset; kept
+		/// with the settings.
+		/// </summary>
+		public void ac(int option)
+		{
+			aeo = option;
+		}
+
+		public void az(string option)
+		{
+			aen = option;
 		}
 
 		/// <summary>
 		/// Ordinal comparison: 0 when equal, null counting as empty.
 		/// </summary>
-		public static int f(string left, string right)
+		public int f(string left, string right)
 		{
 			return string.CompareOrdinal(left ?? "", right ?? "");
 		}
@@ -69,6 +99,14 @@ namespace nsoftware.core
 		public static int bd(string text)
 		{
 			return text == null ? 0 : text.Length;
+		}
+
+		/// <summary>
+		/// Comparison ignoring case: 0 when equal, null counting as empty.
+		/// </summary>
+		public static int g(string left, string right)
+		{
+			return string.Compare(left ?? "", right ?? "", StringComparison.OrdinalIgnoreCase);
 		}
 	}
 }

@@ -180,6 +180,15 @@ namespace nsoftware.core
 		}
 
 		/// <summary>
+		/// Markup of the element at the path, "" when there is none; the cursor stays.
+		/// </summary>
+		public string g(string path)
+		{
+			XmlNode node = find(path);
+			return node == null ? "" : node.OuterXml;
+		}
+
+		/// <summary>
 		/// Text of the element under the cursor.
 		/// </summary>
 		public string u()

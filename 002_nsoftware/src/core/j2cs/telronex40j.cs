@@ -10,6 +10,14 @@ namespace nsoftware.core.j2cs
 			return Count;
 		}
 
+		/// <summary>
+		/// Makes room for at least count records; the list itself does not change.
+		/// </summary>
+		public void a(int count)
+		{
+			if (Capacity < count) Capacity = count;
+		}
+
 		public object d(int index)
 		{
 			return this[index];
