@@ -651,56 +651,56 @@ namespace nsoftware.core{
 	/// the SSL callbacks. The member set otherwise matches IHttpXmlEventSink, which does not
 	/// inherit telronex40bj.
 	/// </summary>
-	internal interface ISecureHttpXmlEventSink : telronex40bj {
-		void OnConnected(int statusCode, string description);
+	internal interface telronex40e5 : telronex40bj {
+		void d(int statusCode, string description);
 
-		void OnConnectionStatus(string connectionEvent, int statusCode, string description);
+		void a(string connectionEvent, int statusCode, string description);
 
-		void OnDisconnected(int statusCode, string description);
+		void e(int statusCode, string description);
 
-		void OnHeader(string field, string value);
+		void a(string field, string value);
 
 		/// <summary>
 		/// accept works the same way as in telronex40bj.b3. Writing accept[0] tells the
 		/// caller whether to follow the redirect to location.
 		/// </summary>
-		void OnRedirect(string location, bool[] accept);
+		void a(string location, bool[] accept);
 
-		void OnSetCookie(string name, string value, string expires, string domain, string path, bool secure);
+		void a(string name, string value, string expires, string domain, string path, bool secure);
 
-		void OnStatus(string httpVersion, int statusCode, string description);
+		void b(string httpVersion, int statusCode, string description);
 
-		void OnCharacters(byte[] text);
+		void a(byte[] text);
 
-		void OnComment(string text);
+		void e(string text);
 
 		/// <summary>
 		/// isEmpty appears on both start and end element. Handlers should expect both calls even
 		/// for an element with no content.
 		/// </summary>
-		void OnEndElement(string ns, string element, string qualifiedName, bool isEmpty);
+		void a(string ns, string element, string qualifiedName, bool isEmpty);
 
-		void OnEndPrefixMapping(string prefix);
+		void f(string prefix);
 
-		void OnError(int code, string description);
+		void f(int code, string description);
 
 		/// <summary>
 		/// value is an array so the handler can hand back the entity's replacement text by writing
 		/// value[0].
 		/// </summary>
-		void OnEvalEntity(string entity, string[] value);
+		void a(string entity, string[] value);
 
-		void OnIgnorableWhitespace(string text);
+		void g(string text);
 
-		void OnMeta(string text);
+		void h(string text);
 
-		void OnProcessingInstruction(string text);
+		void i(string text);
 
-		void OnSpecialSection(string sectionId, string text);
+		void b(string sectionId, string text);
 
-		void OnStartElement(string ns, string element, string qualifiedName, bool isEmpty);
+		void b(string ns, string element, string qualifiedName, bool isEmpty);
 
-		void OnStartPrefixMapping(string prefix, string uri);
+		void c(string prefix, string uri);
 	}
 
 	/// <summary>

@@ -93,7 +93,7 @@ namespace nsoftware.core
 		{
 			try
 			{
-				c(Convert.FromBase64String(a()));
+				b(Convert.FromBase64String(a()));
 			}
 			catch (FormatException)
 			{
@@ -105,9 +105,31 @@ namespace nsoftware.core
 			return Encoding.GetEncoding(28591).GetBytes(a());
 		}
 
+		public void b(byte[] value)
+		{
+			g();
+			c(value);
+		}
+
 		public void c(byte[] value)
 		{
-			m(value == null ? "" : Encoding.GetEncoding(28591).GetString(value));
+			k(value == null ? "" : Encoding.GetEncoding(28591).GetString(value));
+		}
+
+		/// <summary>
+		/// Appends the value URL-encoded, as a query or form field carries it.
+		/// </summary>
+		public void h(object value)
+		{
+			k(Uri.EscapeDataString(Convert.ToString(value) ?? ""));
+		}
+
+		/// <summary>
+		/// URL-encodes the text held here.
+		/// </summary>
+		public void h()
+		{
+			m(Uri.EscapeDataString(a()));
 		}
 
 		/// <summary>

@@ -195,8 +195,21 @@ namespace nsoftware.core
 			{
 				accept[0] = Convert.ToBase64String(afb.GetEncoded()) == Convert.ToBase64String(encoded);
 			}
-			b3(encoded, certificate.Subject, certificate.Issuer, errors == SslPolicyErrors.None ? "OK" : errors.ToString(), accept);
+			string status = errors == SslPolicyErrors.None ? "OK" : errors.ToString();
+			b2("Server certificate " + certificate.Subject + ": " + status);
+			b3(encoded, certificate.Subject, certificate.Issuer, status, accept);
 			return accept[0];
+		}
+
+		/// <summary>
+		/// SSLStatus: progress of the secure connection, for the owner.
+		/// </summary>
+		public virtual void b2(string message)
+		{
+			if (afc != null)
+			{
+				afc.b2(message);
+			}
 		}
 
 		/// <summary>

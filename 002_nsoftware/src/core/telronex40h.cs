@@ -290,19 +290,6 @@ namespace nsoftware.core
 		}
 
 		/// <summary>
-		/// Reads ("Name") or sets ("Name=value") a configuration setting.
-		/// </summary>
-		public string be(string setting)
-		{
-			return dv(new telronex40aa(setting));
-		}
-
-		protected internal virtual string dv(telronex40aa setting)
-		{
-			return telronex40i0.io;
-		}
-
-		/// <summary>
 		/// Called once a reply has been checked, for engines that load results from it.
 		/// </summary>
 		public virtual void cv()

@@ -89,6 +89,26 @@ namespace nsoftware.core
 		}
 
 		/// <summary>
+		/// Reads ("Name") or sets ("Name=value") a configuration setting.
+		/// </summary>
+		public string be(string setting)
+		{
+			return dv(new telronex40aa(setting));
+		}
+
+		protected internal virtual string dv(telronex40aa setting)
+		{
+			return io;
+		}
+
+		/// <summary>
+		/// Error event: a failure the engine reports to its owner without stopping.
+		/// </summary>
+		public virtual void ds(int code, string message)
+		{
+		}
+
+		/// <summary>
 		/// Ordinal comparison: 0 when equal, null counting as empty.
 		/// </summary>
 		public int f(string left, string right)

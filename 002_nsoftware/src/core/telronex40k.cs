@@ -195,5 +195,29 @@ namespace nsoftware.core
 		{
 			return cur == null ? "" : cur.InnerText;
 		}
+
+		/// <summary>
+		/// Name of the element under the cursor without its prefix.
+		/// </summary>
+		public string x()
+		{
+			return cur == null || cur is XmlDocument ? "" : cur.LocalName;
+		}
+
+		/// <summary>
+		/// The element under the cursor with all it holds, as XML text.
+		/// </summary>
+		public string y()
+		{
+			return cur == null ? "" : cur.OuterXml;
+		}
+
+		/// <summary>
+		/// The node under the cursor, or null without a document.
+		/// </summary>
+		public XmlNode s()
+		{
+			return cur;
+		}
 	}
 }

@@ -55,5 +55,20 @@ namespace nsoftware.core
 				return xml;
 			}
 		}
+
+		public static byte[] i(byte[] data)
+		{
+			return data == null ? null : (byte[])data.Clone();
+		}
+
+		/// <summary>
+		/// A copy of length bytes from offset.
+		/// </summary>
+		public static byte[] i(byte[] data, int offset, int length)
+		{
+			byte[] part = new byte[length];
+			System.Array.Copy(data, offset, part, 0, length);
+			return part;
+		}
 	}
 }
