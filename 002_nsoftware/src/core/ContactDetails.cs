@@ -1,4 +1,5 @@
 using System;
+using TextBuffer = nsoftware.core.telronex40be;
 using System.Runtime.CompilerServices;
 
 namespace nsoftware.core

@@ -1,4 +1,5 @@
 using System;
+using TextBuffer = nsoftware.core.telronex40be;
 
 namespace nsoftware.core
 {

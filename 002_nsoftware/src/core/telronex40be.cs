@@ -216,6 +216,27 @@ namespace nsoftware.core
 			return a() == (value ?? "");
 		}
 
+		// The readable names the plain holders (AccountInfo, PersonName ...) know this class by.
+		public string get() { return a(); }
+		public void assign(string value) { m(value); }
+		public int assign(byte[] value) { b(value); return e(); }
+		public void clear() { g(); }
+		public void append(string value) { k(value); }
+		public int size() { return e(); }
+		public int findString(string value) { return g(value); }
+		public void subset(int start, int end) { a(start, end); }
+		public void remove(int count) { b(count); }
+		public byte[] getBytes() { return c(); }
+
+		/// <summary>
+		/// Digits after the decimal point: "0.00" has 2, "7" none.
+		/// </summary>
+		public int getDecimals()
+		{
+			int dot = a().IndexOf('.');
+			return dot < 0 ? 0 : v.Length - dot - 1;
+		}
+
 		public object Clone()
 		{
 			telronex40be copy = (telronex40be)MemberwiseClone();
