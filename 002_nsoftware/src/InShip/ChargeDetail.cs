@@ -1,6 +1,51 @@
 using System;
+using System.ComponentModel;
 
 namespace nsoftware.InShip {
+/// <summary>
+/// One charge of a freight reply: its code, description and value, read from the core record.
+/// </summary>
+[TypeConverter(typeof(ExpandableObjectConverter))]
+public class ChargeDetail : System.ICloneable, System.IDisposable
+{
+  private nsoftware.core.telronex40g4 obj = null;
+
+  public ChargeDetail() {
+    obj = new nsoftware.core.telronex40g4();
+  }
+
+  internal ChargeDetail(nsoftware.core.telronex40g4 obj) {
+    this.obj = obj;
+  }
+
+  internal nsoftware.core.telronex40g4 Unwrap() {
+    return obj;
+  }
+
+  [DefaultValue("")]
+  public string Code {
+    get { return obj.a(); }
+  }
+
+  [DefaultValue("")]
+  public string Description {
+    get { return obj.c(); }
+  }
+
+  [DefaultValue("")]
+  public string Value {
+    get { return obj.b(); }
+  }
+
+  public void Dispose() {
+    obj = null;
+  }
+
+  public object Clone() {
+    return new ChargeDetail((nsoftware.core.telronex40g4)obj.Clone());
+  }
+}
+
 /// <summary>
 /// Typed list view over a core list that stores core objects, not wrappers. Every value going in is
 /// unwrapped to its core object, and every value coming out is wrapped again. Setting readOnly
@@ -72,7 +117,7 @@ public sealed class ChargeDetailList : System.ICloneable, System.Collections.Gen
   public System.Collections.Generic.IEnumerator<ChargeDetail> GetEnumerator() {
     // The wrapper is created fresh on each Current read. Two reads of the same item therefore give
     // different wrapper instances that share one core object.
-    return new ChargeDetailEnumerator(m_List.GetEnumerator(), new nsoftware.core.ObjectWrapper(Wrap));
+    return new ChargeDetailEnumerator(m_List.GetEnumerator(), new nsoftware.core.ObjectTransform(Wrap));
   }
   #endregion
 
@@ -122,10 +167,10 @@ public sealed class ChargeDetailList : System.ICloneable, System.Collections.Gen
 
   /// <summary>
   /// Values that are already wrappers pass through unchanged, so wrapping twice does no harm. Any
-  /// other non-null value must be a ChargeDetailCore, or the cast throws InvalidCastException.
+  /// other non-null value must be a telronex40g4, or the cast throws InvalidCastException.
   /// </summary>
   private static object Wrap(object o) {
-    if (o is ChargeDetail) return o; else return new ChargeDetail((nsoftware.core.ChargeDetailCore)o);
+    if (o is ChargeDetail) return o; else return new ChargeDetail((nsoftware.core.telronex40g4)o);
   }
 
   /// <summary>
@@ -133,7 +178,7 @@ public sealed class ChargeDetailList : System.ICloneable, System.Collections.Gen
   /// InvalidCastException.
   /// </summary>
   private static object Unwrap(object o) {
-    if (o is nsoftware.core.ChargeDetailCore) return o; else return ((ChargeDetail)o).Unwrap();
+    if (o is nsoftware.core.telronex40g4) return o; else return ((ChargeDetail)o).Unwrap();
   }
 
   /**
@@ -218,7 +263,7 @@ public sealed class ChargeDetailList : System.ICloneable, System.Collections.Gen
   //
 
   System.Collections.IEnumerator System.Collections.IEnumerable.GetEnumerator() {
-    return new nsoftware.core.WrappingEnumerator(m_List.GetEnumerator(), new nsoftware.core.ObjectWrapper(Wrap));
+    return new nsoftware.core.telronex40fa(m_List.GetEnumerator(), new nsoftware.core.ObjectTransform(Wrap));
   }
 
   //
@@ -227,7 +272,7 @@ public sealed class ChargeDetailList : System.ICloneable, System.Collections.Gen
 
   public object Clone()
   {
-    nsoftware.core.j2cs.ObjectList list = new nsoftware.core.j2cs.ObjectList();
+    nsoftware.core.j2cs.telronex40j list = new nsoftware.core.j2cs.telronex40j();
     
     for (int i = 0; i < this.Count; i++)
     {
@@ -244,10 +289,10 @@ public sealed class ChargeDetailList : System.ICloneable, System.Collections.Gen
 /// </summary>
 public class ChargeDetailEnumerator : System.Collections.Generic.IEnumerator<ChargeDetail>
 {
-  private nsoftware.core.ObjectWrapper Wrap;
+  private nsoftware.core.ObjectTransform Wrap;
   private System.Collections.IEnumerator m_Enumerator = null;
 
-  internal ChargeDetailEnumerator(System.Collections.IEnumerator enumerator, nsoftware.core.ObjectWrapper wrap)
+  internal ChargeDetailEnumerator(System.Collections.IEnumerator enumerator, nsoftware.core.ObjectTransform wrap)
   {
     m_Enumerator = enumerator;
     Wrap = wrap;

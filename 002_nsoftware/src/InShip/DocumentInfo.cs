@@ -7,19 +7,19 @@ namespace nsoftware.InShip {
 /// check that the value is a defined enum member.
 /// </summary>
 [TypeConverter(typeof(ExpandableObjectConverter))]
-public class DocumentInfo : System.ICloneable, System.IDisposable, nsoftware.core.IDescriptiveProps
+public class DocumentInfo : System.ICloneable, System.IDisposable, nsoftware.core.IDescriptiveObject
 {
-  private nsoftware.core.DocumentInfoCore obj = null;
+  private nsoftware.core.telronex40hj obj = null;
 
   public DocumentInfo() {
-    obj = new nsoftware.core.DocumentInfoCore();
+    obj = new nsoftware.core.telronex40hj();
   }
 
-  internal DocumentInfo(nsoftware.core.DocumentInfoCore obj) {
+  internal DocumentInfo(nsoftware.core.telronex40hj obj) {
     this.obj = obj;
   }
 
-  internal nsoftware.core.DocumentInfoCore Unwrap() {
+  internal nsoftware.core.telronex40hj Unwrap() {
     return obj;
   }
 
@@ -30,13 +30,13 @@ public class DocumentInfo : System.ICloneable, System.IDisposable, nsoftware.cor
   [DefaultValue(TFreightDocumentTypes.ftcLabel)]
   public TFreightDocumentTypes DocumentType {
     get {
-      return (TFreightDocumentTypes)obj.GetDocumentType();
+      return (TFreightDocumentTypes)obj.j();
     }
     set {
       try {
-        obj.SetDocumentType((int)value);
+        obj.j((int)value);
       }
-      catch (nsoftware.core.CoreException ex) {
+      catch (nsoftware.core.telronex40eh ex) {
         throw new InShipException(ex);
       }
     }
@@ -48,7 +48,7 @@ public class DocumentInfo : System.ICloneable, System.IDisposable, nsoftware.cor
   /// </summary>
   public byte[] FileB { 
     get {
-      return obj.GetFile();
+      return obj.g();
     }
   }
 
@@ -58,20 +58,20 @@ public class DocumentInfo : System.ICloneable, System.IDisposable, nsoftware.cor
   /// </summary>
   public string File { 
     get {
-      return nsoftware.core.j2cs.ByteText.FromBytes(obj.GetFile());
+      return nsoftware.core.j2cs.telronex40f.a(obj.g());
     }
   }
 
   [DefaultValue("")]
   public string FileName {
     get {
-      return obj.GetFileName();
+      return obj.a();
     }
     set {
       try {
-        obj.SetFileName(value);
+        obj.a(value);
       }
-      catch (nsoftware.core.CoreException ex) {
+      catch (nsoftware.core.telronex40eh ex) {
         throw new InShipException(ex);
       }
     }
@@ -80,13 +80,13 @@ public class DocumentInfo : System.ICloneable, System.IDisposable, nsoftware.cor
   [DefaultValue(TFreightLabelsPerPages.flppOne)]
   public TFreightLabelsPerPages LabelsPerPage {
     get {
-      return (TFreightLabelsPerPages)obj.GetLabelsPerPage();
+      return (TFreightLabelsPerPages)obj.f();
     }
     set {
       try {
-        obj.SetLabelsPerPage((int)value);
+        obj.f((int)value);
       }
-      catch (nsoftware.core.CoreException ex) {
+      catch (nsoftware.core.telronex40eh ex) {
         throw new InShipException(ex);
       }
     }
@@ -95,13 +95,13 @@ public class DocumentInfo : System.ICloneable, System.IDisposable, nsoftware.cor
   [DefaultValue(TFreightPrintFormats.fpfLaser)]
   public TFreightPrintFormats PrintFormat {
     get {
-      return (TFreightPrintFormats)obj.GetPrintFormat();
+      return (TFreightPrintFormats)obj.c();
     }
     set {
       try {
-        obj.SetPrintFormat((int)value);
+        obj.c((int)value);
       }
-      catch (nsoftware.core.CoreException ex) {
+      catch (nsoftware.core.telronex40eh ex) {
         throw new InShipException(ex);
       }
     }
@@ -110,13 +110,13 @@ public class DocumentInfo : System.ICloneable, System.IDisposable, nsoftware.cor
   [DefaultValue(TFreightPrintSizes.fpsSize4X6)]
   public TFreightPrintSizes PrintSize {
     get {
-      return (TFreightPrintSizes)obj.GetPrintSize();
+      return (TFreightPrintSizes)obj.d();
     }
     set {
       try {
-        obj.SetPrintSize((int)value);
+        obj.d((int)value);
       }
-      catch (nsoftware.core.CoreException ex) {
+      catch (nsoftware.core.telronex40eh ex) {
         throw new InShipException(ex);
       }
     }
@@ -141,28 +141,28 @@ public class DocumentInfo : System.ICloneable, System.IDisposable, nsoftware.cor
   /// </summary>
   public object Clone()
   {
-    return new DocumentInfo((nsoftware.core.DocumentInfoCore)obj.Clone());
+    return new DocumentInfo((nsoftware.core.telronex40hj)obj.Clone());
   }
 
   /// <summary>
-  /// Hidden from IntelliSense. If the core object does not implement IDescriptiveProps, this
+  /// Hidden from IntelliSense. If the core object does not implement IDescriptiveObject, this
   /// returns an empty array, not null.
   /// </summary>
   [EditorBrowsable(EditorBrowsableState.Never)]
   public string[] GetDescriptiveProps()
   {
-    if (obj is nsoftware.core.IDescriptiveProps) return ((nsoftware.core.IDescriptiveProps)obj).GetDescriptiveProps(); else return new string[0];
+    if (obj is nsoftware.core.IDescriptiveObject) return ((nsoftware.core.IDescriptiveObject)obj).GetDescriptiveProps(); else return new string[0];
   }
 
   [EditorBrowsable(EditorBrowsableState.Never)]
   public bool GetShouldSerialize() 
   {
-    if (obj is nsoftware.core.IDescriptiveProps) return ((nsoftware.core.IDescriptiveProps)obj).GetShouldSerialize(); else return false;
+    if (obj is nsoftware.core.IDescriptiveObject) return ((nsoftware.core.IDescriptiveObject)obj).GetShouldSerialize(); else return false;
   }
 }
 
 /// <summary>
-/// Typed list view over a shared core list of DocumentInfoCore items. The read-only flag blocks
+/// Typed list view over a shared core list of telronex40hj items. The read-only flag blocks
 /// every mutating member.
 /// </summary>
 public sealed class DocumentInfoList : System.ICloneable, System.Collections.Generic.IList<DocumentInfo>, System.Collections.IList{
@@ -218,7 +218,7 @@ public sealed class DocumentInfoList : System.ICloneable, System.Collections.Gen
   }
 
   public System.Collections.Generic.IEnumerator<DocumentInfo> GetEnumerator() {
-    return new DocumentInfoEnumerator(m_List.GetEnumerator(), new nsoftware.core.ObjectWrapper(Wrap));
+    return new DocumentInfoEnumerator(m_List.GetEnumerator(), new nsoftware.core.ObjectTransform(Wrap));
   }
   #endregion
 
@@ -267,15 +267,15 @@ public sealed class DocumentInfoList : System.ICloneable, System.Collections.Gen
   #endregion
 
   /// <summary>
-  /// Any non-null value that is not a wrapper must be a DocumentInfoCore, or the cast throws
+  /// Any non-null value that is not a wrapper must be a telronex40hj, or the cast throws
   /// InvalidCastException.
   /// </summary>
   private static object Wrap(object o) {
-    if (o is DocumentInfo) return o; else return new DocumentInfo((nsoftware.core.DocumentInfoCore)o);
+    if (o is DocumentInfo) return o; else return new DocumentInfo((nsoftware.core.telronex40hj)o);
   }
 
   private static object Unwrap(object o) {
-    if (o is nsoftware.core.DocumentInfoCore) return o; else return ((DocumentInfo)o).Unwrap();
+    if (o is nsoftware.core.telronex40hj) return o; else return ((DocumentInfo)o).Unwrap();
   }
 
   /**
@@ -359,7 +359,7 @@ public sealed class DocumentInfoList : System.ICloneable, System.Collections.Gen
   //
 
   System.Collections.IEnumerator System.Collections.IEnumerable.GetEnumerator() {
-    return new nsoftware.core.WrappingEnumerator(m_List.GetEnumerator(), new nsoftware.core.ObjectWrapper(Wrap));
+    return new nsoftware.core.telronex40fa(m_List.GetEnumerator(), new nsoftware.core.ObjectTransform(Wrap));
   }
 
   //
@@ -368,7 +368,7 @@ public sealed class DocumentInfoList : System.ICloneable, System.Collections.Gen
 
   public object Clone()
   {
-    nsoftware.core.j2cs.ObjectList list = new nsoftware.core.j2cs.ObjectList();
+    nsoftware.core.j2cs.telronex40j list = new nsoftware.core.j2cs.telronex40j();
     
     for (int i = 0; i < this.Count; i++)
     {
@@ -385,10 +385,10 @@ public sealed class DocumentInfoList : System.ICloneable, System.Collections.Gen
 /// </summary>
 public class DocumentInfoEnumerator : System.Collections.Generic.IEnumerator<DocumentInfo>
 {
-  private nsoftware.core.ObjectWrapper Wrap;
+  private nsoftware.core.ObjectTransform Wrap;
   private System.Collections.IEnumerator m_Enumerator = null;
 
-  internal DocumentInfoEnumerator(System.Collections.IEnumerator enumerator, nsoftware.core.ObjectWrapper wrap)
+  internal DocumentInfoEnumerator(System.Collections.IEnumerator enumerator, nsoftware.core.ObjectTransform wrap)
   {
     m_Enumerator = enumerator;
     Wrap = wrap;

@@ -1471,7 +1471,7 @@ namespace nsoftware.InShip {
     [DefaultValue("")]
     public string Address1 {
       get {
-        return obj.GetAddress1();
+        return obj.f();
       }
     }
 
@@ -1481,7 +1481,7 @@ namespace nsoftware.InShip {
     [DefaultValue("")]
     public string Address2 {
       get {
-        return obj.GetAddress2();
+        return obj.h();
       }
     }
 
@@ -1491,7 +1491,7 @@ namespace nsoftware.InShip {
     [DefaultValue("")]
     public string ChangeType {
       get {
-        return obj.GetChangeType();
+        return obj.i();
       }
     }
 
@@ -1501,7 +1501,7 @@ namespace nsoftware.InShip {
     [DefaultValue("")]
     public string City {
       get {
-        return obj.GetCity();
+        return obj.a();
       }
     }
 
@@ -1511,7 +1511,7 @@ namespace nsoftware.InShip {
     [DefaultValue("")]
     public string Company {
       get {
-        return obj.GetCompany();
+        return obj.k();
       }
     }
 
@@ -1521,7 +1521,7 @@ namespace nsoftware.InShip {
     [DefaultValue("")]
     public string CountryCode {
       get {
-        return obj.GetCountryCode();
+        return obj.d();
       }
     }
 
@@ -1531,7 +1531,7 @@ namespace nsoftware.InShip {
     [DefaultValue("")]
     public string Quality {
       get {
-        return obj.GetQuality();
+        return obj.b();
       }
     }
 
@@ -1541,7 +1541,7 @@ namespace nsoftware.InShip {
     [DefaultValue("")]
     public string ResidentialStatus {
       get {
-        return obj.GetResidentialStatus();
+        return obj.e();
       }
     }
 
@@ -1551,7 +1551,7 @@ namespace nsoftware.InShip {
     [DefaultValue("")]
     public string State {
       get {
-        return obj.GetState();
+        return obj.j();
       }
     }
 
@@ -1561,7 +1561,7 @@ namespace nsoftware.InShip {
     [DefaultValue("")]
     public string ZipCode {
       get {
-        return obj.GetZipCode();
+        return obj.c();
       }
     }
 

@@ -667,14 +667,14 @@ namespace nsoftware.InShip
 		[DefaultValue("")]
 		public string Comments
 		{
-			get { return (string)obj.getComments(); }
+			get { return (string)obj.a(); }
 			set
 			{
 				// Core exceptions are rethrown as the component's InShipException, so callers
 				// handle one exception type.
 				try
 				{
-					obj.setComments(value);
+					obj.j(value);
 				}
 				catch (nsoftware.core.telronex40eh ex)
 				{
@@ -689,12 +689,12 @@ namespace nsoftware.InShip
 		[DefaultValue("")]
 		public string Date
 		{
-			get { return (string)obj.getDate(); }
+			get { return (string)obj.g(); }
 			set
 			{
 				try
 				{
-					obj.setDate(value);
+					obj.a(value);
 				}
 				catch (nsoftware.core.telronex40eh ex)
 				{
@@ -714,12 +714,12 @@ namespace nsoftware.InShip
 		{
 			// The amount is held as a string, not a number. The default is "0.00", and formatting
 			// is left to the core setter.
-			get { return (string)obj.getFreightCharge(); }
+			get { return (string)obj.f(); }
 			set
 			{
 				try
 				{
-					obj.setFreightCharge(value);
+					obj.f(value);
 				}
 				catch (nsoftware.core.telronex40eh ex)
 				{
@@ -734,12 +734,12 @@ namespace nsoftware.InShip
 		[DefaultValue("0.00")]
 		public string Insurance
 		{
-			get { return (string)obj.getInsurance(); }
+			get { return (string)obj.c(); }
 			set
 			{
 				try
 				{
-					obj.setInsurance(value);
+					obj.c(value);
 				}
 				catch (nsoftware.core.telronex40eh ex)
 				{
@@ -754,12 +754,12 @@ namespace nsoftware.InShip
 		[DefaultValue("")]
 		public string Number
 		{
-			get { return (string)obj.getNumber(); }
+			get { return (string)obj.b(); }
 			set
 			{
 				try
 				{
-					obj.setNumber(value);
+					obj.b(value);
 				}
 				catch (nsoftware.core.telronex40eh ex)
 				{
@@ -774,14 +774,14 @@ namespace nsoftware.InShip
 		[DefaultValue(CommercialInvoicePurposes.cipSold)]
 		public CommercialInvoicePurposes Purpose
 		{
-			get { return (CommercialInvoicePurposes)obj.getPurpose(); }
+			get { return (CommercialInvoicePurposes)obj.e(); }
 			set
 			{
 				try
 				{
 					// The enum's underlying number is what the core stores. Renumbering
 					// CommercialInvoicePurposes would change stored values.
-					obj.setPurpose((int)value);
+					obj.e((int)value);
 				}
 				catch (nsoftware.core.telronex40eh ex)
 				{
@@ -799,12 +799,12 @@ namespace nsoftware.InShip
 		[DefaultValue(CommercialInvoiceTerms.citFca)]
 		public CommercialInvoiceTerms Terms
 		{
-			get { return (CommercialInvoiceTerms)obj.getTerms(); }
+			get { return (CommercialInvoiceTerms)obj.d(); }
 			set
 			{
 				try
 				{
-					obj.setTerms((int)value);
+					obj.d((int)value);
 				}
 				catch (nsoftware.core.telronex40eh ex)
 				{
@@ -1250,14 +1250,14 @@ namespace nsoftware.InShip
 		[DefaultValue("")]
 		public string Description
 		{
-			get { return (string)obj.getDescription(); }
+			get { return (string)obj.n(); }
 			set
 			{
 				// Core exceptions are rethrown as the component's InShipException, so callers
 				// handle one exception type.
 				try
 				{
-					obj.setDescription(value);
+					obj.n(value);
 				}
 				catch (nsoftware.core.telronex40eh ex)
 				{
@@ -1275,14 +1275,14 @@ namespace nsoftware.InShip
 		[DefaultValue(TExportTypes.etDomestic)]
 		public TExportTypes ExportType
 		{
-			get { return (TExportTypes)obj.getExportType(); }
+			get { return (TExportTypes)obj.c(); }
 			set
 			{
 				try
 				{
 					// The export type is stored as its underlying int. The enum's numbering must
 					// match what the core expects.
-					obj.setExportType((int)value);
+					obj.c((int)value);
 				}
 				catch (nsoftware.core.telronex40eh ex)
 				{
@@ -1300,12 +1300,12 @@ namespace nsoftware.InShip
 		[DefaultValue("")]
 		public string FreightClass
 		{
-			get { return (string)obj.getFreightClass(); }
+			get { return (string)obj.p(); }
 			set
 			{
 				try
 				{
-					obj.setFreightClass(value);
+					obj.p(value);
 				}
 				catch (nsoftware.core.telronex40eh ex)
 				{
@@ -1320,12 +1320,12 @@ namespace nsoftware.InShip
 		[DefaultValue(false)]
 		public bool FreightIsHazardous
 		{
-			get { return (bool)obj.getFreightIsHazardous(); }
+			get { return (bool)obj.o(); }
 			set
 			{
 				try
 				{
-					obj.setFreightIsHazardous(value);
+					obj.o(value);
 				}
 				catch (nsoftware.core.telronex40eh ex)
 				{
@@ -1343,12 +1343,12 @@ namespace nsoftware.InShip
 		[DefaultValue("")]
 		public string FreightNMFC
 		{
-			get { return (string)obj.getFreightNMFC(); }
+			get { return (string)obj.a(); }
 			set
 			{
 				try
 				{
-					obj.setFreightNMFC(value);
+					obj.a(value);
 				}
 				catch (nsoftware.core.telronex40eh ex)
 				{
@@ -1363,12 +1363,12 @@ namespace nsoftware.InShip
 		[DefaultValue("")]
 		public string FreightNMFCSub
 		{
-			get { return (string)obj.getFreightNMFCSub(); }
+			get { return (string)obj.d(); }
 			set
 			{
 				try
 				{
-					obj.setFreightNMFCSub(value);
+					obj.d(value);
 				}
 				catch (nsoftware.core.telronex40eh ex)
 				{
@@ -1387,14 +1387,14 @@ namespace nsoftware.InShip
 		[DefaultValue(TCommodityPackagingTypes.cptBag)]
 		public TCommodityPackagingTypes FreightPackagingType
 		{
-			get { return (TCommodityPackagingTypes)obj.getFreightPackagingType(); }
+			get { return (TCommodityPackagingTypes)obj.f(); }
 			set
 			{
 				try
 				{
 					// Stored as an int. The default cptBag comes from the DefaultValue attribute
 					// above and the core's own default.
-					obj.setFreightPackagingType((int)value);
+					obj.f((int)value);
 				}
 				catch (nsoftware.core.telronex40eh ex)
 				{
@@ -1412,12 +1412,12 @@ namespace nsoftware.InShip
 		[DefaultValue("")]
 		public string HarmonizedCode
 		{
-			get { return (string)obj.getHarmonizedCode(); }
+			get { return (string)obj.j(); }
 			set
 			{
 				try
 				{
-					obj.setHarmonizedCode(value);
+					obj.j(value);
 				}
 				catch (nsoftware.core.telronex40eh ex)
 				{
@@ -1436,12 +1436,12 @@ namespace nsoftware.InShip
 		[DefaultValue("US")]
 		public string Manufacturer
 		{
-			get { return (string)obj.getManufacturer(); }
+			get { return (string)obj.b(); }
 			set
 			{
 				try
 				{
-					obj.setManufacturer(value);
+					obj.b(value);
 				}
 				catch (nsoftware.core.telronex40eh ex)
 				{
@@ -1460,12 +1460,12 @@ namespace nsoftware.InShip
 		[DefaultValue(1)]
 		public int NumberOfPieces
 		{
-			get { return (int)obj.getNumberOfPieces(); }
+			get { return (int)obj.e(); }
 			set
 			{
 				try
 				{
-					obj.setNumberOfPieces(value);
+					obj.e(value);
 				}
 				catch (nsoftware.core.telronex40eh ex)
 				{
@@ -1485,12 +1485,12 @@ namespace nsoftware.InShip
 		public int Quantity
 		{
 			// Held as an int. Any range limit is enforced only inside the core setter.
-			get { return (int)obj.getQuantity(); }
+			get { return (int)obj.q(); }
 			set
 			{
 				try
 				{
-					obj.setQuantity(value);
+					obj.q(value);
 				}
 				catch (nsoftware.core.telronex40eh ex)
 				{
@@ -1508,12 +1508,12 @@ namespace nsoftware.InShip
 		[DefaultValue("EA")]
 		public string QuantityUnit
 		{
-			get { return (string)obj.getQuantityUnit(); }
+			get { return (string)obj.i(); }
 			set
 			{
 				try
 				{
-					obj.setQuantityUnit(value);
+					obj.i(value);
 				}
 				catch (nsoftware.core.telronex40eh ex)
 				{
@@ -1531,12 +1531,12 @@ namespace nsoftware.InShip
 		[DefaultValue("")]
 		public string ScheduleBCode
 		{
-			get { return (string)obj.getScheduleBCode(); }
+			get { return (string)obj.h(); }
 			set
 			{
 				try
 				{
-					obj.setScheduleBCode(value);
+					obj.h(value);
 				}
 				catch (nsoftware.core.telronex40eh ex)
 				{
@@ -1556,12 +1556,12 @@ namespace nsoftware.InShip
 		{
 			// Money is kept as a string with two decimals, so "1.00" is the default, not the
 			// number 1.
-			get { return (string)obj.getUnitPrice(); }
+			get { return (string)obj.k(); }
 			set
 			{
 				try
 				{
-					obj.setUnitPrice(value);
+					obj.k(value);
 				}
 				catch (nsoftware.core.telronex40eh ex)
 				{
@@ -1579,12 +1579,12 @@ namespace nsoftware.InShip
 		[DefaultValue("")]
 		public string Value
 		{
-			get { return (string)obj.getValue(); }
+			get { return (string)obj.l(); }
 			set
 			{
 				try
 				{
-					obj.setValue(value);
+					obj.l(value);
 				}
 				catch (nsoftware.core.telronex40eh ex)
 				{
@@ -1602,12 +1602,12 @@ namespace nsoftware.InShip
 		[DefaultValue("0.00")]
 		public string Weight
 		{
-			get { return (string)obj.getWeight(); }
+			get { return (string)obj.g(); }
 			set
 			{
 				try
 				{
-					obj.setWeight(value);
+					obj.f(value);
 				}
 				catch (nsoftware.core.telronex40eh ex)
 				{

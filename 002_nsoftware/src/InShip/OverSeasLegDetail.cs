@@ -8,38 +8,38 @@ namespace nsoftware.InShip {
 /// into InShipException so callers see only the component's own error.
 /// </summary>
 [TypeConverter(typeof(ExpandableObjectConverter))]
-public class OverSeasLegDetail : System.ICloneable, System.IDisposable, nsoftware.core.IDescriptiveProps
+public class OverSeasLegDetail : System.ICloneable, System.IDisposable, nsoftware.core.IDescriptiveObject
 {
-  private nsoftware.core.OverSeasLegDetailCore obj = null;
+  private nsoftware.core.telronex40bf obj = null;
 
   public OverSeasLegDetail() {
-    obj = new nsoftware.core.OverSeasLegDetailCore();
+    obj = new nsoftware.core.telronex40bf();
   }
 
   /// <summary>
   /// The core object is adopted, not copied. Edits through this wrapper change the item held in any
   /// list that holds the same core object.
   /// </summary>
-  internal OverSeasLegDetail(nsoftware.core.OverSeasLegDetailCore obj) {
+  internal OverSeasLegDetail(nsoftware.core.telronex40bf obj) {
     this.obj = obj;
   }
 
-  internal nsoftware.core.OverSeasLegDetailCore Unwrap() {
+  internal nsoftware.core.telronex40bf Unwrap() {
     return obj;
   }
 
   [DefaultValue(0)]
   public int Height {
     get {
-      return obj.GetHeight();
+      return obj.d();
     }
     set {
       // Range checks on the value happen in the core object. When it rejects a value, the
       // CoreException becomes InShipException, and nothing in this wrapper changes.
       try {
-        obj.SetHeight(value);
+        obj.c(value);
       }
-      catch (nsoftware.core.CoreException ex) {
+      catch (nsoftware.core.telronex40eh ex) {
         throw new InShipException(ex);
       }
     }
@@ -48,13 +48,13 @@ public class OverSeasLegDetail : System.ICloneable, System.IDisposable, nsoftwar
   [DefaultValue(0)]
   public int Length {
     get {
-      return obj.GetLength();
+      return obj.g();
     }
     set {
       try {
-        obj.SetLength(value);
+        obj.a(value);
       }
-      catch (nsoftware.core.CoreException ex) {
+      catch (nsoftware.core.telronex40eh ex) {
         throw new InShipException(ex);
       }
     }
@@ -67,13 +67,13 @@ public class OverSeasLegDetail : System.ICloneable, System.IDisposable, nsoftwar
   [DefaultValue("")]
   public string PricePerCubicFoot {
     get {
-      return obj.GetPricePerCubicFoot();
+      return obj.e();
     }
     set {
       try {
-        obj.SetPricePerCubicFoot(value);
+        obj.a(value);
       }
-      catch (nsoftware.core.CoreException ex) {
+      catch (nsoftware.core.telronex40eh ex) {
         throw new InShipException(ex);
       }
     }
@@ -82,13 +82,13 @@ public class OverSeasLegDetail : System.ICloneable, System.IDisposable, nsoftwar
   [DefaultValue("")]
   public string PricePerCWT {
     get {
-      return obj.GetPricePerCWT();
+      return obj.a();
     }
     set {
       try {
-        obj.SetPricePerCWT(value);
+        obj.b(value);
       }
-      catch (nsoftware.core.CoreException ex) {
+      catch (nsoftware.core.telronex40eh ex) {
         throw new InShipException(ex);
       }
     }
@@ -97,13 +97,13 @@ public class OverSeasLegDetail : System.ICloneable, System.IDisposable, nsoftwar
   [DefaultValue("")]
   public string TotalCubicFeet {
     get {
-      return obj.GetTotalCubicFeet();
+      return obj.b();
     }
     set {
       try {
-        obj.SetTotalCubicFeet(value);
+        obj.c(value);
       }
-      catch (nsoftware.core.CoreException ex) {
+      catch (nsoftware.core.telronex40eh ex) {
         throw new InShipException(ex);
       }
     }
@@ -112,13 +112,13 @@ public class OverSeasLegDetail : System.ICloneable, System.IDisposable, nsoftwar
   [DefaultValue(0)]
   public int Width {
     get {
-      return obj.GetWidth();
+      return obj.i();
     }
     set {
       try {
-        obj.SetWidth(value);
+        obj.b(value);
       }
-      catch (nsoftware.core.CoreException ex) {
+      catch (nsoftware.core.telronex40eh ex) {
         throw new InShipException(ex);
       }
     }
@@ -141,33 +141,33 @@ public class OverSeasLegDetail : System.ICloneable, System.IDisposable, nsoftwar
   /// </summary>
   public object Clone()
   {
-    return new OverSeasLegDetail((nsoftware.core.OverSeasLegDetailCore)obj.Copy());
+    return new OverSeasLegDetail((nsoftware.core.telronex40bf)obj.f());
   }
 
   /// <summary>
-  /// Hidden from IntelliSense. If the core object does not implement IDescriptiveProps, this
+  /// Hidden from IntelliSense. If the core object does not implement IDescriptiveObject, this
   /// returns an empty array, not null.
   /// </summary>
   [EditorBrowsable(EditorBrowsableState.Never)]
   public string[] GetDescriptiveProps()
   {
-    if (obj is nsoftware.core.IDescriptiveProps) return ((nsoftware.core.IDescriptiveProps)obj).GetDescriptiveProps(); else return new string[0];
+    if (obj is nsoftware.core.IDescriptiveObject) return ((nsoftware.core.IDescriptiveObject)obj).GetDescriptiveProps(); else return new string[0];
   }
 
   /// <summary>
-  /// If the core object does not implement IDescriptiveProps, this returns false, so the designer
+  /// If the core object does not implement IDescriptiveObject, this returns false, so the designer
   /// does not serialize the value.
   /// </summary>
   [EditorBrowsable(EditorBrowsableState.Never)]
   public bool GetShouldSerialize() 
   {
-    if (obj is nsoftware.core.IDescriptiveProps) return ((nsoftware.core.IDescriptiveProps)obj).GetShouldSerialize(); else return false;
+    if (obj is nsoftware.core.IDescriptiveObject) return ((nsoftware.core.IDescriptiveObject)obj).GetShouldSerialize(); else return false;
   }
 }
 
 /// <summary>
 /// Same wrap-and-unwrap list as ChargeDetailList, but for overseas-leg items. Items are stored as
-/// OverSeasLegDetailCore, and wrappers are created on each read.
+/// telronex40bf, and wrappers are created on each read.
 /// </summary>
 public sealed class OverSeasLegDetailList : System.ICloneable, System.Collections.Generic.IList<OverSeasLegDetail>, System.Collections.IList{
   private System.Collections.IList m_List = null;
@@ -222,7 +222,7 @@ public sealed class OverSeasLegDetailList : System.ICloneable, System.Collection
   }
 
   public System.Collections.Generic.IEnumerator<OverSeasLegDetail> GetEnumerator() {
-    return new OverSeasLegDetailEnumerator(m_List.GetEnumerator(), new nsoftware.core.ObjectWrapper(Wrap));
+    return new OverSeasLegDetailEnumerator(m_List.GetEnumerator(), new nsoftware.core.ObjectTransform(Wrap));
   }
   #endregion
 
@@ -271,14 +271,14 @@ public sealed class OverSeasLegDetailList : System.ICloneable, System.Collection
   #endregion
 
   /// <summary>
-  /// Any non-null value that is not a wrapper must be an OverSeasLegDetailCore, or the cast throws.
+  /// Any non-null value that is not a wrapper must be an telronex40bf, or the cast throws.
   /// </summary>
   private static object Wrap(object o) {
-    if (o is OverSeasLegDetail) return o; else return new OverSeasLegDetail((nsoftware.core.OverSeasLegDetailCore)o);
+    if (o is OverSeasLegDetail) return o; else return new OverSeasLegDetail((nsoftware.core.telronex40bf)o);
   }
 
   private static object Unwrap(object o) {
-    if (o is nsoftware.core.OverSeasLegDetailCore) return o; else return ((OverSeasLegDetail)o).Unwrap();
+    if (o is nsoftware.core.telronex40bf) return o; else return ((OverSeasLegDetail)o).Unwrap();
   }
 
   /**
@@ -362,7 +362,7 @@ public sealed class OverSeasLegDetailList : System.ICloneable, System.Collection
   //
 
   System.Collections.IEnumerator System.Collections.IEnumerable.GetEnumerator() {
-    return new nsoftware.core.WrappingEnumerator(m_List.GetEnumerator(), new nsoftware.core.ObjectWrapper(Wrap));
+    return new nsoftware.core.telronex40fa(m_List.GetEnumerator(), new nsoftware.core.ObjectTransform(Wrap));
   }
 
   //
@@ -371,7 +371,7 @@ public sealed class OverSeasLegDetailList : System.ICloneable, System.Collection
 
   public object Clone()
   {
-    nsoftware.core.j2cs.ObjectList list = new nsoftware.core.j2cs.ObjectList();
+    nsoftware.core.j2cs.telronex40j list = new nsoftware.core.j2cs.telronex40j();
     
     for (int i = 0; i < this.Count; i++)
     {
@@ -387,10 +387,10 @@ public sealed class OverSeasLegDetailList : System.ICloneable, System.Collection
 /// </summary>
 public class OverSeasLegDetailEnumerator : System.Collections.Generic.IEnumerator<OverSeasLegDetail>
 {
-  private nsoftware.core.ObjectWrapper Wrap;
+  private nsoftware.core.ObjectTransform Wrap;
   private System.Collections.IEnumerator m_Enumerator = null;
 
-  internal OverSeasLegDetailEnumerator(System.Collections.IEnumerator enumerator, nsoftware.core.ObjectWrapper wrap)
+  internal OverSeasLegDetailEnumerator(System.Collections.IEnumerator enumerator, nsoftware.core.ObjectTransform wrap)
   {
     m_Enumerator = enumerator;
     Wrap = wrap;

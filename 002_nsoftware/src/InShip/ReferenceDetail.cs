@@ -7,36 +7,36 @@ namespace nsoftware.InShip {
 /// InShipException.
 /// </summary>
 [TypeConverter(typeof(ExpandableObjectConverter))]
-public class ReferenceDetail : System.ICloneable, System.IDisposable, nsoftware.core.IDescriptiveProps
+public class ReferenceDetail : System.ICloneable, System.IDisposable, nsoftware.core.IDescriptiveObject
 {
-  private nsoftware.core.ReferenceDetailCore obj = null;
+  private nsoftware.core.telronex40er obj = null;
 
   public ReferenceDetail() {
-    obj = new nsoftware.core.ReferenceDetailCore();
+    obj = new nsoftware.core.telronex40er();
   }
 
   /// <summary>
   /// The core object is shared, not copied, so edits are seen wherever the same core object is
   /// held.
   /// </summary>
-  internal ReferenceDetail(nsoftware.core.ReferenceDetailCore obj) {
+  internal ReferenceDetail(nsoftware.core.telronex40er obj) {
     this.obj = obj;
   }
 
-  internal nsoftware.core.ReferenceDetailCore Unwrap() {
+  internal nsoftware.core.telronex40er Unwrap() {
     return obj;
   }
 
   [DefaultValue("")]
   public string Number {
     get {
-      return obj.GetNumber();
+      return obj.d();
     }
     set {
       try {
-        obj.SetNumber(value);
+        obj.d(value);
       }
-      catch (nsoftware.core.CoreException ex) {
+      catch (nsoftware.core.telronex40eh ex) {
         throw new InShipException(ex);
       }
     }
@@ -45,13 +45,13 @@ public class ReferenceDetail : System.ICloneable, System.IDisposable, nsoftware.
   [DefaultValue(0)]
   public int NumberOfCartons {
     get {
-      return obj.GetNumberOfCartons();
+      return obj.c();
     }
     set {
       try {
-        obj.SetNumberOfCartons(value);
+        obj.c(value);
       }
-      catch (nsoftware.core.CoreException ex) {
+      catch (nsoftware.core.telronex40eh ex) {
         throw new InShipException(ex);
       }
     }
@@ -60,13 +60,13 @@ public class ReferenceDetail : System.ICloneable, System.IDisposable, nsoftware.
   [DefaultValue(TFreightReferenceTypes.frtBillOfLadingNumber)]
   public TFreightReferenceTypes ReferenceType {
     get {
-      return (TFreightReferenceTypes)obj.GetReferenceType();
+      return (TFreightReferenceTypes)obj.b();
     }
     set {
       try {
-        obj.SetReferenceType((int)value);
+        obj.b((int)value);
       }
-      catch (nsoftware.core.CoreException ex) {
+      catch (nsoftware.core.telronex40eh ex) {
         throw new InShipException(ex);
       }
     }
@@ -79,13 +79,13 @@ public class ReferenceDetail : System.ICloneable, System.IDisposable, nsoftware.
   [DefaultValue("0")]
   public string Weight {
     get {
-      return obj.GetWeight();
+      return obj.a();
     }
     set {
       try {
-        obj.SetWeight(value);
+        obj.a(value);
       }
-      catch (nsoftware.core.CoreException ex) {
+      catch (nsoftware.core.telronex40eh ex) {
         throw new InShipException(ex);
       }
     }
@@ -110,19 +110,19 @@ public class ReferenceDetail : System.ICloneable, System.IDisposable, nsoftware.
   /// </summary>
   public object Clone()
   {
-    return new ReferenceDetail((nsoftware.core.ReferenceDetailCore)obj.Clone());
+    return new ReferenceDetail((nsoftware.core.telronex40er)obj.Clone());
   }
 
   [EditorBrowsable(EditorBrowsableState.Never)]
   public string[] GetDescriptiveProps()
   {
-    if (obj is nsoftware.core.IDescriptiveProps) return ((nsoftware.core.IDescriptiveProps)obj).GetDescriptiveProps(); else return new string[0];
+    if (obj is nsoftware.core.IDescriptiveObject) return ((nsoftware.core.IDescriptiveObject)obj).GetDescriptiveProps(); else return new string[0];
   }
 
   [EditorBrowsable(EditorBrowsableState.Never)]
   public bool GetShouldSerialize() 
   {
-    if (obj is nsoftware.core.IDescriptiveProps) return ((nsoftware.core.IDescriptiveProps)obj).GetShouldSerialize(); else return false;
+    if (obj is nsoftware.core.IDescriptiveObject) return ((nsoftware.core.IDescriptiveObject)obj).GetShouldSerialize(); else return false;
   }
 }
 

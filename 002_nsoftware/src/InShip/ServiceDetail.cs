@@ -9,18 +9,18 @@ namespace nsoftware.InShip {
 	///   The ServiceDetail type.
 	/// </summary>
 	[TypeConverter(typeof(System.ComponentModel.ExpandableObjectConverter))]
-	public class ServiceDetail : ICloneable, IDisposable, IDescriptiveProps {
+	public class ServiceDetail : ICloneable, IDisposable, IDescriptiveObject {
 		/// <summary>
 		/// Every member delegates to this inner object; apart from Clone and Dispose there are no
 		/// setters, so a ServiceDetail is a read-only view of a quote.
 		/// </summary>
-		IServiceDetail obj = null;
+		telronex40c7 obj = null;
 
 		/// <summary>
 		/// The only constructor is internal and shares the given object, so instances come from the
 		/// library rather than from callers.
 		/// </summary>
-		internal ServiceDetail(IServiceDetail obj) {
+		internal ServiceDetail(telronex40c7 obj) {
 			this.obj = obj;
 		}
 
@@ -28,7 +28,7 @@ namespace nsoftware.InShip {
 		/// Returns the live inner object; list wrappers store this value, so an added ServiceDetail
 		/// stays linked to the stored entry.
 		/// </summary>
-		internal IServiceDetail Unwrap() {
+		internal telronex40c7 Unwrap() {
 			return obj;
 		}
 
@@ -38,7 +38,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string AccountBaseCharge {
 			get {
-				return obj.GetAccountBaseCharge();
+				return obj.b();
 			}
 
 		}
@@ -48,7 +48,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string AccountNetCharge {
 			get {
-				return obj.GetAccountNetCharge();
+				return obj.ai();
 			}
 
 		}
@@ -58,7 +58,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string AccountTotalDiscount {
 			get {
-				return obj.GetAccountTotalDiscount();
+				return obj.ak();
 			}
 
 		}
@@ -68,7 +68,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string AccountTotalSurcharge {
 			get {
-				return obj.GetAccountTotalSurcharge();
+				return obj.ag();
 			}
 
 		}
@@ -78,7 +78,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string Aggregate {
 			get {
-				return obj.GetAggregate();
+				return obj.al();
 			}
 
 		}
@@ -88,7 +88,7 @@ namespace nsoftware.InShip {
 		[DefaultValue(0)]
 		public int BusinessDays {
 			get {
-				return obj.GetBusinessDays();
+				return obj.am();
 			}
 
 		}
@@ -98,7 +98,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string Commitments {
 			get {
-				return obj.GetCommitments();
+				return obj.an();
 			}
 
 		}
@@ -109,7 +109,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string CustomerCenterCutoff {
 			get {
-				return obj.GetCustomerCenterCutoff();
+				return obj.ao();
 			}
 
 		}
@@ -119,7 +119,7 @@ namespace nsoftware.InShip {
 		[DefaultValue(0)]
 		public int DelayDays {
 			get {
-				return obj.GetDelayDays();
+				return obj.ap();
 			}
 
 		}
@@ -129,7 +129,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string DeliveryDate {
 			get {
-				return obj.GetDeliveryDate();
+				return obj.c();
 			}
 
 		}
@@ -139,7 +139,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string DeliveryDay {
 			get {
-				return obj.GetDeliveryDay();
+				return obj.ad();
 			}
 
 		}
@@ -149,7 +149,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string DeliveryTime {
 			get {
-				return obj.GetDeliveryTime();
+				return obj.ab();
 			}
 
 		}
@@ -159,7 +159,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string EffectiveNetDiscount {
 			get {
-				return obj.GetEffectiveNetDiscount();
+				return obj.aq();
 			}
 
 		}
@@ -169,7 +169,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string GuaranteedDescription {
 			get {
-				return obj.GetGuaranteedDescription();
+				return obj.d();
 			}
 
 		}
@@ -179,7 +179,7 @@ namespace nsoftware.InShip {
 		[DefaultValue(0)]
 		public int Holidays {
 			get {
-				return obj.GetHolidays();
+				return obj.ar();
 			}
 
 		}
@@ -189,7 +189,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string IndemnityCoverage {
 			get {
-				return obj.GetIndemnityCoverage();
+				return obj.n();
 			}
 
 		}
@@ -199,7 +199,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string InsuranceComment {
 			get {
-				return obj.GetInsuranceComment();
+				return obj.t();
 			}
 
 		}
@@ -209,7 +209,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string InsuranceCost {
 			get {
-				return obj.GetInsuranceCost();
+				return obj.e();
 			}
 
 		}
@@ -219,7 +219,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string ListBaseCharge {
 			get {
-				return obj.GetListBaseCharge();
+				return obj.q();
 			}
 
 		}
@@ -229,7 +229,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string ListNetCharge {
 			get {
-				return obj.GetListNetCharge();
+				return obj.z();
 			}
 
 		}
@@ -239,7 +239,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string ListTotalDiscount {
 			get {
-				return obj.GetListTotalDiscount();
+				return obj.f();
 			}
 
 		}
@@ -249,7 +249,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string ListTotalSurcharge {
 			get {
-				return obj.GetListTotalSurcharge();
+				return obj.w();
 			}
 
 		}
@@ -259,7 +259,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string MaxDimensions {
 			get {
-				return obj.GetMaxDimensions();
+				return obj.at();
 			}
 
 		}
@@ -269,7 +269,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string MaxWeight {
 			get {
-				return obj.GetMaxWeight();
+				return obj.x();
 			}
 
 		}
@@ -279,7 +279,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string PackagingType {
 			get {
-				return obj.GetPackagingType();
+				return obj.v();
 			}
 
 		}
@@ -289,7 +289,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string RateScale {
 			get {
-				return obj.GetRateScale();
+				return obj.s();
 			}
 
 		}
@@ -299,7 +299,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string RateZone {
 			get {
-				return obj.GetRateZone();
+				return obj.p();
 			}
 
 		}
@@ -309,7 +309,7 @@ namespace nsoftware.InShip {
 		[DefaultValue(0)]
 		public int RestDays {
 			get {
-				return obj.GetRestDays();
+				return obj.au();
 			}
 
 		}
@@ -320,7 +320,7 @@ namespace nsoftware.InShip {
 		[DefaultValue(ServiceTypes.stUnspecified)]
 		public ServiceTypes ServiceType {
 			get {
-				return (ServiceTypes) obj.GetServiceType();
+				return (ServiceTypes) obj.ac();
 			}
 
 		}
@@ -330,7 +330,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string ServiceTypeDescription {
 			get {
-				return obj.GetServiceTypeDescription();
+				return obj.aa();
 			}
 
 		}
@@ -340,7 +340,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string ShipDate {
 			get {
-				return obj.GetShipDate();
+				return obj.l();
 			}
 
 		}
@@ -350,7 +350,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string ShipTime {
 			get {
-				return obj.GetShipTime();
+				return obj.h();
 			}
 
 		}
@@ -360,7 +360,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string SignatureType {
 			get {
-				return obj.GetSignatureType();
+				return obj.o();
 			}
 
 		}
@@ -370,7 +370,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		public string TransitTime {
 			get {
-				return obj.GetTransitTime();
+				return obj.j();
 			}
 
 		}
@@ -391,7 +391,7 @@ namespace nsoftware.InShip {
 	  /// NullReferenceException after Dispose.
 	  /// </summary>
 	  public object Clone() {
-			return new ServiceDetail((IServiceDetail) obj.Clone());
+			return new ServiceDetail((telronex40c7) obj.Clone());
 		}
 
 		///  <summary>
@@ -400,8 +400,8 @@ namespace nsoftware.InShip {
 		[EditorBrowsable(EditorBrowsableState.Never)]
 		public string[] GetDescriptiveProps() {
 			// Returns an empty array when the inner object does not expose descriptive properties.
-			if (obj is IDescriptiveProps)
-				return ((IDescriptiveProps)obj).GetDescriptiveProps();
+			if (obj is IDescriptiveObject)
+				return ((IDescriptiveObject)obj).GetDescriptiveProps();
 			return new String[0];
 		 }
 		 ///  <summary>
@@ -411,8 +411,8 @@ namespace nsoftware.InShip {
 		 [EditorBrowsable(EditorBrowsableState.Never)]
 		 public bool GetShouldSerialize() {
 			// Returns false when the inner object does not expose the interface.
-			if (obj is IDescriptiveProps)
-				return ((IDescriptiveProps)obj).GetShouldSerialize();
+			if (obj is IDescriptiveObject)
+				return ((IDescriptiveObject)obj).GetShouldSerialize();
 			return false; 
 		 }
 

@@ -7,7 +7,7 @@ using nsoftware.core;
 namespace nsoftware.InShip {
 	/// <summary>
 	/// Same wrap-on-read and unwrap-on-write scheme as PackageDetailList: each read returns a new
-	/// ServiceDetail over the same stored IServiceDetail.
+	/// ServiceDetail over the same stored telronex40c7.
 	/// </summary>
 	public sealed class ServiceDetailList: ICloneable,IList<ServiceDetail>,IList{
  
@@ -52,7 +52,7 @@ namespace nsoftware.InShip {
 			while(enumerator.MoveNext() && index < array.Length)	array.SetValue(WrapHelper(enumerator.Current), index++);
 		}
 		public IEnumerator<ServiceDetail> GetEnumerator() {
-			return new ServiceDetailEnumerator(m_List.GetEnumerator(), new WrapDelegate(Wrap));
+			return new ServiceDetailEnumerator(m_List.GetEnumerator(), new ObjectTransform(Wrap));
 		}
 
 		public int Add(object value) {
@@ -93,18 +93,18 @@ namespace nsoftware.InShip {
 
 		/// <summary>
 		/// Items that are already ServiceDetail pass through unchanged; anything else must be an
-		/// IServiceDetail or the cast throws.
+		/// telronex40c7 or the cast throws.
 		/// </summary>
 		private static object Wrap(object o) {
 			if (o is ServiceDetail) return o;
-			else return new ServiceDetail((IServiceDetail)o);
+			else return new ServiceDetail((telronex40c7)o);
 		}
  
 		/// <summary>
 		/// Throws InvalidCastException for an object of any other type.
 		/// </summary>
 		private static object Unwrap(object o) {
-			if (o is IServiceDetail) return o;
+			if (o is telronex40c7) return o;
 			else return ((ServiceDetail)o).Unwrap();
 		}
 
@@ -161,13 +161,13 @@ namespace nsoftware.InShip {
 		}
 
 		IEnumerator IEnumerable.GetEnumerator() {
-			return new WrappingEnumerator(m_List.GetEnumerator(), new WrapDelegate(Wrap));
+			return new telronex40fa(m_List.GetEnumerator(), new ObjectTransform(Wrap));
 		}
 
 		public object Clone() {
 			// Builds an independent backing list of cloned inner objects; the copy keeps this
 			// list's read-only flag.
-			CoreList l = new CoreList();
+			telronex40j l = new telronex40j();
 			for (int i = 0; i < Count; i++) {
 				l.Add(this[i].Clone());
 			}
@@ -178,14 +178,14 @@ namespace nsoftware.InShip {
 
 	/// <summary>
 	/// Creates a wrapper only when Current is read, so each read gives a new ServiceDetail over the
-	/// same stored IServiceDetail.
+	/// same stored telronex40c7.
 	/// </summary>
 	public class ServiceDetailEnumerator : IEnumerator<ServiceDetail> {	
 
-		readonly WrapDelegate Wrap;
+		readonly ObjectTransform Wrap;
 		IEnumerator m_Enumerator = null;
  
-		internal ServiceDetailEnumerator(IEnumerator enumerator, WrapDelegate wrap) : base () {
+		internal ServiceDetailEnumerator(IEnumerator enumerator, ObjectTransform wrap) : base () {
 			m_Enumerator = enumerator;
 			Wrap = wrap;
 		}

@@ -10,7 +10,7 @@ namespace nsoftware.InShip {
     /// The TrackDetail type.
     /// </summary>
     [System.ComponentModel.TypeConverterAttribute(typeof(System.ComponentModel.ExpandableObjectConverter))]
-    public class TrackDetail : System.ICloneable, System.IDisposable, nsoftware.core.telronex40fc {
+    public class TrackDetail : System.ICloneable, System.IDisposable, nsoftware.core.IDescriptiveObject {
         /// <summary>
         /// Read-only wrapper: there are no public constructors or setters, so instances only come
         /// from code that holds a record.
@@ -148,8 +148,8 @@ namespace nsoftware.InShip {
         public string[] GetDescriptiveProps() {
             // Returns an empty array, never null, when the record does not supply descriptive
             // properties.
-            if ((this.obj is telronex40fc)) {
-                return ((telronex40fc)(this.obj)).GetDescriptiveProps();
+            if ((this.obj is IDescriptiveObject)) {
+                return ((IDescriptiveObject)(this.obj)).GetDescriptiveProps();
             }
             else {
                 return new string[0];
@@ -158,8 +158,8 @@ namespace nsoftware.InShip {
         
         [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Never)]
         public bool GetShouldSerialize() {
-            if ((this.obj is telronex40fc)) {
-                return ((telronex40fc)(this.obj)).GetShouldSerialize();
+            if ((this.obj is IDescriptiveObject)) {
+                return ((IDescriptiveObject)(this.obj)).GetShouldSerialize();
             }
             else {
                 return false;
@@ -220,7 +220,7 @@ namespace nsoftware.InShip {
         }
         
         public System.Collections.Generic.IEnumerator<TrackDetail> GetEnumerator() {
-            return new TrackDetailEnumerator(m_List.GetEnumerator(), new telronex40t(Wrap));
+            return new TrackDetailEnumerator(m_List.GetEnumerator(), new ObjectTransform(Wrap));
         }
         
         public int Add(object value) {
@@ -359,7 +359,7 @@ namespace nsoftware.InShip {
         }
         
         IEnumerator IEnumerable.GetEnumerator() {
-            return new telronex40fa(m_List.GetEnumerator(), new telronex40t(Wrap));
+            return new telronex40fa(m_List.GetEnumerator(), new ObjectTransform(Wrap));
         }
         
         /// <summary>
@@ -375,10 +375,10 @@ namespace nsoftware.InShip {
     }
     
     public class TrackDetailEnumerator : IEnumerator<TrackDetail> {
-        telronex40t Wrap;
+        ObjectTransform Wrap;
         private IEnumerator m_Enumerator = null;
         
-        internal TrackDetailEnumerator(IEnumerator enumerator, telronex40t wrap) {
+        internal TrackDetailEnumerator(IEnumerator enumerator, ObjectTransform wrap) {
             m_Enumerator = enumerator;
             this.Wrap = wrap;
         }

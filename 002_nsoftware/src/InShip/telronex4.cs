@@ -7,7 +7,7 @@ using nsoftware.core.j2cs;
 namespace nsoftware.InShip
 {
 	/// <summary>
-	/// List view over records of the inner ReferenceDetailX type; elements are stored unwrapped and
+	/// List view over records of the inner telronex40er type; elements are stored unwrapped and
 	/// wrapped in a new ReferenceDetail on every read, so two reads of one slot give different
 	/// wrapper objects.
 	/// </summary>
@@ -111,7 +111,7 @@ namespace nsoftware.InShip
 		/// </summary>
 		static object Wrap(object o) {
 			if (o is ReferenceDetail) return o;
-			return new ReferenceDetail((ReferenceDetailX)o);
+			return new ReferenceDetail((telronex40er)o);
 		}
 
 		/// <summary>
@@ -119,7 +119,7 @@ namespace nsoftware.InShip
 		/// wrapper.
 		/// </summary>
 		static object Unwrap(object o) {
-			if (o is ReferenceDetailX) return o;
+			if (o is telronex40er) return o;
 			return ((ReferenceDetail)o).Unwrap();
 		}
 
@@ -182,7 +182,7 @@ namespace nsoftware.InShip
 		}
 
 		IEnumerator IEnumerable.GetEnumerator() {
-			return new Wrapping.WrapEnumerator(m_List.GetEnumerator(), Wrap);
+			return new telronex40fa(m_List.GetEnumerator(), Wrap);
 		}
 
 		/// <summary>
@@ -190,7 +190,7 @@ namespace nsoftware.InShip
 		/// makes this[i].Clone() throw.
 		/// </summary>
 		public object Clone() {
-			nsoftware.core.j2cs.ArrayList m_List = new nsoftware.core.j2cs.ArrayList();
+			nsoftware.core.j2cs.telronex40j m_List = new nsoftware.core.j2cs.telronex40j();
 			for (int i = 0; i < Count; ++i) {
 				m_List.Add(this[i].Clone());
 			}
@@ -205,12 +205,12 @@ namespace nsoftware.InShip
 	{
 		IEnumerator m_Enumerator = null;
 
-		internal ReferenceDetailEnumerator(IEnumerator enumerator, Wrapping.Proc wrap) {
+		internal ReferenceDetailEnumerator(IEnumerator enumerator, ObjectTransform wrap) {
 			m_Enumerator = enumerator;
 			Wrap = wrap;
 		}
 
-		private Wrapping.Proc Wrap = null;
+		private ObjectTransform Wrap = null;
 
 		protected object WrapHelper(object o) {
 			return o == null ? null : Wrap(o);
@@ -240,16 +240,16 @@ namespace nsoftware.InShip
 		}
 	}
 	/// <summary>
-	/// Public face of an inner SEDDetailX record. Each property forwards to it, and setters turn
-	/// TELRONEXException into InShipException.
+	/// Public face of an inner telronex40es record. Each property forwards to it, and setters turn
+	/// telronex40eh into InShipException.
 	/// </summary>
 	[System.ComponentModel.TypeConverterAttribute(typeof(System.ComponentModel.ExpandableObjectConverter))]
-	public class SEDDetail : ICloneable, IDisposable, Wrapping.IPersistWrap
+	public class SEDDetail : ICloneable, IDisposable, IDescriptiveObject
 	{
-		SEDDetailX obj = null;
+		telronex40es obj = null;
 
 		public SEDDetail() {
-			obj = new SEDDetailX();
+			obj = new telronex40es();
 		}
 
 		/// <summary>
@@ -257,124 +257,124 @@ namespace nsoftware.InShip
 		/// fills in the rest.
 		/// </summary>
 		public SEDDetail(bool filedByUPS, string pointOfOrigin, string transportType, int inBondCode, string entryNumber, string licenseNumber, string licenseDate, string shipperTaxId) {
-			obj = new SEDDetailX(filedByUPS, pointOfOrigin, transportType, inBondCode, entryNumber, licenseNumber, licenseDate, shipperTaxId);
+			obj = new telronex40es(filedByUPS, pointOfOrigin, transportType, inBondCode, entryNumber, licenseNumber, licenseDate, shipperTaxId);
 		}
 
 		public SEDDetail(bool filedByUPS, string pointOfOrigin, string transportType, int inBondCode, string licenseNumber, string licenseDate, string shipperTaxId) {
-			obj = new SEDDetailX(filedByUPS, pointOfOrigin, transportType, inBondCode, licenseNumber, licenseDate, shipperTaxId);
+			obj = new telronex40es(filedByUPS, pointOfOrigin, transportType, inBondCode, licenseNumber, licenseDate, shipperTaxId);
 		}
 
 		public SEDDetail(bool filedByUPS, string pointOfOrigin, string transportType, int inBondCode, string entryNumber, int exceptionCode, string ECCNNumber, string shipperTaxId) {
-			obj = new SEDDetailX(filedByUPS, pointOfOrigin, transportType, inBondCode, entryNumber, exceptionCode, ECCNNumber, shipperTaxId);
+			obj = new telronex40es(filedByUPS, pointOfOrigin, transportType, inBondCode, entryNumber, exceptionCode, ECCNNumber, shipperTaxId);
 		}
 
 		public SEDDetail(bool filedByUPS, string pointOfOrigin, string transportType, int inBondCode, int exceptionCode, string ECCNNumber, string shipperTaxId) {
-			obj = new SEDDetailX(filedByUPS, pointOfOrigin, transportType, inBondCode, exceptionCode, ECCNNumber, shipperTaxId);
+			obj = new telronex40es(filedByUPS, pointOfOrigin, transportType, inBondCode, exceptionCode, ECCNNumber, shipperTaxId);
 		}
 
 		public SEDDetail(bool filedByUPS, string pointOfOrigin, string transportType, int inBondCode, int exceptionCode, string shipperTaxId) {
-			obj = new SEDDetailX(filedByUPS, pointOfOrigin, transportType, inBondCode, exceptionCode, shipperTaxId);
+			obj = new telronex40es(filedByUPS, pointOfOrigin, transportType, inBondCode, exceptionCode, shipperTaxId);
 		}
 
 		/// <summary>
 		/// Shares the given inner object without copying it, which is how list reads return live
 		/// views.
 		/// </summary>
-		internal SEDDetail(SEDDetailX obj) {
+		internal SEDDetail(telronex40es obj) {
 			this.obj = obj;
 		}
 
-		internal SEDDetailX Unwrap() {
+		internal telronex40es Unwrap() {
 			return obj;
 		}
 
 		[System.ComponentModel.DefaultValue("")]
 		public string ECCNNumber {
-			get { return obj.get_ECCNNumber(); }
+			get { return obj.j(); }
 			set {
-				try { obj.set_ECCNNumber(value); }
-				catch (TELRONEXException e) { throw new InShipException(e); }
+				try { obj.j(value); }
+				catch (telronex40eh e) { throw new InShipException(e); }
 			}
 		}
 
 		[System.ComponentModel.DefaultValue("")]
 		public string EntryNumber {
-			get { return obj.get_EntryNumber(); }
+			get { return obj.h(); }
 			set {
-				try { obj.set_EntryNumber(value); }
-				catch (TELRONEXException e) { throw new InShipException(e); }
+				try { obj.h(value); }
+				catch (telronex40eh e) { throw new InShipException(e); }
 			}
 		}
 
 		[System.ComponentModel.DefaultValue(TExceptionCodes.ecUnspecified)]
 		public TExceptionCodes ExceptionCode {
-			get { return (TExceptionCodes)obj.get_ExceptionCode(); }
+			get { return (TExceptionCodes)obj.d(); }
 			set {
-				try { obj.set_ExceptionCode((int)value); }
-				catch (TELRONEXException e) { throw new InShipException(e); }
+				try { obj.d((int)value); }
+				catch (telronex40eh e) { throw new InShipException(e); }
 			}
 		}
 
 		[System.ComponentModel.DefaultValue(false)]
 		public bool FiledByUPS {
-			get { return obj.get_FiledByUPS(); }
+			get { return obj.g(); }
 			set {
-				try { obj.set_FiledByUPS(value); }
-				catch (TELRONEXException e) { throw new InShipException(e); }
+				try { obj.g(value); }
+				catch (telronex40eh e) { throw new InShipException(e); }
 			}
 		}
 
 		[System.ComponentModel.DefaultValue(TInBondCodes.ibcNotInBond)]
 		public TInBondCodes InBondCode {
-			get { return (TInBondCodes)obj.get_InBondCode(); }
+			get { return (TInBondCodes)obj.c(); }
 			set {
-				try { obj.set_InBondCode((int)value); }
-				catch (TELRONEXException e) { throw new InShipException(e); }
+				try { obj.c((int)value); }
+				catch (telronex40eh e) { throw new InShipException(e); }
 			}
 		}
 
 		[System.ComponentModel.DefaultValue("")]
 		public string LicenseDate {
-			get { return obj.get_LicenseDate(); }
+			get { return obj.e(); }
 			set {
-				try { obj.set_LicenseDate(value); }
-				catch (TELRONEXException e) { throw new InShipException(e); }
+				try { obj.e(value); }
+				catch (telronex40eh e) { throw new InShipException(e); }
 			}
 		}
 
 		[System.ComponentModel.DefaultValue("")]
 		public string LicenseNumber {
-			get { return obj.get_LicenseNumber(); }
+			get { return obj.k(); }
 			set {
-				try { obj.set_LicenseNumber(value); }
-				catch (TELRONEXException e) { throw new InShipException(e); }
+				try { obj.k(value); }
+				catch (telronex40eh e) { throw new InShipException(e); }
 			}
 		}
 
 		[System.ComponentModel.DefaultValue("")]
 		public string PointOfOrigin {
-			get { return obj.get_PointOfOrigin(); }
+			get { return obj.b(); }
 			set {
-				try { obj.set_PointOfOrigin(value); }
-				catch (TELRONEXException e) { throw new InShipException(e); }
+				try { obj.b(value); }
+				catch (telronex40eh e) { throw new InShipException(e); }
 			}
 		}
 
 		[System.ComponentModel.DefaultValue("")]
 		public string ShipperTaxId {
-			get { return obj.get_ShipperTaxId(); }
+			get { return obj.i(); }
 			set {
-				try { obj.set_ShipperTaxId(value); }
-				catch (TELRONEXException e) { throw new InShipException(e); }
+				try { obj.i(value); }
+				catch (telronex40eh e) { throw new InShipException(e); }
 			}
 		}
 
 		[System.ComponentModel.DefaultValue("Air")]
 		public string TransportType {
-			get { return obj.get_TransportType(); }
+			get { return obj.f(); }
 			set {
-				try { obj.set_TransportType(value); }
-				catch (TELRONEXException e) { throw new InShipException(e); }
+				try { obj.f(value); }
+				catch (telronex40eh e) { throw new InShipException(e); }
 			}
 		}
 
@@ -391,28 +391,28 @@ namespace nsoftware.InShip
 		/// Clone copies the inner object, so edits to the clone leave the original unchanged.
 		/// </summary>
 		public object Clone() {
-			return new SEDDetail((SEDDetailX)obj.Clone());
+			return new SEDDetail((telronex40es)obj.Clone());
 		}
 
 		[System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)]
 		public string[] GetDescriptiveProps() {
 			// These members pass through to the inner object only if it supports persistence;
 			// otherwise they report no properties and no serialization.
-			if (obj is Wrapping.IPersistWrap)
-				return ((Wrapping.IPersistWrap)obj).GetDescriptiveProps();
+			if (obj is IDescriptiveObject)
+				return ((IDescriptiveObject)obj).GetDescriptiveProps();
 			return new string[0];
 		}
 
 		[System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)]
 		public bool GetShouldSerialize() {
-			if (obj is Wrapping.IPersistWrap)
-				return ((Wrapping.IPersistWrap)obj).GetShouldSerialize();
+			if (obj is IDescriptiveObject)
+				return ((IDescriptiveObject)obj).GetShouldSerialize();
 			return false;
 		}
 	}
 
 	/// <summary>
-	/// Same wrapping list as ReferenceDetailList, for SEDDetail and its inner SEDDetailX.
+	/// Same wrapping list as ReferenceDetailList, for SEDDetail and its inner telronex40es.
 	/// </summary>
 	public sealed class SEDDetailList : ICloneable, IList<SEDDetail>, IList
 	{
@@ -499,15 +499,15 @@ namespace nsoftware.InShip
 		}
 
 		/// <summary>
-		/// The cast throws if an element is neither SEDDetail nor SEDDetailX.
+		/// The cast throws if an element is neither SEDDetail nor telronex40es.
 		/// </summary>
 		static object Wrap(object o) {
 			if (o is SEDDetail) return o;
-			return new SEDDetail((SEDDetailX)o);
+			return new SEDDetail((telronex40es)o);
 		}
 
 		static object Unwrap(object o) {
-			if (o is SEDDetailX) return o;
+			if (o is telronex40es) return o;
 			return ((SEDDetail)o).Unwrap();
 		}
 
@@ -566,14 +566,14 @@ namespace nsoftware.InShip
 		}
 
 		IEnumerator IEnumerable.GetEnumerator() {
-			return new Wrapping.WrapEnumerator(m_List.GetEnumerator(), Wrap);
+			return new telronex40fa(m_List.GetEnumerator(), Wrap);
 		}
 
 		/// <summary>
 		/// The copy keeps the source's read-only flag.
 		/// </summary>
 		public object Clone() {
-			nsoftware.core.j2cs.ArrayList m_List = new nsoftware.core.j2cs.ArrayList();
+			nsoftware.core.j2cs.telronex40j m_List = new nsoftware.core.j2cs.telronex40j();
 			for (int i = 0; i < Count; ++i) {
 				m_List.Add(this[i].Clone());
 			}
@@ -587,12 +587,12 @@ namespace nsoftware.InShip
 	{
 		IEnumerator m_Enumerator = null;
 
-		internal SEDDetailEnumerator(IEnumerator enumerator, Wrapping.Proc wrap) {
+		internal SEDDetailEnumerator(IEnumerator enumerator, ObjectTransform wrap) {
 			m_Enumerator = enumerator;
 			Wrap = wrap;
 		}
 
-		private Wrapping.Proc Wrap = null;
+		private ObjectTransform Wrap = null;
 
 		protected object WrapHelper(object o) {
 			return o == null ? null : Wrap(o);
@@ -619,41 +619,41 @@ namespace nsoftware.InShip
 		}
 	}
 	/// <summary>
-	/// Account settings wrapped over an inner USPSAccountX. The Password value is kept in the inner
+	/// Account settings wrapped over an inner telronex40bq. The Password value is kept in the inner
 	/// object and returned by the getter as is.
 	/// </summary>
 	[System.ComponentModel.TypeConverterAttribute(typeof(System.ComponentModel.ExpandableObjectConverter))]
-	public class USPSAccount : ICloneable, IDisposable, Wrapping.IPersistWrap
+	public class USPSAccount : ICloneable, IDisposable, IDescriptiveObject
 	{
-		USPSAccountX obj = null;
+		telronex40bq obj = null;
 
 		public USPSAccount() {
-			obj = new USPSAccountX();
+			obj = new telronex40bq();
 		}
 
-		internal USPSAccount(USPSAccountX obj) {
+		internal USPSAccount(telronex40bq obj) {
 			this.obj = obj;
 		}
 
-		internal USPSAccountX Unwrap() {
+		internal telronex40bq Unwrap() {
 			return obj;
 		}
 
 		[System.ComponentModel.DefaultValue("")]
 		public string AccountNumber {
-			get { return obj.get_AccountNumber(); }
+			get { return obj.d(); }
 			set {
-				try { obj.set_AccountNumber(value); }
-				catch (TELRONEXException e) { throw new InShipException(e); }
+				try { obj.b(value); }
+				catch (telronex40eh e) { throw new InShipException(e); }
 			}
 		}
 
 		[System.ComponentModel.DefaultValue("")]
 		public string Password {
-			get { return obj.get_Password(); }
+			get { return obj.e(); }
 			set {
-				try { obj.set_Password(value); }
-				catch (TELRONEXException e) { throw new InShipException(e); }
+				try { obj.d(value); }
+				catch (telronex40eh e) { throw new InShipException(e); }
 			}
 		}
 
@@ -663,19 +663,19 @@ namespace nsoftware.InShip
 		/// </summary>
 		[System.ComponentModel.DefaultValue("https://secure.shippingapis.com/ShippingAPI.dll")]
 		public string Server {
-			get { return obj.get_Server(); }
+			get { return obj.a(); }
 			set {
-				try { obj.set_Server(value); }
-				catch (TELRONEXException e) { throw new InShipException(e); }
+				try { obj.c(value); }
+				catch (telronex40eh e) { throw new InShipException(e); }
 			}
 		}
 
 		[System.ComponentModel.DefaultValue("")]
 		public string UserId {
-			get { return obj.get_UserId(); }
+			get { return obj.b(); }
 			set {
-				try { obj.set_UserId(value); }
-				catch (TELRONEXException e) { throw new InShipException(e); }
+				try { obj.a(value); }
+				catch (telronex40eh e) { throw new InShipException(e); }
 			}
 		}
 
@@ -686,20 +686,20 @@ namespace nsoftware.InShip
 		}
 
 		public object Clone() {
-			return new USPSAccount((USPSAccountX)obj.Clone());
+			return new USPSAccount((telronex40bq)obj.Clone());
 		}
 
 		[System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)]
 		public string[] GetDescriptiveProps() {
-			if (obj is Wrapping.IPersistWrap)
-				return ((Wrapping.IPersistWrap)obj).GetDescriptiveProps();
+			if (obj is IDescriptiveObject)
+				return ((IDescriptiveObject)obj).GetDescriptiveProps();
 			return new string[0];
 		}
 
 		[System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)]
 		public bool GetShouldSerialize() {
-			if (obj is Wrapping.IPersistWrap)
-				return ((Wrapping.IPersistWrap)obj).GetShouldSerialize();
+			if (obj is IDescriptiveObject)
+				return ((IDescriptiveObject)obj).GetShouldSerialize();
 			return false;
 		}
 	}
@@ -792,11 +792,11 @@ namespace nsoftware.InShip
 
 		static object Wrap(object o) {
 			if (o is USPSAccount) return o;
-			return new USPSAccount((USPSAccountX)o);
+			return new USPSAccount((telronex40bq)o);
 		}
 
 		static object Unwrap(object o) {
-			if (o is USPSAccountX) return o;
+			if (o is telronex40bq) return o;
 			return ((USPSAccount)o).Unwrap();
 		}
 
@@ -856,14 +856,14 @@ namespace nsoftware.InShip
 		}
 
 		IEnumerator IEnumerable.GetEnumerator() {
-			return new Wrapping.WrapEnumerator(m_List.GetEnumerator(), Wrap);
+			return new telronex40fa(m_List.GetEnumerator(), Wrap);
 		}
 
 		/// <summary>
 		/// This is a deep copy that keeps the read-only flag.
 		/// </summary>
 		public object Clone() {
-			nsoftware.core.j2cs.ArrayList m_List = new nsoftware.core.j2cs.ArrayList();
+			nsoftware.core.j2cs.telronex40j m_List = new nsoftware.core.j2cs.telronex40j();
 			for (int i = 0; i < Count; ++i) {
 				m_List.Add(this[i].Clone());
 			}
@@ -877,12 +877,12 @@ namespace nsoftware.InShip
 	{
 		IEnumerator m_Enumerator = null;
 
-		internal USPSAccountEnumerator(IEnumerator enumerator, Wrapping.Proc wrap) {
+		internal USPSAccountEnumerator(IEnumerator enumerator, ObjectTransform wrap) {
 			m_Enumerator = enumerator;
 			Wrap = wrap;
 		}
 
-		private Wrapping.Proc Wrap = null;
+		private ObjectTransform Wrap = null;
 
 		protected object WrapHelper(object o) {
 			return o == null ? null : Wrap(o);

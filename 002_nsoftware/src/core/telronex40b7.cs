@@ -69,38 +69,48 @@ namespace nsoftware.core
 			this.exportType = exportType;
 		}
 
-		public string getDescription() { return description; }
-		public void setDescription(string v) { description = v; }
-		public int getExportType() { return exportType; }
-		public void setExportType(int v) { exportType = v; }
-		public string getFreightClass() { return freightClass; }
-		public void setFreightClass(string v) { freightClass = v; }
-		public bool getFreightIsHazardous() { return freightIsHazardous; }
-		public void setFreightIsHazardous(bool v) { freightIsHazardous = v; }
-		public string getFreightNMFC() { return freightNMFC; }
-		public void setFreightNMFC(string v) { freightNMFC = v; }
-		public string getFreightNMFCSub() { return freightNMFCSub; }
-		public void setFreightNMFCSub(string v) { freightNMFCSub = v; }
-		public int getFreightPackagingType() { return freightPackagingType; }
-		public void setFreightPackagingType(int v) { freightPackagingType = v; }
-		public string getHarmonizedCode() { return harmonizedCode; }
-		public void setHarmonizedCode(string v) { harmonizedCode = v; }
-		public string getManufacturer() { return manufacturer; }
-		public void setManufacturer(string v) { manufacturer = v; }
-		public int getNumberOfPieces() { return numberOfPieces; }
-		public void setNumberOfPieces(int v) { numberOfPieces = v; }
-		public int getQuantity() { return quantity; }
-		public void setQuantity(int v) { quantity = v; }
-		public string getQuantityUnit() { return quantityUnit; }
-		public void setQuantityUnit(string v) { quantityUnit = v; }
-		public string getScheduleBCode() { return scheduleBCode; }
-		public void setScheduleBCode(string v) { scheduleBCode = v; }
-		public string getUnitPrice() { return unitPrice; }
-		public void setUnitPrice(string v) { unitPrice = v; }
-		public string getValue() { return value; }
-		public void setValue(string v) { value = v; }
-		public string getWeight() { return weight; }
-		public void setWeight(string v) { weight = v; }
+		public string n() { return description; }
+		public void n(string v) { description = v; }
+		public int c() { return exportType; }
+		public void c(int v) { exportType = v; }
+		public string p() { return freightClass; }
+		public void p(string v) { freightClass = v; }
+		public bool o() { return freightIsHazardous; }
+		public void o(bool v) { freightIsHazardous = v; }
+		public string a() { return freightNMFC; }
+		public void a(string v) { freightNMFC = v; }
+		public string d() { return freightNMFCSub; }
+		public void d(string v) { freightNMFCSub = v; }
+		public int f() { return freightPackagingType; }
+		public void f(int v) { freightPackagingType = v; }
+		public string j() { return harmonizedCode; }
+		public void j(string v) { harmonizedCode = v; }
+		public string b() { return manufacturer; }
+		public void b(string v) { manufacturer = v; }
+		public int e() { return numberOfPieces; }
+		public void e(int v) { numberOfPieces = v; }
+		public int q() { return quantity; }
+		public void q(int v) { quantity = v; }
+		public string i() { return quantityUnit; }
+		public void i(string v) { quantityUnit = v; }
+		public string h() { return scheduleBCode; }
+		public void h(string v) { scheduleBCode = v; }
+		public string k() { return unitPrice; }
+		public void k(string v) { unitPrice = v; }
+		public string l() { return value; }
+		public void l(string v) { value = v; }
+		public string g() { return weight; }
+		public void f(string v) { weight = v; }
+
+		/// <summary>
+		/// The weight as a whole number (the part before any decimal point), 0 when it is not a
+		/// number.
+		/// </summary>
+		public int m()
+		{
+			decimal w;
+			return decimal.TryParse(weight, System.Globalization.NumberStyles.Number, System.Globalization.CultureInfo.InvariantCulture, out w) ? (int)w : 0;
+		}
 
 		public object Clone()
 		{

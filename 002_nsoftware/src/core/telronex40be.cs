@@ -237,6 +237,22 @@ namespace nsoftware.core
 			return dot < 0 ? 0 : v.Length - dot - 1;
 		}
 
+		/// <summary>
+		/// The character at index.
+		/// </summary>
+		public char c(int index)
+		{
+			return v[index];
+		}
+
+		/// <summary>
+		/// Whether the text ends with the given text.
+		/// </summary>
+		public bool l(string value)
+		{
+			return a().EndsWith(value ?? "", StringComparison.Ordinal);
+		}
+
 		public object Clone()
 		{
 			telronex40be copy = (telronex40be)MemberwiseClone();

@@ -603,7 +603,7 @@ namespace nsoftware.core
 			skip = !a1();
 			if (!skip)
 			{
-				request.m("<DocumentsOnly/>\r\n");
+				request.k("<DocumentsOnly/>\r\n");
 			}
 			int packageCount = ava.a();
 			for (int packageIndex = 0; packageIndex < packageCount; packageIndex++)

@@ -66,6 +66,10 @@ namespace nsoftware.core
 		public bool e() { return (flags & 2) != 0; }
 		public bool d() { return (flags & 4) != 0; }
 		public int c() { return (flags & 16) != 0 ? 2 : (flags & 8) != 0 ? 1 : 0; }
+		/// <summary>
+		/// Flag 8 read as the fourth notification event (UPS: return notification).
+		/// </summary>
+		public bool l() { return (flags & 8) != 0; }
 
 		public object Clone()
 		{

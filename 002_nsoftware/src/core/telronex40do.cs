@@ -140,7 +140,7 @@ namespace nsoftware.core
                 path.k("]");
                 try
                 {
-                    this.ap.o(path.a());
+                    ((telronex40h)this).ap.o(path.a());
                 }
                 catch (telronex40eh)
                 {
@@ -169,7 +169,7 @@ namespace nsoftware.core
                 path.k("]");
                 try
                 {
-                    this.ap.o(path.a());
+                    ((telronex40h)this).ap.o(path.a());
                 }
                 catch (telronex40eh)
                 {
@@ -227,7 +227,7 @@ namespace nsoftware.core
                 path.k("]");
                 try
                 {
-                    this.ap.o(path.a());
+                    ((telronex40h)this).ap.o(path.a());
                 }
                 catch (telronex40eh)
                 {
@@ -262,7 +262,7 @@ namespace nsoftware.core
                 path.k("]");
                 try
                 {
-                    this.ap.o(path.a());
+                    ((telronex40h)this).ap.o(path.a());
                 }
                 catch (telronex40eh)
                 {
@@ -627,9 +627,9 @@ namespace nsoftware.core
             {
                 if (A_0.b())
                 {
-                    return this.ar ? "True" : "False";
+                    return ((telronex40h)this).ar ? "True" : "False";
                 }
-                this.ar = A_0.h();
+                ((telronex40h)this).ar = A_0.h();
                 return telronex40i0.io;
             }
             return base.dv(A_0);

@@ -29,20 +29,29 @@ namespace nsoftware.core
 			this.terms = terms;
 		}
 
-		public string getComments() { return comments; }
-		public void setComments(string value) { comments = value; }
-		public string getDate() { return date; }
-		public void setDate(string value) { date = value; }
-		public string getFreightCharge() { return freightCharge; }
-		public void setFreightCharge(string value) { freightCharge = value; }
-		public string getInsurance() { return insurance; }
-		public void setInsurance(string value) { insurance = value; }
-		public string getNumber() { return number; }
-		public void setNumber(string value) { number = value; }
-		public int getPurpose() { return purpose; }
-		public void setPurpose(int value) { purpose = value; }
-		public int getTerms() { return terms; }
-		public void setTerms(int value) { terms = value; }
+		public string a() { return comments; }
+		public void j(string value) { comments = value; }
+		public string g() { return date; }
+		public void a(string value) { date = value; }
+		public string f() { return freightCharge; }
+		public void f(string value) { freightCharge = value; }
+		public string c() { return insurance; }
+		public void c(string value) { insurance = value; }
+		public string b() { return number; }
+		public void b(string value) { number = value; }
+		public int e() { return purpose; }
+		public void e(int value) { purpose = value; }
+		public int d() { return terms; }
+		public void d(int value) { terms = value; }
+
+		/// <summary>
+		/// Clears every value.
+		/// </summary>
+		public void h()
+		{
+			comments = date = freightCharge = insurance = number = "";
+			purpose = terms = 0;
+		}
 
 		public object Clone()
 		{

@@ -55,5 +55,13 @@ namespace nsoftware.core
 		{
 			k("</" + name + ">\r\n");
 		}
+
+		/// <summary>
+		/// An empty element, such as a flag.
+		/// </summary>
+		public void d(string name)
+		{
+			k("<" + name + "/>\r\n");
+		}
 	}
 }

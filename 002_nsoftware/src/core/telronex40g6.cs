@@ -62,7 +62,7 @@ namespace nsoftware.core
 		protected internal telronex40bj afc;
 		protected internal telronex40ea aff = new telronex40ea();
 		protected internal telronex40a5 afg;
-		protected internal telronex40a5 afn;
+		protected internal telronex40a5 agz;
 		protected internal int afo = 60;
 
 		public telronex40ga d7()
@@ -118,7 +118,7 @@ namespace nsoftware.core
 		/// </summary>
 		public telronex40a5 df()
 		{
-			return afn;
+			return agz;
 		}
 
 		public int ei()
@@ -189,7 +189,7 @@ namespace nsoftware.core
 		private bool CheckServer(object sender, X509Certificate certificate, X509Chain chain, SslPolicyErrors errors)
 		{
 			byte[] encoded = certificate.GetRawCertData();
-			afn = new telronex40a5(encoded);
+			agz = new telronex40a5(encoded);
 			bool[] accept = new bool[] { errors == SslPolicyErrors.None };
 			if (!accept[0] && afb != null && afb.GetEncoded() != null)
 			{

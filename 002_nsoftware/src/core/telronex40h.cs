@@ -13,6 +13,10 @@ namespace nsoftware.core
 	{
 		public telronex40k ap = new telronex40k();
 		/// <summary>
+		/// Lookups with an index filled into the path.
+		/// </summary>
+		protected internal telronex40cc afn = new telronex40cc();
+		/// <summary>
 		/// Whether d(file, content) may replace an existing file.
 		/// </summary>
 		public bool ar = true;
@@ -50,7 +54,7 @@ namespace nsoftware.core
 		{
 			afd.g();
 			afe.g();
-			afn = null;
+			agz = null;
 			afp = 0L;
 			afq = false;
 		}
@@ -202,6 +206,28 @@ namespace nsoftware.core
 		public string a(string path, int index, int subIndex, string subPath)
 		{
 			return aq(path + "[" + (index + 1) + "]/[" + (subIndex + 1) + "]" + subPath);
+		}
+
+		/// <summary>
+		/// Position (from 1) of the occurrence-th child called name under the parser's cursor.
+		/// </summary>
+		public int d(string name, int occurrence)
+		{
+			return q(0, name, occurrence);
+		}
+
+		public string b(string path, int index, int subIndex, string subPath)
+		{
+			return a(path, index, subIndex, subPath);
+		}
+
+		/// <summary>
+		/// Appends the markup of the child at subPosition of the child at position (both from 1)
+		/// of path.
+		/// </summary>
+		public void a(string path, telronex40be target, int position, int subPosition)
+		{
+			target.k(ap.g(path + "[" + position + "]/[" + subPosition + "]"));
 		}
 
 		/// <summary>

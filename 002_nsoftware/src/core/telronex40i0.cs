@@ -47,6 +47,14 @@ namespace nsoftware.core
 			afq = connected;
 		}
 
+		/// <summary>
+		/// A flag as a setting reads it: "True" or "False".
+		/// </summary>
+		public static string a(bool value)
+		{
+			return value ? "True" : "False";
+		}
+
 		public object et()
 		{
 			return w;
@@ -116,7 +124,7 @@ namespace nsoftware.core
 			return string.CompareOrdinal(left ?? "", right ?? "");
 		}
 
-		public static int bd(string text)
+		public int bd(string text)
 		{
 			return text == null ? 0 : text.Length;
 		}

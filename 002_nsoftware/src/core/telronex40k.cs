@@ -219,5 +219,18 @@ namespace nsoftware.core
 		{
 			return cur;
 		}
+
+		/// <summary>
+		/// Path of the cursor from the root, "/" at the root.
+		/// </summary>
+		public string ae()
+		{
+			string path = "";
+			for (XmlNode node = cur; node != null && !(node is XmlDocument); node = node.ParentNode)
+			{
+				path = "/" + node.Name + path;
+			}
+			return path.Length == 0 ? "/" : path;
+		}
 	}
 }

@@ -1,0 +1,17 @@
+using System;
+
+namespace nsoftware.InShip {
+    /// <summary>
+    /// Carries one progress message from the secure connection.
+    /// </summary>
+    public class UpsshipintlSSLStatusEventArgs : System.EventArgs {
+    #region Properties
+
+        public string Message {
+            get { return _Message; }
+        }
+        internal string _Message = null;
+
+    #endregion
+    }
+}
