@@ -4,15 +4,15 @@ using System.Drawing.Design;
 using System.Windows.Forms; 
 
 using nsoftware.InShip;
-using nsoftware.InShip.Internal;
+using nsoftware.core;
 
 namespace nsoftware.InShip {
 	[DefaultEvent("OnSSLStatus")]
 	[LicenseProviderAttribute(typeof(EztrackExtraValues))]
 	public class Eztrack : System.ComponentModel.Component
-		, nsoftware.InShip.Internal.IEztrack
+		, telronex40h2
 	{
-		internal nsoftware.InShip.Internal.EztrackImplementation obj;
+		internal telronex40hv obj;
 
 		private System.ComponentModel.License lob;
 
@@ -61,18 +61,18 @@ namespace nsoftware.InShip {
 			// or the designer will serialize values it thinks were changed. An InShipException
 			// here is ignored, so construction still goes on to licensing.
 			try {
-				obj = new nsoftware.InShip.Internal.EztrackImplementation(this, this);
+				obj = new telronex40hv(this, this);
 
-	            this.obj.SetIdentifierType(0);
-                this.obj.SetPackageIndex(0);
-                this.obj.SetProvider(0);
-                this.obj.SetShipDateEnd("");
-                this.obj.SetShipDateStart("");
-                this.obj.SetShipperAccountNumber("");
-                this.obj.SetTimeout(60);
+	            this.obj.e(0);
+                this.obj.f(0);
+                this.obj.g(0);
+                this.obj.c("");
+                this.obj.b("");
+                this.obj.a("");
+                this.obj.b0(60);
             }
             #pragma warning disable 168
-            catch (nsoftware.InShip.Internal.InShipException e) { }
+            catch (telronex40eh e) { }
             #pragma warning restore 168
 						
 	
@@ -80,12 +80,12 @@ namespace nsoftware.InShip {
 			// The runtime key is checked in this order: designer license, explicit key, then
 			// LicenseManager validation. rtk_pass records that no deferred SetRuntimeLicense is
 			// still owed before the first method call.
-			if (nsoftware.InShip.Internal.ComponentBase.HasDesignerLicense()) {
+			if (telronex40i0.a()) {
                 rtk_pass = true;
             }
             else if (null != rtk) {
 				this.rtk = rtk; 
-                nsoftware.InShip.Internal.LicenseHelper.SetRuntimeLicense(13, typeof(Eztrack), rtk);
+                telronex40g5.a(13, typeof(Eztrack), rtk);
                 rtk_pass = true;
              }
              else if (null != GetHttpContext() && LicenseManager.CurrentContext.UsageMode == LicenseUsageMode.Runtime) {
@@ -96,7 +96,7 @@ namespace nsoftware.InShip {
 				lock(typeof(LicenseManager)) {
 					LicenseContext saveContext = LicenseManager.CurrentContext;
 					try {
-						LicenseManager.CurrentContext = new nsoftware.InShip.Internal.RuntimeLicenseContext();
+						LicenseManager.CurrentContext = new telronex40ei();
 						LicenseManager.LockContext(licenseManagerLock);             
                         LicenseManager.Validate(typeof(Eztrack), this);
 					} catch (System.Exception) {
@@ -141,7 +141,7 @@ namespace nsoftware.InShip {
                 if (null != rtk && rtk.Length > 0) return rtk; 
                 try {
                     int len = 0;
-                    rtk = nsoftware.InShip.Internal.LicenseHelper.GetRuntimeLicense(13, typeof(Eztrack), ref len);
+                    rtk = telronex40g5.a(13, typeof(Eztrack), ref len);
                 } catch (System.Exception) {
                 }
                 return null == rtk ? "" : rtk;
@@ -216,12 +216,12 @@ namespace nsoftware.InShip {
 		public Object SyncRoot {
       // Reads and writes go straight to the implementation object, so this throws if the
       // constructor failed to create obj.
-      get { return obj.GetSyncRoot(); }
-      set { obj.SetSyncRoot(value); }
+      get { return obj.et(); }
+      set { obj.f(value); }
 		}
 		#endregion
 
-		void nsoftware.InShip.Internal.IEztrack.FireError(int errorCode, string description)
+		void telronex40h2.h(int errorCode, string description)
 		{
 			if (OnError != null) {
 				EztrackErrorEventArgs en = new EztrackErrorEventArgs();
@@ -238,15 +238,15 @@ namespace nsoftware.InShip {
                         // at a time.
                         lock (this) {
                             IAsyncResult ar = this.invoker.BeginInvoke(OnError, new object[] { this, en });
-                            while (!ar.IsCompleted) { nsoftware.InShip.Internal.EventPump.PumpEvents(this, 10); };
+                            while (!ar.IsCompleted) { telronex40h3.a(this, 10); };
                             this.invoker.EndInvoke(ar);
                         }
 					}
 					else { OnError(this, en); }
 				}
 				catch (Exception ex) {
-					nsoftware.InShip.Internal.InShipException eex = new nsoftware.InShip.Internal.InShipException(ex, -1, "External application error: " + ex.Message);
-					((nsoftware.InShip.Internal.ComponentBase)obj).SetLastError(eex);
+					telronex40eh eex = new telronex40eh(ex, -1, "External application error: " + ex.Message);
+					((telronex40i0)obj).d(eex);
 				}
 			}
 		}
@@ -262,26 +262,26 @@ namespace nsoftware.InShip {
 					if (this.invoker != null && this.invoker.InvokeRequired) {
                         lock (this) {
                             IAsyncResult ar = this.invoker.BeginInvoke(OnNotification, new object[] { this, en });
-                            while (!ar.IsCompleted) { nsoftware.InShip.Internal.EventPump.PumpEvents(this, 10); };
+                            while (!ar.IsCompleted) { telronex40h3.a(this, 10); };
                             this.invoker.EndInvoke(ar);
                         }
 					}
 					else { OnNotification(this, en); }
 				}
 				catch (Exception ex) {
-					nsoftware.InShip.Internal.InShipException eex = new nsoftware.InShip.Internal.InShipException(ex, -1, "External application error: " + ex.Message);
+					telronex40eh eex = new telronex40eh(ex, -1, "External application error: " + ex.Message);
 					if (OnError != null) {
 						EztrackErrorEventArgs ee = new EztrackErrorEventArgs();
-						ee._ErrorCode = eex.GetCode();
-						ee._Description = eex.GetDescription();
+						ee._ErrorCode = eex.a();
+						ee._Description = eex.b();
 						OnError(this, ee);
 					}
-					((nsoftware.InShip.Internal.ComponentBase)obj).SetLastError(eex);
+					((telronex40i0)obj).d(eex);
 				}
 			}
 		}
 
-		void nsoftware.InShip.Internal.ISSLEvents.SSLServerAuthentication(byte[] certEncoded, string certSubject, string certIssuer, string status, bool[] accept)
+		void telronex40bj.b3(byte[] certEncoded, string certSubject, string certIssuer, string status, bool[] accept)
 		{
 			
 			if (OnSSLServerAuthentication != null) {
@@ -300,27 +300,27 @@ namespace nsoftware.InShip {
 					if (this.invoker != null && this.invoker.InvokeRequired) {
 						lock (this) {
 							IAsyncResult ar = this.invoker.BeginInvoke(OnSSLServerAuthentication, new object[] { this, en });
-							while (!ar.IsCompleted) { nsoftware.InShip.Internal.EventPump.PumpEvents(this, 10); };
+							while (!ar.IsCompleted) { telronex40h3.a(this, 10); };
 							this.invoker.EndInvoke(ar);
 						}
 					}
 					else { OnSSLServerAuthentication(this, en); }
 				}
 				catch (Exception ex) {
-					nsoftware.InShip.Internal.InShipException eex = new nsoftware.InShip.Internal.InShipException(ex, -1, "External application error: " + ex.Message);
+					telronex40eh eex = new telronex40eh(ex, -1, "External application error: " + ex.Message);
 					if (OnError != null) {
 						EztrackErrorEventArgs ee = new EztrackErrorEventArgs();
-						ee._ErrorCode = eex.GetCode();
-						ee._Description = eex.GetDescription();
+						ee._ErrorCode = eex.a();
+						ee._Description = eex.b();
 						OnError(this, ee);
 					}
-					((nsoftware.InShip.Internal.ComponentBase)obj).SetLastError(eex);
+					((telronex40i0)obj).d(eex);
 				}
 				accept[0] = en._Accept;
 			}
 		}
 
-		void nsoftware.InShip.Internal.ISSLEvents.SSLStatus(string message)
+		void telronex40bj.b2(string message)
 		{
 			if (OnSSLStatus != null) {
 				EztrackSSLStatusEventArgs en = new EztrackSSLStatusEventArgs();
@@ -331,21 +331,21 @@ namespace nsoftware.InShip {
 					if (this.invoker != null && this.invoker.InvokeRequired) {
                         lock (this) {
                             IAsyncResult ar = this.invoker.BeginInvoke(OnSSLStatus, new object[] { this, en });
-                            while (!ar.IsCompleted) { nsoftware.InShip.Internal.EventPump.PumpEvents(this, 10); };
+                            while (!ar.IsCompleted) { telronex40h3.a(this, 10); };
                             this.invoker.EndInvoke(ar);
                         }
 					}
 					else { OnSSLStatus(this, en); }
 				}
 				catch (Exception ex) {
-					nsoftware.InShip.Internal.InShipException eex = new nsoftware.InShip.Internal.InShipException(ex, -1, "External application error: " + ex.Message);
+					telronex40eh eex = new telronex40eh(ex, -1, "External application error: " + ex.Message);
 					if (OnError != null) {
 						EztrackErrorEventArgs ee = new EztrackErrorEventArgs();
-						ee._ErrorCode = eex.GetCode();
-						ee._Description = eex.GetDescription();
+						ee._ErrorCode = eex.a();
+						ee._Description = eex.b();
 						OnError(this, ee);
 					}
-					((nsoftware.InShip.Internal.ComponentBase)obj).SetLastError(eex);
+					((telronex40i0)obj).d(eex);
 				}
 			}
 		}
@@ -360,13 +360,13 @@ namespace nsoftware.InShip {
       // Each get wraps the current implementation value in a new object. Changing a property on
       // the returned wrapper may not reach the component, so assign the whole object back through
       // the setter. Setting null is passed through as null.
-      get { Interop.IPWorksAccountType tmp = obj.GetAccount(); return (tmp == null) ? null : new EzAccount(tmp); }
+      get { telronex40cj tmp = obj.k(); return (tmp == null) ? null : new EzAccount(tmp); }
       set {
          try {
-            this.obj.SetAccount(value != null ? value.Unwrap() : null);
+            this.obj.a(value != null ? value.Unwrap() : null);
          }
          #pragma warning disable 168
-         catch (nsoftware.InShip.Internal.InShipException e) { throw new InShipEztrackException(e); }
+         catch (telronex40eh e) { throw new InShipEztrackException(e); }
          #pragma warning restore 168
       }
 		}
@@ -386,13 +386,13 @@ namespace nsoftware.InShip {
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
 		[Browsable(true)]
 		public Firewall Firewall {
-	      get { Interop.IPWorksFirewallType tmp = obj.GetFirewall(); return (tmp == null) ? null : new Firewall(tmp); }
+	      get { telronex40ga tmp = obj.s(); return (tmp == null) ? null : new Firewall(tmp); }
 	      set {
 	         try {
-	            this.obj.SetFirewall(value != null ? value.Unwrap() : null);
+	            this.obj.a(value != null ? value.Unwrap() : null);
 	         }
 	         #pragma warning disable 168
-	         catch (nsoftware.InShip.Internal.InShipException e) { throw new InShipEztrackException(e); }
+	         catch (telronex40eh e) { throw new InShipEztrackException(e); }
 	         #pragma warning restore 168
 	      }
 		}
@@ -408,13 +408,13 @@ namespace nsoftware.InShip {
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
 		[Browsable(true)]
 		public Proxy Proxy {
-	      get { Interop.IPWorksProxyType tmp = obj.GetProxy(); return (tmp == null) ? null : new Proxy(tmp); }
+	      get { telronex40ea tmp = obj.g(); return (tmp == null) ? null : new Proxy(tmp); }
 	      set {
 	         try {
-	            this.obj.SetProxy(value != null ? value.Unwrap() : null);
+	            this.obj.a(value != null ? value.Unwrap() : null);
 	         }
 	         #pragma warning disable 168
-	         catch (nsoftware.InShip.Internal.InShipException e) { throw new InShipEztrackException(e); }
+	         catch (telronex40eh e) { throw new InShipEztrackException(e); }
 	         #pragma warning restore 168
 	      }
 		}
@@ -431,15 +431,15 @@ namespace nsoftware.InShip {
 		[Browsable(true)]
 		public AddressDetail RecipientAddress {
       get {
-				Interop.EzAddressProps tmp = obj.GetRecipientAddress();
+				telronex40at tmp = obj.o();
 				return (tmp == null) ? null : new AddressDetail(tmp);
       }
       set {
          try {
-            this.obj.SetRecipientAddress(value != null ? value.Unwrap() : null);
+            this.obj.a(value != null ? value.Unwrap() : null);
          }
          #pragma warning disable 168
-         catch (nsoftware.InShip.Internal.InShipException e) { throw new InShipEztrackException(e); }
+         catch (telronex40eh e) { throw new InShipEztrackException(e); }
          #pragma warning restore 168
       }
 		}
@@ -457,7 +457,7 @@ namespace nsoftware.InShip {
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
 		public AddressDetail SenderAddress {
       get {
-				Interop.EzAddressProps tmp = obj.GetSenderAddress();
+				telronex40at tmp = obj.e();
 				return (tmp == null) ? null : new AddressDetail(tmp);
       }
 		}
@@ -478,13 +478,13 @@ namespace nsoftware.InShip {
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
 		[Browsable(true)]
 		public Certificate SSLAcceptServerCert {
-      get { Interop.IPWorksCertificateType tmp = obj.GetSSLAcceptServerCert(); return (tmp == null) ? null : new Certificate(tmp); }
+      get { telronex40a5 tmp = obj.r(); return (tmp == null) ? null : new Certificate(tmp); }
       set {
          try {
-            this.obj.SetSSLAcceptServerCert(value != null ? value.Unwrap() : null);
+            this.obj.a(value != null ? value.Unwrap() : null);
          }
          #pragma warning disable 168
-         catch (nsoftware.InShip.Internal.InShipException e) { throw new InShipEztrackException(e); }
+         catch (telronex40eh e) { throw new InShipEztrackException(e); }
          #pragma warning restore 168
       }
 		}
@@ -502,13 +502,13 @@ namespace nsoftware.InShip {
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
 		[Browsable(true)]
 		public Certificate SSLCert {
-      get { Interop.IPWorksCertificateType tmp = obj.GetSSLCert(); return (tmp == null) ? null : new Certificate(tmp); }
+      get { telronex40a5 tmp = obj.m(); return (tmp == null) ? null : new Certificate(tmp); }
       set {
          try {
-            this.obj.SetSSLCert(value != null ? value.Unwrap() : null);
+            this.obj.b(value != null ? value.Unwrap() : null);
          }
          #pragma warning disable 168
-         catch (nsoftware.InShip.Internal.InShipException e) { throw new InShipEztrackException(e); }
+         catch (telronex40eh e) { throw new InShipEztrackException(e); }
          #pragma warning restore 168
       }
 		}
@@ -526,7 +526,7 @@ namespace nsoftware.InShip {
 		[ReadOnly(true)]
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
 		public Certificate SSLServerCert {
-      get { Interop.IPWorksCertificateType tmp = obj.GetSSLServerCert(); return (tmp == null) ? null : new Certificate(tmp); }
+      get { telronex40a5 tmp = obj.v(); return (tmp == null) ? null : new Certificate(tmp); }
 		}
 	    [EditorBrowsable(EditorBrowsableState.Never)]
 		private bool ShouldSerializeSSLServerCert() {
@@ -542,7 +542,7 @@ namespace nsoftware.InShip {
 		public TrackDetailList TrackEvents {
 			// A new list wrapper is built on every read. It describes the package selected by
 			// PackageIndex at the time of the read.
-			get { return new TrackDetailList(obj.GetTrackEvents(), true); }
+			get { return new TrackDetailList(obj.q(), true); }
 		}
 
 		#endregion
@@ -553,12 +553,12 @@ namespace nsoftware.InShip {
 		[Browsable(true)]
 		public EztrackIdentifierTypes IdentifierType {
 			get {
-        return (EztrackIdentifierTypes)obj.GetIdentifierType();
+        return (EztrackIdentifierTypes)obj.f();
 			}
 			set {
-				try { obj.SetIdentifierType((System.Int32)value); }
+				try { obj.e((System.Int32)value); }
          #pragma warning disable 168
-         catch (nsoftware.InShip.Internal.InShipException e) { throw new InShipEztrackException(e); }
+         catch (telronex40eh e) { throw new InShipEztrackException(e); }
          #pragma warning restore 168
 			}
 		}
@@ -572,7 +572,7 @@ namespace nsoftware.InShip {
 		[Description("The number of packages returned for a given tracking number or any other shipment identifier.")]
 		[Browsable(true)]
 		public int PackageCount {
-      get { return obj.GetPackageCount(); }
+      get { return obj.i(); }
 		}
 		#endregion
 		#region PackageIndex
@@ -582,12 +582,12 @@ namespace nsoftware.InShip {
 		[Browsable(true)]
 		public int PackageIndex {
 			get {
-        return obj.GetPackageIndex();
+        return obj.h();
 			}
 			set {
-				try { obj.SetPackageIndex(value); }
+				try { obj.f(value); }
          #pragma warning disable 168
-         catch (nsoftware.InShip.Internal.InShipException e) { throw new InShipEztrackException(e); }
+         catch (telronex40eh e) { throw new InShipEztrackException(e); }
          #pragma warning restore 168
 			}
 		}
@@ -601,7 +601,7 @@ namespace nsoftware.InShip {
 		[Description("References (other than tracking number) assigned to the package at PackageIndex by either  shipper or customer.")]
 		[Browsable(true)]
 		public string PackageReferences {
-      get { return obj.GetPackageReferences(); }
+      get { return obj.j(); }
 		}
 		#endregion
 		#region PackageSignedBy
@@ -612,7 +612,7 @@ namespace nsoftware.InShip {
 		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		[Browsable(true)]
 		public string PackageSignedBy {
-      get { return obj.GetPackageSignedBy(); }
+      get { return obj.n(); }
 		}
 		#endregion
 		#region PackageTrackingNumber
@@ -623,7 +623,7 @@ namespace nsoftware.InShip {
 		[Description("Package\'s tracking number corresponding to the PackageIndex.")]
 		[Browsable(true)]
 		public string PackageTrackingNumber {
-      get { return obj.GetPackageTrackingNumber(); }
+      get { return obj.p(); }
 		}
 		#endregion
 		#region PackageWeight
@@ -634,7 +634,7 @@ namespace nsoftware.InShip {
 		[Description("Weight of the package at PackageIndex.")]
 		[Browsable(true)]
 		public string PackageWeight {
-      get { return obj.GetPackageWeight(); }
+      get { return obj.c(); }
 		}
 		#endregion
 		#region Provider
@@ -644,12 +644,12 @@ namespace nsoftware.InShip {
 		[Browsable(true)]
 		public EztrackProviders Provider {
 			get {
-        return (EztrackProviders)obj.GetProvider();
+        return (EztrackProviders)obj.b();
 			}
 			set {
-				try { obj.SetProvider((System.Int32)value); }
+				try { obj.g((System.Int32)value); }
          #pragma warning disable 168
-         catch (nsoftware.InShip.Internal.InShipException e) { throw new InShipEztrackException(e); }
+         catch (telronex40eh e) { throw new InShipEztrackException(e); }
          #pragma warning restore 168
 			}
 		}
@@ -663,7 +663,7 @@ namespace nsoftware.InShip {
 		[Description("The date on which the package was tendered.")]
 		[DefaultValue("")]
 		public string ShipDate {
-      get { return obj.GetShipDate(); }
+      get { return obj.a(); }
 		}
 		#endregion
 		#region ShipDateEnd
@@ -673,12 +673,12 @@ namespace nsoftware.InShip {
 		[Browsable(true)]
 		public string ShipDateEnd {
 			get {
-        return obj.GetShipDateEnd();
+        return obj.d();
 			}
 			set {
-				try { obj.SetShipDateEnd(value); }
+				try { obj.c(value); }
          #pragma warning disable 168
-         catch (nsoftware.InShip.Internal.InShipException e) { throw new InShipEztrackException(e); }
+         catch (telronex40eh e) { throw new InShipEztrackException(e); }
          #pragma warning restore 168
 			}
 		}
@@ -691,12 +691,12 @@ namespace nsoftware.InShip {
 		[Browsable(true)]
 		public string ShipDateStart {
 			get {
-        return obj.GetShipDateStart();
+        return obj.l();
 			}
 			set {
-				try { obj.SetShipDateStart(value); }
+				try { obj.b(value); }
          #pragma warning disable 168
-         catch (nsoftware.InShip.Internal.InShipException e) { throw new InShipEztrackException(e); }
+         catch (telronex40eh e) { throw new InShipEztrackException(e); }
          #pragma warning restore 168
 			}
 		}
@@ -709,12 +709,12 @@ namespace nsoftware.InShip {
 		[Browsable(true)]
 		public string ShipperAccountNumber {
 			get {
-        return obj.GetShipperAccountNumber();
+        return obj.w();
 			}
 			set {
-				try { obj.SetShipperAccountNumber(value); }
+				try { obj.a(value); }
          #pragma warning disable 168
-         catch (nsoftware.InShip.Internal.InShipException e) { throw new InShipEztrackException(e); }
+         catch (telronex40eh e) { throw new InShipEztrackException(e); }
          #pragma warning restore 168
 			}
 		}
@@ -727,12 +727,12 @@ namespace nsoftware.InShip {
 		[Browsable(true)]
 		public int Timeout {
 			get {
-        return obj.GetTimeout();
+        return obj.ei();
 			}
 			set {
-				try { obj.SetTimeout(value); }
+				try { obj.b0(value); }
          #pragma warning disable 168
-         catch (nsoftware.InShip.Internal.InShipException e) { throw new InShipEztrackException(e); }
+         catch (telronex40eh e) { throw new InShipEztrackException(e); }
          #pragma warning restore 168
 			}
 		}
@@ -746,7 +746,7 @@ namespace nsoftware.InShip {
 		[DefaultValue("")]
 		[Browsable(true)]
 		public string TotalWeight {
-      get { return obj.GetTotalWeight(); }
+      get { return obj.u(); }
 		}
 		#endregion
 
@@ -760,17 +760,17 @@ namespace nsoftware.InShip {
       // before the first call. rtk may be null here. The flag is set whatever the outcome, so this
       // is attempted only once.
       if (! rtk_pass) {
-			  nsoftware.InShip.Internal.LicenseHelper.SetRuntimeLicense(13, typeof(Eztrack), rtk);
+			  telronex40g5.a(13, typeof(Eztrack), rtk);
                rtk_pass = true;
       }
 			// "NodeID" is answered by the library globally and never reaches the implementation
 			// object. Every other string goes to obj.Config.
 			if (configurationString == "NodeID")
-        return nsoftware.InShip.Internal.Global.GetNodeID();
+        return telronex40v.a();
 			else {
-        try { return obj.Config(configurationString); }
+        try { return obj.be(configurationString); }
          #pragma warning disable 168
-         catch (nsoftware.InShip.Internal.InShipException e) { throw new InShipEztrackException(e); }
+         catch (telronex40eh e) { throw new InShipEztrackException(e); }
          #pragma warning restore 168
 			}
 		}
@@ -780,12 +780,12 @@ namespace nsoftware.InShip {
 		/// </summary>
 		public void Reset () {
       if (! rtk_pass) {
-			  nsoftware.InShip.Internal.LicenseHelper.SetRuntimeLicense(13, typeof(Eztrack), rtk);
+			  telronex40g5.a(13, typeof(Eztrack), rtk);
                rtk_pass = true;
       }
-			try { obj.Reset(); }
+			try { obj.t(); }
          #pragma warning disable 168
-         catch (nsoftware.InShip.Internal.InShipException e) { throw new InShipEztrackException(e); }
+         catch (telronex40eh e) { throw new InShipEztrackException(e); }
          #pragma warning restore 168
 		}
 
@@ -796,12 +796,12 @@ namespace nsoftware.InShip {
 		/// </summary>
 		public void TrackShipment (string idValue) {
       if (! rtk_pass) {
-			  nsoftware.InShip.Internal.LicenseHelper.SetRuntimeLicense(13, typeof(Eztrack), rtk);
+			  telronex40g5.a(13, typeof(Eztrack), rtk);
                rtk_pass = true;
       }
-			try { obj.TrackShipment(idValue); }
+			try { obj.d(idValue); }
          #pragma warning disable 168
-         catch (nsoftware.InShip.Internal.InShipException e) { throw new InShipEztrackException(e); }
+         catch (telronex40eh e) { throw new InShipEztrackException(e); }
          #pragma warning restore 168
 		}
 		#endregion
@@ -814,7 +814,7 @@ namespace nsoftware.InShip {
 		{
 			// vl is an out value required by GetRuntimeLicense. Its result is not used here.
 			int vl = 0;
-			nsoftware.InShip.Internal.LicenseWrapper license = null;
+			telronex40ae license = null;
 
 			// With no context there is nothing to validate against, so null is returned.
 			if (null == context) {
@@ -827,7 +827,7 @@ namespace nsoftware.InShip {
 			if (context.UsageMode == LicenseUsageMode.Runtime) {
 				string key = context.GetSavedLicenseKey(type, null);
 				if (null != key) {
-					license = new nsoftware.InShip.Internal.LicenseWrapper(System.Text.Encoding.Default.GetBytes(key + '\0'));
+					license = new telronex40ae(System.Text.Encoding.Default.GetBytes(key + '\0'));
 					Eztrack t = (Eztrack)instance;
 					t.RuntimeLicense = key;
 				}
@@ -842,14 +842,14 @@ namespace nsoftware.InShip {
 			if (license == null) {
 				string key = null;
 				try {
-					key = nsoftware.InShip.Internal.LicenseHelper.GetRuntimeLicense(13, type, ref vl);
+					key = telronex40g5.a(13, type, ref vl);
 				} catch (System.Exception) {
 				}
 				if (null != key) {
 					context.SetSavedLicenseKey(type, key);
 				}
 			}
-			return new nsoftware.InShip.Internal.LicenseWrapper(null);
+			return new telronex40ae(null);
 		}
 	}
 
@@ -857,11 +857,11 @@ namespace nsoftware.InShip {
 
 	/// <exclude/>
 	[System.Runtime.InteropServices.ComVisible(false)]
-	public class AboutEztrackTypeEditor : BaseEditor { 
+	public class AboutEztrackTypeEditor : telronex40av { 
 
         public override Object EditValue(ITypeDescriptorContext context, IServiceProvider provider, Object value) {
 			// 13 is the same component id that is passed to LicenseHelper above.
-			return EditAbout(13, context, provider, value);
+			return a(13, context, provider, value);
 		}
 
 	}

@@ -39,7 +39,7 @@ namespace nsoftware.InShip {
     [DefaultValue("")]
     public string AccessKey {
       get {
-        return obj.GetAccessKey();
+        return obj.g();
       } set {
         // Core errors are rethrown as InShipException, so callers catch only the toolkit's own
         // exception type. All setters below follow this rule.
@@ -55,7 +55,7 @@ namespace nsoftware.InShip {
     [DefaultValue("")]
     public string AccountNumber {
       get {
-        return obj.GetAccountNumber();
+        return obj.f();
       } set {
         try {
           obj.SetAccountNumber( value);
@@ -69,7 +69,7 @@ namespace nsoftware.InShip {
     [DefaultValue("")]
     public string DeveloperKey {
       get {
-        return obj.GetDeveloperKey();
+        return obj.e();
       } set {
         try {
           obj.SetDeveloperKey( value);
@@ -83,7 +83,7 @@ namespace nsoftware.InShip {
     [DefaultValue("")]
     public string MeterNumber {
       get {
-        return obj.GetMeterNumber();
+        return obj.b();
       } set {
         try {
           obj.SetMeterNumber( value);
@@ -97,7 +97,7 @@ namespace nsoftware.InShip {
     [DefaultValue("")]
     public string Password {
       get {
-        return obj.GetPassword();
+        return obj.h();
       } set {
         try {
           obj.SetPassword( value);
@@ -111,7 +111,7 @@ namespace nsoftware.InShip {
     [DefaultValue("")]
     public string Server {
       get {
-        return obj.GetServer();
+        return obj.a();
       } set {
         try {
           obj.SetServer( value);
@@ -125,7 +125,7 @@ namespace nsoftware.InShip {
     [DefaultValue("")]
     public string UserId {
       get {
-        return obj.GetUserId();
+        return obj.d();
       } set {
         try {
           obj.SetUserId( value);

@@ -490,7 +490,7 @@ namespace nsoftware.core
             }
             try
             {
-                output = new nsoftware.core.j2cs.telronex40e(fileName);
+                output = new nsoftware.core.j2cs.FileOutputStream(fileName);
             }
             catch (System.IO.IOException)
             {

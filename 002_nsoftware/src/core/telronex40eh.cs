@@ -20,6 +20,14 @@ namespace nsoftware.core
 			this.code = code;
 		}
 
+		/// <summary>
+		/// The same error raised again.
+		/// </summary>
+		public telronex40eh(telronex40eh error) : base(error.Message, error)
+		{
+			code = error.code;
+		}
+
 		public int a()
 		{
 			return code;

@@ -630,11 +630,4 @@ namespace nsoftware.core
 		}
 	} //main class
 
-	internal class telronex40dr : telronex40c4
-	{
-		public telronex40dr(object owner, object context) : base(owner, context)
-		{
-		}
-	} //main class
-
 } //package
