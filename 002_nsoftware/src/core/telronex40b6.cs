@@ -83,6 +83,14 @@ namespace nsoftware.core
     {
       return ap;
     }
+
+    /// <summary>
+    /// The password sent with the USERID in the rate requests.
+    /// </summary>
+    public string cc()
+    {
+      return ay.e();
+    }
     
     public string b2()
     {
