@@ -44,6 +44,14 @@ namespace nsoftware.core
 		public void e(string value) { zipCode = value; }
 		public string e() { return countryCode; }
 		public void a(string value) { countryCode = value; }
+		/// <summary>
+		/// ZIP code before the "-" ("12345-6789" gives "12345").
+		/// </summary>
+		public string i() { int dash = zipCode.IndexOf('-'); return dash < 0 ? zipCode : zipCode.Substring(0, dash); }
+		/// <summary>
+		/// ZIP+4 part after the "-", "" when there is none.
+		/// </summary>
+		public string k() { int dash = zipCode.IndexOf('-'); return dash < 0 ? "" : zipCode.Substring(dash + 1); }
 		public int f() { return flags; }
 		public void a(int value) { flags = value; }
 		public bool l() { return (flags & 1) != 0; }

@@ -1078,7 +1078,7 @@ namespace nsoftware.core{
 			request.a("ToProvince", aym.j());
 			request.a("ToCountry", aym.e(), true);
 			request.a("ToPostalCode", aym.d(), true);
-			request.a("ToPOBoxFlag", aym.f() ? "Y" : "N");
+			request.a("ToPOBoxFlag", (aym.f() & 2) != 0 ? "Y" : "N");
 			request.a("ToPhone", ayn.a());
 			request.a("ToFax", ayn.b());
 			request.a("ToEmail", ayn.e());

@@ -253,6 +253,30 @@ namespace nsoftware.core
 			return a().EndsWith(value ?? "", StringComparison.Ordinal);
 		}
 
+		/// <summary>
+		/// Index of the last occurrence of the text, or -1.
+		/// </summary>
+		public int j(string value)
+		{
+			return a().LastIndexOf(value, StringComparison.Ordinal);
+		}
+
+		/// <summary>
+		/// Keeps the first length characters.
+		/// </summary>
+		public void a(int length)
+		{
+			a(0, length);
+		}
+
+		/// <summary>
+		/// Equal to the given text, ignoring case.
+		/// </summary>
+		public bool e(string value)
+		{
+			return n(value);
+		}
+
 		public object Clone()
 		{
 			telronex40be copy = (telronex40be)MemberwiseClone();

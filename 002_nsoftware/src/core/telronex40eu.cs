@@ -9,6 +9,14 @@ namespace nsoftware.core
 	internal class telronex40eu : telronex40be
 	{
 		/// <summary>
+		/// Starts the request, with the XML declaration first when declaration is set.
+		/// </summary>
+		public void a(bool declaration)
+		{
+			m(declaration ? "<?xml version=\"1.0\" encoding=\"utf-8\"?>\r\n" : "");
+		}
+
+		/// <summary>
 		/// An empty value writes nothing.
 		/// </summary>
 		public void a(string name, string value)
