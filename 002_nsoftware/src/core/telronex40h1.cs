@@ -82,12 +82,12 @@ namespace nsoftware.core
 			if (azh.a() > 0)
 			{
 				telronex40aq first = (telronex40aq)azh.d(0);
-				azi.m(first.GetCompany());
-				azg.d(first.GetAddress1());
-				azg.f(first.GetAddress2());
-				azg.b(first.GetCity());
-				azg.c(first.GetState());
-				azg.e(first.GetZipCode());
+				azi.m(first.k());
+				azg.d(first.f());
+				azg.f(first.h());
+				azg.b(first.a());
+				azg.c(first.j());
+				azg.e(first.c());
 			}
 		}
 
