@@ -102,7 +102,9 @@ namespace FedEx
             string ns = request.NamespaceURI;
             try
             {
-                if (T(request, "WebAuthenticationDetail/UserCredential/Key") == "" || T(request, "WebAuthenticationDetail/UserCredential/Password") == "" || T(request, "ClientDetail/AccountNumber") == "")
+                // A user credential, or the CSP credential alone when a CSP user registers.
+                string credential = Child(request, "WebAuthenticationDetail/UserCredential") != null ? "UserCredential" : "CspCredential";
+                if (T(request, "WebAuthenticationDetail/" + credential + "/Key") == "" || T(request, "WebAuthenticationDetail/" + credential + "/Password") == "" || T(request, "ClientDetail/AccountNumber") == "")
                 {
                     throw new Refusal(1000, "Authentication Failed");
                 }
