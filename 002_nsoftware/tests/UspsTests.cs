@@ -236,6 +236,47 @@ namespace nsoftware.Tests
             Assert.Equal("C207", ship.obj.be("CarrierRoute"));
         }
 
+        Uspsshipintl Abroad()
+        {
+            Uspsshipintl intl = new Uspsshipintl();
+            SignIn(intl.USPSAccount);
+            Fill(intl.SenderAddress, "100 Main Street", "Albany", "NY", "12207");
+            Fill(intl.SenderContact, "Sam", "Sender");
+            Fill(intl.RecipientAddress, "10 Downing Street", "London", "", "SW1A 2AA");
+            intl.RecipientAddress.CountryCode = "Great Britain";
+            Fill(intl.RecipientContact, "Ann", "Smith");
+            intl.Packages.Add(new PackageDetail { Weight = "2 lbs 8 oz", ShippingLabelFile = Path.Combine(folder, "intl.png") });
+            intl.CustomsItems.Add(new CommodityDetail { Description = "Book", Quantity = 2, Value = "12.50", Weight = "1 lbs 0 oz" });
+            return intl;
+        }
+
+        [Fact]
+        public void InternationalLabelIsWrittenWithItsPostage()
+        {
+            Uspsshipintl intl = Abroad();
+            intl.ServiceType = ServiceTypes.stUSPSPriorityMailInternational;
+            intl.obj.t();
+            Assert.StartsWith("CP", intl.Packages[0].TrackingNumber);
+            Assert.EndsWith("US", intl.Packages[0].TrackingNumber);
+            Assert.Equal("72.00", intl.Packages[0].NetCharge);  // 24 + 3 lbs x 3.20 x country group 5
+            Assert.Equal("25.00", intl.TotalValue);
+            Assert.Equal(0x89, File.ReadAllBytes(Path.Combine(folder, "intl.png"))[0]);
+            Assert.True(File.Exists(Path.Combine(folder, "intl.page2.png")));
+        }
+
+        [Fact]
+        public void CustomsFormIsWrittenForTheItems()
+        {
+            Uspsshipintl intl = Abroad();
+            intl.CustomsFormFile = Path.Combine(folder, "cn22.png");
+            intl.InstructionsFile = Path.Combine(folder, "cn22-instructions.png");
+            intl.obj.g();
+            Assert.StartsWith("LZ", intl.BarcodeNumber);
+            Assert.Equal("25.00", intl.TotalValue);
+            Assert.True(File.Exists(intl.CustomsFormFile));
+            Assert.Equal(0x89, intl.InstructionsB[0]);
+        }
+
         Uspsmgr Manager(string passPhrase)
         {
             Uspsmgr manager = new Uspsmgr();
