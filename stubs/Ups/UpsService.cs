@@ -157,10 +157,9 @@ namespace Ups
                 List<XmlElement> docs = new List<XmlElement>();
                 foreach (string part in parts)
                 {
-                    string text = part.Trim();
-                    if (text.Length == 0) continue;
+                    if (part.Trim().Length == 0) continue;
                     XmlDocument doc = new XmlDocument();
-                    try { doc.LoadXml("<?xml" + text); }
+                    try { doc.LoadXml("<?xml" + part); }
                     catch (XmlException ex) { throw new Refusal("10001", "The XML document is not well formed: " + ex.Message); }
                     docs.Add(doc.DocumentElement);
                 }
@@ -184,7 +183,7 @@ namespace Ups
             }
             catch (Refusal r)
             {
-                return "<?xml version=\"1.0\"?><" + answer + "><Response><ResponseStatusCode>0</ResponseStatusCode><ResponseStatusDescription>Failure</ResponseStatusDescription><Error><ErrorSeverity>Hard</ErrorSeverity><ErrorCode>" + r.Code + "</ErrorCode>" + X("ErrorDescription", r.Message) + "</Error></Response></" + answer + ">";
+                return "<?xml version=\"1.0\"?><" + answer + "><Response><ResponseStatusCode>0</ResponseStatusCode><ResponseStatusDescription>Failure</ResponseStatusDescription><Error><ErrorSeverity>Hard</ErrorSeverity><ErrorCode>" + r.Code + "</ErrorCode>" + X("ErrorDescription", r.Message.TrimEnd('.')) + "</Error></Response></" + answer + ">";
             }
         }
 
@@ -596,7 +595,9 @@ namespace Ups
         static string Charges(Shipment s)
         {
             decimal transport = s.Parcels.Sum(p => p.Transport), options = s.Options + s.Parcels.Sum(p => p.Options);
-            string r = "<ShipmentCharges>" + Money("TransportationCharges", transport) + Money("ServiceOptionsCharges", options) + Money("TotalCharges", transport + options) + "</ShipmentCharges>";
+            string r = Money("TransportationCharges", transport) + Money("ServiceOptionsCharges", options) + Money("TotalCharges", transport + options);
+            // A booking groups them as the shipment's charges; a rated shipment carries them as they are.
+            if (s.Id != null) r = "<ShipmentCharges>" + r + "</ShipmentCharges>";
             if (s.Negotiated) r += "<NegotiatedRates><NetSummaryCharges>" + Money("GrandTotal", Math.Round((transport + options) * 0.85m, 2)) + "</NetSummaryCharges></NegotiatedRates>";
             return r + "<BillingWeight><UnitOfMeasurement><Code>" + s.Unit + "</Code></UnitOfMeasurement>" + X("Weight", s.Parcels.Sum(p => p.Billing).ToString(Inv)) + "</BillingWeight>";
         }
@@ -651,6 +652,7 @@ namespace Ups
             Party p = new Party();
             if (e == null) return p;
             p.Name = T(e, nameElement);
+            if (p.Name == "") p.Name = T(e, "AttentionName");
             List<XmlElement> lines = All(E(e, "Address"), "AddressLine").ToList();
             p.Line1 = lines.Count > 0 ? lines[0].InnerText.Trim() : T(e, "Address/AddressLine1");
             p.Line2 = lines.Count > 1 ? lines[1].InnerText.Trim() : T(e, "Address/AddressLine2");

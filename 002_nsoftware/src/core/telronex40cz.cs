@@ -356,87 +356,87 @@ namespace nsoftware.core
 			request.k("</TimeInTransitRequest>\r\n");
 			t(request.a());
 			s("/TimeInTransitResponse/Response/");
-			d(this.GetResponseValue("/PickupDate"));
-			f(this.GetResponseValue("/TransitFrom/AddressArtifactFormat/PoliticalDivision3"));
-			arp.b(this.GetResponseValue("/TransitFrom/AddressArtifactFormat/PoliticalDivision2"));
-			arp.c(this.GetResponseValue("/TransitFrom/AddressArtifactFormat/PoliticalDivision1"));
-			arp.a(this.GetResponseValue("/TransitFrom/AddressArtifactFormat/CountryCode"));
-			arp.e(this.GetResponseValue("/TransitFrom/AddressArtifactFormat/PostcodePrimaryLow"));
-			e(this.GetResponseValue("/TransitTo/AddressArtifactFormat/PoliticalDivision3"));
-			aro.b(this.GetResponseValue("/TransitTo/AddressArtifactFormat/PoliticalDivision2"));
-			aro.c(this.GetResponseValue("/TransitTo/AddressArtifactFormat/PoliticalDivision1"));
-			aro.a(this.GetResponseValue("/TransitTo/AddressArtifactFormat/CountryCode"));
-			aro.e(this.GetResponseValue("/TransitTo/AddressArtifactFormat/PostcodePrimaryLow"));
-			b(this.GetResponseValue("/ShipmentWeight/Weight"));
+			d(this.GetTransitValue("/PickupDate"));
+			f(this.GetTransitValue("/TransitFrom/AddressArtifactFormat/PoliticalDivision3"));
+			arp.b(this.GetTransitValue("/TransitFrom/AddressArtifactFormat/PoliticalDivision2"));
+			arp.c(this.GetTransitValue("/TransitFrom/AddressArtifactFormat/PoliticalDivision1"));
+			arp.a(this.GetTransitValue("/TransitFrom/AddressArtifactFormat/CountryCode"));
+			arp.e(this.GetTransitValue("/TransitFrom/AddressArtifactFormat/PostcodePrimaryLow"));
+			e(this.GetTransitValue("/TransitTo/AddressArtifactFormat/PoliticalDivision3"));
+			aro.b(this.GetTransitValue("/TransitTo/AddressArtifactFormat/PoliticalDivision2"));
+			aro.c(this.GetTransitValue("/TransitTo/AddressArtifactFormat/PoliticalDivision1"));
+			aro.a(this.GetTransitValue("/TransitTo/AddressArtifactFormat/CountryCode"));
+			aro.e(this.GetTransitValue("/TransitTo/AddressArtifactFormat/PostcodePrimaryLow"));
+			b(this.GetTransitValue("/ShipmentWeight/Weight"));
 			// The list size is updated only when the response contains one; an empty value keeps
 			// the current setting.
-			skip = bd(this.GetResponseValue("/MaximumListSize")) <= 0;
+			skip = bd(this.GetTransitValue("/MaximumListSize")) <= 0;
 			if (!skip)
 			{
-				e(int.Parse(this.GetResponseValue("/MaximumListSize")));
+				e(int.Parse(this.GetTransitValue("/MaximumListSize")));
 			}
-			senderCountryName.m(this.GetResponseValue("/TransitFrom/AddressArtifactFormat/Country"));
-			recipientCountryName.m(this.GetResponseValue("/TransitTo/AddressArtifactFormat/Country"));
-			disclaimer.m(this.GetResponseValue("/Disclaimer"));
+			senderCountryName.m(this.GetTransitValue("/TransitFrom/AddressArtifactFormat/Country"));
+			recipientCountryName.m(this.GetTransitValue("/TransitTo/AddressArtifactFormat/Country"));
+			disclaimer.m(this.GetTransitValue("/Disclaimer"));
 			// AutoDutyCode 01 through 09 maps to a duty label. Any other code, including an empty
 			// one, leaves the previous duty type in place.
-			skip = !(f(this.GetResponseValue("/AutoDutyCode"), "01") == 0);
+			skip = !(f(this.GetTransitValue("/AutoDutyCode"), "01") == 0);
 			if (!skip)
 			{
 				dutyType.m("Dutiable");
 			}
 			else
 			{
-				skip = !(f(this.GetResponseValue("/AutoDutyCode"), "02") == 0);
+				skip = !(f(this.GetTransitValue("/AutoDutyCode"), "02") == 0);
 				if (!skip)
 				{
 					dutyType.m("Non-Dutiable");
 				}
 				else
 				{
-					skip = !(f(this.GetResponseValue("/AutoDutyCode"), "03") == 0);
+					skip = !(f(this.GetTransitValue("/AutoDutyCode"), "03") == 0);
 					if (!skip)
 					{
 						dutyType.m("Low-value");
 					}
 					else
 					{
-						skip = !(f(this.GetResponseValue("/AutoDutyCode"), "04") == 0);
+						skip = !(f(this.GetTransitValue("/AutoDutyCode"), "04") == 0);
 						if (!skip)
 						{
 							dutyType.m("Courier Remission");
 						}
 						else
 						{
-							skip = !(f(this.GetResponseValue("/AutoDutyCode"), "05") == 0);
+							skip = !(f(this.GetTransitValue("/AutoDutyCode"), "05") == 0);
 							if (!skip)
 							{
 								dutyType.m("Gift");
 							}
 							else
 							{
-								skip = !(f(this.GetResponseValue("/AutoDutyCode"), "06") == 0);
+								skip = !(f(this.GetTransitValue("/AutoDutyCode"), "06") == 0);
 								if (!skip)
 								{
 									dutyType.m("Military");
 								}
 								else
 								{
-									skip = !(f(this.GetResponseValue("/AutoDutyCode"), "07") == 0);
+									skip = !(f(this.GetTransitValue("/AutoDutyCode"), "07") == 0);
 									if (!skip)
 									{
 										dutyType.m("Exception");
 									}
 									else
 									{
-										skip = !(f(this.GetResponseValue("/AutoDutyCode"), "08") == 0);
+										skip = !(f(this.GetTransitValue("/AutoDutyCode"), "08") == 0);
 										if (!skip)
 										{
 											dutyType.m("Line Release");
 										}
 										else
 										{
-											skip = !(f(this.GetResponseValue("/AutoDutyCode"), "09") == 0);
+											skip = !(f(this.GetTransitValue("/AutoDutyCode"), "09") == 0);
 											if (!skip)
 											{
 												dutyType.m("Section 321 Low Value");
@@ -508,6 +508,14 @@ namespace nsoftware.core
 				service.h(GetServiceSummaryValue("/EstimatedArrival/PickupTime", index));
 				avb.Add(service);
 			}
+		}
+		
+		/// <summary>
+		/// A value of the time-in-transit reply, which carries them under TransitResponse.
+		/// </summary>
+		private string GetTransitValue(string path)
+		{
+			return this.b("/TimeInTransitResponse/TransitResponse", path);
 		}
 		
 		private string GetServiceSummaryValue(string path, int index)
