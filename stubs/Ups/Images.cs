@@ -34,7 +34,7 @@ namespace Ups
                     g.FillRectangle(Brushes.Black, x, y, 2, 90);
                     x += 8;
                 }
-                g.DrawString("TRACKING #: " + trackingNumber, large, Brushes.Black, 20, y + 100);
+                g.DrawString("TRK# " + trackingNumber, large, Brushes.Black, 20, y + 100);
             });
         }
 
