@@ -28,17 +28,22 @@ Public Module dataSyncUtilities
             prnGrid.DocumentName = strTitle
             AddHandler prnGrid.PrintPage, _
                 Sub(sender As Object, e As PrintPageEventArgs)
+                    ' The page is drawn in points (72 to the inch); its margins come in hundredths
+                    ' of an inch.
+                    e.Graphics.PageUnit = GraphicsUnit.Point
+                    Dim rctPage As New RectangleF(e.MarginBounds.Left * 0.72F, e.MarginBounds.Top * 0.72F, _
+                                                  e.MarginBounds.Width * 0.72F, e.MarginBounds.Height * 0.72F)
                     Dim fntBold As New Font(dgvPrint.Font, FontStyle.Bold)
-                    Dim sngLine As Single = dgvPrint.Font.GetHeight(e.Graphics) + 4
-                    Dim sngTop As Single = e.MarginBounds.Top
+                    Dim sngLine As Single = dgvPrint.Font.GetHeight(e.Graphics) + 3
+                    Dim sngTop As Single = rctPage.Top
                     Dim colsPrint = (From col As DataGridViewColumn In dgvPrint.Columns _
                                      Where col.Visible Order By col.DisplayIndex).ToList
-                    Dim sngScale As Single = e.MarginBounds.Width / colsPrint.Sum(Function(col) col.Width)
+                    Dim sngScale As Single = rctPage.Width / colsPrint.Sum(Function(col) col.Width)
 
                     ' The title and the headers are repeated on every page.
-                    e.Graphics.DrawString(strTitle, fntBold, Brushes.Black, e.MarginBounds.Left, sngTop)
+                    e.Graphics.DrawString(strTitle, fntBold, Brushes.Black, rctPage.Left, sngTop)
                     sngTop += sngLine * 2
-                    Dim sngLeft As Single = e.MarginBounds.Left
+                    Dim sngLeft As Single = rctPage.Left
                     For Each col In colsPrint
                         e.Graphics.DrawString(col.HeaderText, fntBold, Brushes.Black, _
                                               New RectangleF(sngLeft, sngTop, col.Width * sngScale, sngLine))
@@ -50,11 +55,11 @@ Public Module dataSyncUtilities
                     ' is left out.
                     While intRow < dgvPrint.Rows.Count
                         If Not dgvPrint.Rows(intRow).IsNewRow Then
-                            If sngTop + sngLine > e.MarginBounds.Bottom Then
+                            If sngTop + sngLine > rctPage.Bottom Then
                                 e.HasMorePages = True
                                 Exit Sub
                             End If
-                            sngLeft = e.MarginBounds.Left
+                            sngLeft = rctPage.Left
                             For Each col In colsPrint
                                 e.Graphics.DrawString(Convert.ToString(dgvPrint.Rows(intRow).Cells(col.Index).FormattedValue), _
                                                       dgvPrint.Font, Brushes.Black, _
