@@ -22,4 +22,7 @@ if [ -z "${DISPLAY:-}" ]; then
   Xvfb "$DISPLAY" -screen 0 1280x1024x24 & pids+=($!)
   sleep 1
 fi
-MONO_IOMAP=all mono 001_dataSync/src/bin/Debug/net48/dataSync.exe
+# The program writes its labels to c:\VelroRia\<order>.gif; Mono takes that as a file name in the
+# working folder, so the program runs in the data folder.
+exe=$PWD/001_dataSync/src/bin/Debug/net48/dataSync.exe
+cd "$data" && mono "$exe"

@@ -6,5 +6,5 @@ cd "$(dirname "$0")"
 runner=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 status=0
 mono "$runner" 002_nsoftware/tests/bin/Debug/net48/nsoftware.Tests.dll || status=1
-MONO_IOMAP=all xvfb-run -a mono "$runner" 001_dataSync/tests/bin/Debug/net48/dataSync.Tests.dll || status=1
+xvfb-run -a mono "$runner" 001_dataSync/tests/bin/Debug/net48/dataSync.Tests.dll || status=1
 exit $status
