@@ -176,6 +176,8 @@ Partial Public Class Form1
 
         '*** CALLANEX MANUFACTURERS (VENDORS) ***
         '*** CALLANEX MANUFACTURERS TO ASPDOTNETSTOREFRONT MANUFACTURERS ***
+        ' Fill appends, so the vendors of an earlier run are cleared first.
+        dsCCVendors.Clear()
         daGetCCVendors.Fill(dsCCVendors)
         ' This holds the number of vendor rows read, set before any insert runs. It does not
         ' change if the batch is rolled back.
@@ -373,7 +375,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Runs one sync step on freshly set connections. A step reports its own errors, but its
     ''' Finally can still fail (no transaction to end when Open failed), so that is logged here
-    ''' and the run goes on with the next step. Four steps fill the progress bar.
+    ''' and the run goes on with the next step.
     ''' </summary>
     Private Sub CompareStep(ByVal fnStep As Func(Of Boolean))
 
@@ -383,8 +385,6 @@ Partial Public Class Form1
         Catch ex As Exception
             LogError(ex.ToString)
         End Try
-        ProgressBar1.Increment(ProgressBar1.Maximum \ 4)
-        ProgressBar1.Refresh()
 
     End Sub
 

@@ -82,6 +82,10 @@ Partial Public Class Form1
 
             For Each dr1 In dsGetCCSubProducts.Tables(0).Rows
 
+                ' Each row looks its ids up afresh, so none is kept from an earlier row.
+                intProductID = 0
+                intVariantID = 0
+
                 ' Lookups try MatrixPLU first, then Item_No, then PLU, and the first one that
                 ' returns a row wins. The command has to carry the open transaction because
                 ' SqlClient rejects commands on a connection that has a pending local transaction
@@ -206,6 +210,9 @@ Partial Public Class Form1
                 ' Only Standard header items are inserted. Other types are skipped without being
                 ' listed as not imported.
                 If dr2("ItemType") = "Standard" Then
+
+                    intProductID = 0
+                    intVariantID = 0
 
                     MMPLUProdLUSelCmd.Parameters("@CC_PLU").Value = dr2("MatrixPLU")
                     MMPLUProdLUSelCmd.Transaction = trnProductsUpdate
