@@ -165,7 +165,7 @@ Partial Public Class Form1
                     ' Packages.Add would append and Item(0) would still be the first order's
                     ' package.
                     Upsship1.Reset()
-                    Upsship1.UPSAccount.Server = "https://onlinetools.ups.com/ups.app/xml/ShipConfirm"
+                    Upsship1.UPSAccount.Server = My.Settings.UPSServer
                     Upsship1.UPSAccount.AccessKey = "YOUR_UPS_ACCESS_KEY"
                     Upsship1.UPSAccount.AccountNumber = "YOUR_UPS_ACCOUNT_NUMBER"
                     Upsship1.UPSAccount.UserId = "YOUR_UPS_USER_ID"
@@ -362,7 +362,7 @@ Partial Public Class Form1
     Private Sub ShowOrderDetails(ByVal strOrderNumber As String)
 
         For Each lblValue As Label In New Label() {Label17, Label18, Label19, Label20, Label21, Label22, Label24, _
-                                                    Label25, Label29, Label30, Label32, Label34, Label36}
+                                                    Label25, Label29, Label30, Label32, Label34}
             lblValue.Text = ""
         Next
         dgvOrderItems.Rows.Clear()
@@ -370,8 +370,7 @@ Partial Public Class Form1
 
         Dim strOrderNum As String = Replace(strOrderNumber, "'", "''")
         Dim xmlOrder As New XmlDocument()
-        xmlOrder.XmlResolver = Nothing
-        xmlOrder.LoadXml(WSItoSQL("<AspDotNetStorefrontImport><Query Name='GetOrderDetails' RowName='row'><SQL><![CDATA[select OrderNumber, CustomerID, Email, ShippingLastName, ShippingFirstName, ShippingAddress1, ShippingAddress2, ShippingSuite, ShippingCity, ShippingState, ShippingZip, ShippingMethod, ShippingPhone, OrderDate, OrderWeight, ShippingTrackingNumber from Orders WHERE OrderNumber = '" & strOrderNum & "']]></SQL></Query></AspDotNetStorefrontImport>"))
+        xmlOrder.LoadXml(WSItoSQL("<AspDotNetStorefrontImport><Query Name='GetOrderDetails' RowName='row'><SQL><![CDATA[select OrderNumber, CustomerID, Email, ShippingLastName, ShippingFirstName, ShippingAddress1, ShippingAddress2, ShippingSuite, ShippingCity, ShippingState, ShippingZip, ShippingMethod, ShippingPhone, OrderDate, OrderWeight from Orders WHERE OrderNumber = '" & strOrderNum & "']]></SQL></Query></AspDotNetStorefrontImport>"))
         Dim xmlRow As XmlNode = xmlOrder.SelectSingleNode("//row")
         If xmlRow Is Nothing Then Exit Sub
 
@@ -388,10 +387,8 @@ Partial Public Class Form1
         Label25.Text = xmlRow("shippingmethod").InnerText
         Label32.Text = xmlRow("orderdate").InnerText
         Label34.Text = xmlRow("orderweight").InnerText
-        Label36.Text = xmlRow("shippingtrackingnumber").InnerText
 
         Dim xmlItems As New XmlDocument()
-        xmlItems.XmlResolver = Nothing
         xmlItems.LoadXml(WSItoSQL("<AspDotNetStorefrontImport><Query Name='GetOrderItems' RowName='row'><SQL><![CDATA[select OrderedProductName, Quantity, ChosenColor, ChosenSize, OrderedProductSKU from OrderItems WHERE OrderNumber = '" & strOrderNum & "']]></SQL></Query></AspDotNetStorefrontImport>"))
         For Each xmlItem As XmlNode In xmlItems.SelectNodes("//row")
             dgvOrderItems.Rows.Add(xmlItem("orderedproductname").InnerText, xmlItem("quantity").InnerText, _
@@ -407,7 +404,6 @@ Partial Public Class Form1
         ' (SendThisUPS), so it is not listed again.
         Try
             Dim xmlOrders As New XmlDocument()
-            xmlOrders.XmlResolver = Nothing
             xmlOrders.LoadXml(WSItoSQL("<AspDotNetStorefrontImport><Query Name='GetOrderNums' RowName='row'><SQL><![CDATA[select OrderNumber from Orders WHERE IsNew = 1 ORDER BY OrderNumber]]></SQL></Query></AspDotNetStorefrontImport>"))
             lbxNewOrders.Items.Clear()
             For Each xmlOrderNumber As XmlNode In xmlOrders.SelectNodes("//row/ordernumber")
@@ -459,12 +455,11 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub lbxOrders_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbxNewOrders.SelectedIndexChanged, lbxLabelsToPrint.SelectedIndexChanged
+    Private Sub lbxNewOrders_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbxNewOrders.SelectedIndexChanged
 
-        ' Shows the order picked in either list: a new order, or the shipped order behind a label
-        ' with its tracking number. New Orders allows several; the box shows the first of them.
+        ' New Orders allows several; the box shows the first of them.
         Try
-            ShowOrderDetails(CType(sender, ListBox).SelectedItem)
+            ShowOrderDetails(lbxNewOrders.SelectedItem)
         Catch ex As Exception
             MsgBox("Order Details: " & ex.Message)
             LogError(ex.ToString)
@@ -474,8 +469,8 @@ Partial Public Class Form1
 
     Private Sub btnViewPrintLabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnViewPrintLabel.Click
 
-        ' Shows the selected order's label, as SendThisUPS saved it, in a print preview, from which
-        ' it is printed.
+        ' Prints the selected order's label, as SendThisUPS saved it, and shows it in a print
+        ' preview.
         If lbxLabelsToPrint.SelectedItem Is Nothing Then Exit Sub
         Try
             Using imgLabel As Image = Image.FromFile("c:\VelroRia\" & lbxLabelsToPrint.SelectedItem & ".gif")
@@ -485,6 +480,7 @@ Partial Public Class Form1
                         Sub(senderPage As Object, ePage As Printing.PrintPageEventArgs)
                             ePage.Graphics.DrawImage(imgLabel, ePage.MarginBounds.Location)
                         End Sub
+                    prnLabel.Print()
                     dlgLabel.Document = prnLabel
                     dlgLabel.ShowDialog()
                 End Using
@@ -503,7 +499,6 @@ Partial Public Class Form1
             File.Delete("c:\VelroRia\" & strOrderNumber & ".gif")
         Next
         lbxLabelsToPrint.Items.Clear()
-        ShowOrderDetails(Nothing)
 
     End Sub
 

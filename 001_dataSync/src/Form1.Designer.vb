@@ -453,6 +453,8 @@ Partial Class Form1
         'dtpShipDate
         '
         Me.dtpShipDate.CustomFormat = " "
+        Me.dtpShipDate.ShowCheckBox = True
+        Me.dtpShipDate.Checked = False
         Me.dtpShipDate.Location = New System.Drawing.Point(10, 491)
         Me.dtpShipDate.Name = "dtpShipDate"
         Me.dtpShipDate.Size = New System.Drawing.Size(200, 20)

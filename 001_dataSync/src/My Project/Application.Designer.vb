@@ -25,5 +25,15 @@ Namespace My
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = Global.dataSync.Form1
         End Sub
+
+        ''' <summary>
+        ''' Main starts the program with GDI+ text: with the other text renderer Mono sizes the
+        ''' bordered value labels of Order Details too short to draw their text.
+        ''' </summary>
+        Protected Shared Shadows ReadOnly Property UseCompatibleTextRendering() As Boolean
+            Get
+                Return True
+            End Get
+        End Property
     End Class
 End Namespace

@@ -125,6 +125,15 @@ Namespace My
                 Return CType(Me("MailServerPort"),Integer)
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8091/ups.app/xml/ShipConfirm")>  _
+        Public ReadOnly Property UPSServer() As String
+            Get
+                Return CType(Me("UPSServer"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
