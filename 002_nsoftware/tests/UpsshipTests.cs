@@ -1,3 +1,5 @@
+using System;
+using System.Collections.Generic;
 using System.ComponentModel;
 using nsoftware.InShip;
 using Xunit;
@@ -34,6 +36,43 @@ namespace nsoftware.Tests
                 Assert.Throws<InShipLicenseException>(() => ups.GetShipmentLabels());
                 Assert.Equal("", ups.Packages[0].TrackingNumber);
             }
+        }
+
+        // Each component's first public call ends in the licence refusal, whichever way its
+        // constructor tests for a licence already in effect.
+        [Fact]
+        public void EveryComponentRefusesWithoutLicence()
+        {
+            Dictionary<string, Action> calls = new Dictionary<string, Action> {
+                { "Ezaddress", () => new Ezaddress().Config("x") },
+                { "Ezrates", () => new Ezrates().Config("x") },
+                { "Ezship", () => new Ezship().Config("x") },
+                { "Eztrack", () => new Eztrack().Config("x") },
+                { "Fedexaddress", () => new Fedexaddress().Config("x") },
+                { "Fedexmgr", () => new Fedexmgr().Subscribe() },
+                { "Fedexrates", () => new Fedexrates().Config("x") },
+                { "Fedextrack", () => new Fedextrack().Config("x") },
+                { "Shiprequest", () => new Shiprequest().Config("x") },
+                { "Upsaddress", () => new Upsaddress().Config("x") },
+                { "Upsfreightrates", () => new Upsfreightrates().Config("x") },
+                { "Upsfreightship", () => new Upsfreightship().Config("x") },
+                { "Upsrates", () => new Upsrates().Config("x") },
+                { "Upsshipintl", () => new Upsshipintl().Config("x") },
+                { "Upstrack", () => new Upstrack().Config("x") },
+                { "Uspsaddress", () => new Uspsaddress().Config("x") },
+                { "Uspsmgr", () => new Uspsmgr().Config("x") },
+                { "Uspsrates", () => new Uspsrates().Config("x") },
+                { "Uspsship", () => new Uspsship().Config("x") },
+                { "Uspsshipintl", () => new Uspsshipintl().Config("x") },
+                { "Uspstrack", () => new Uspstrack().Config("x") },
+            };
+            List<string> passed = new List<string>();
+            foreach (KeyValuePair<string, Action> call in calls)
+            {
+                try { call.Value(); passed.Add(call.Key); }
+                catch (InShipLicenseException) { }
+            }
+            Assert.Empty(passed);
         }
     }
 }

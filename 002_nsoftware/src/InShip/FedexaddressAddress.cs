@@ -126,7 +126,7 @@ public class Fedexaddress : System.ComponentModel.Component, telronex40ib {
 
     // Licensing has four paths: no check needed, an explicit key, a swapped context, or a plain
     // Validate call.
-    if (!telronex40i0.a()) {
+    if (telronex40i0.a()) {
       this.rtk_pass = true;
     } else if (rtk != null) {
       this.rtk = rtk;

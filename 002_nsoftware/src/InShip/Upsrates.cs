@@ -75,7 +75,7 @@ namespace nsoftware.InShip {
 
 			// rtk_pass is set on every path except the LicenseManager ones. Public methods then
 			// run the rtk step lazily on first use.
-			if (!telronex40i0.a())
+			if (telronex40i0.a())
 			{
 				rtk_pass = true;
 			}

@@ -79,9 +79,9 @@ namespace nsoftware.InShip {
 			}
 			catch (telronex40eh e) { }
 
-			// If this check fails, licensing is skipped entirely and every method call goes ahead
+			// If this check passes, licensing is skipped entirely and every method call goes ahead
 			// without a key check.
-			if (!(telronex40i0.a())) {
+			if (telronex40i0.a()) {
 				rtk_pass = true;
 			} else if (rtk != null) {
 				// An explicit key takes precedence over any key from the license manager. It is
