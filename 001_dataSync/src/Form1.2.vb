@@ -541,30 +541,32 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Copies the product images named by an old product id (e.g. 123.jpg) from a chosen folder
-    ''' into a second chosen folder, named by the new id SFImageLU holds for it (e.g. 456.jpg).
-    ''' Images with no new id are not copied; the first folder is left as it was.
+    ''' Renames the product images in the chosen folder from their old product id (e.g. 123.jpg)
+    ''' to the new id SFImageLU holds for it (e.g. 456.jpg); images with no new id keep their
+    ''' names. Each goes through a temporary name first, so a new id that is another image's old
+    ''' id overwrites nothing.
     ''' </summary>
     Private Sub MigrateImages()
 
-        FolderBrowserDialog1.Description = "Folder with the images under the old product IDs"
         If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
-        Dim strOldFolder As String = FolderBrowserDialog1.SelectedPath
-        FolderBrowserDialog1.Description = "Folder for the images under the new product IDs"
-        If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
-        Dim strNewFolder As String = FolderBrowserDialog1.SelectedPath
+        Dim strFolder As String = FolderBrowserDialog1.SelectedPath
+        Dim lstRenamed As New List(Of String)
 
         Try
             dbConnMM.Open()
-            For Each strImage As String In Directory.GetFiles(strOldFolder)
+            For Each strImage As String In Directory.GetFiles(strFolder)
                 Dim strOldProdID As String = Path.GetFileNameWithoutExtension(strImage)
                 If IsNumeric(strOldProdID) Then
                     GetImageProdID.Parameters("@OldProductID").Value = CInt(strOldProdID)
                     Dim objNewProdID As Object = GetImageProdID.ExecuteScalar()
                     If Not objNewProdID Is Nothing Then
-                        File.Copy(strImage, Path.Combine(strNewFolder, objNewProdID.ToString & Path.GetExtension(strImage)), True)
+                        lstRenamed.Add(Path.Combine(strFolder, objNewProdID.ToString & Path.GetExtension(strImage)))
+                        File.Move(strImage, lstRenamed(lstRenamed.Count - 1) & ".migrating")
                     End If
                 End If
+            Next
+            For Each strImage As String In lstRenamed
+                File.Move(strImage & ".migrating", strImage)
             Next
         Catch ex As Exception
             MsgBox("Migrate Images: " & ex.Message)

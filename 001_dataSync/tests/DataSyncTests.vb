@@ -206,22 +206,21 @@ Public Class DataSyncTests
         Next
         Dim strProducts = Rows("AspDotNetStorefront", "SELECT Name, ProductID FROM Product")
         Dim strNewIDs = {"Tee", "Cap"}.Select(Function(strName) strProducts.Single(Function(strRow) strRow.StartsWith(strName & "|")).Split("|"c)(1)).ToArray
-        Dim strOld As String = Directory.CreateDirectory(Path.Combine(strDir, "old")).FullName
-        Dim strNew As String = Directory.CreateDirectory(Path.Combine(strDir, "new")).FullName
-        File.WriteAllText(Path.Combine(strOld, "1.jpg"), "tee")
-        File.WriteAllText(Path.Combine(strOld, "2.gif"), "cap")
-        File.WriteAllText(Path.Combine(strOld, "9.jpg"), "gone")
+        Dim strImages As String = Directory.CreateDirectory(Path.Combine(strDir, "images")).FullName
+        File.WriteAllText(Path.Combine(strImages, "1.jpg"), "tee")
+        File.WriteAllText(Path.Combine(strImages, "2.gif"), "cap")
+        File.WriteAllText(Path.Combine(strImages, "9.jpg"), "gone")
 
         frm.btnMigrateImages.Visible = True
-        AnswerFolderDialogs(strOld, strNew)
+        AnswerFolderDialogs(strImages)
         frm.btnMigrateImages.PerformClick()
 
         Assert.Equal({"Tee|1|" & strNewIDs(0), "Cap|2|" & strNewIDs(1)}, _
                      Rows("MiddleMan", "SELECT ProductName, OldProductID, NewProductID FROM SFImageLU ORDER BY OldProductID"))
-        Assert.Equal({strNewIDs(1) & ".gif", strNewIDs(0) & ".jpg"}, _
-                     Directory.GetFiles(strNew).Select(Function(strFile) Path.GetFileName(strFile)).OrderBy(Function(strFile) strFile).ToArray)
-        Assert.Equal("tee", File.ReadAllText(Path.Combine(strNew, strNewIDs(0) & ".jpg")))
-        Assert.Equal("cap", File.ReadAllText(Path.Combine(strNew, strNewIDs(1) & ".gif")))
+        Assert.Equal({strNewIDs(1) & ".gif", strNewIDs(0) & ".jpg", "9.jpg"}, _
+                     Directory.GetFiles(strImages).Select(Function(strFile) Path.GetFileName(strFile)).OrderBy(Function(strFile) strFile).ToArray)
+        Assert.Equal("tee", File.ReadAllText(Path.Combine(strImages, strNewIDs(0) & ".jpg")))
+        Assert.Equal("cap", File.ReadAllText(Path.Combine(strImages, strNewIDs(1) & ".gif")))
 
     End Sub
 
