@@ -102,6 +102,8 @@ namespace Usps
                     int eq = pair.IndexOf('=');
                     if (eq > 0) form[Unescape(pair.Substring(0, eq))] = Unescape(pair.Substring(eq + 1));
                 }
+                // Web Tools also takes API and XML in the query string of a GET.
+                if (form.Count == 0) foreach (string key in ctx.Request.QueryString.AllKeys) if (key != null) form[key] = ctx.Request.QueryString[key];
                 string method = ctx.Request.QueryString["method"] ?? ctx.Request.Url.AbsolutePath.TrimEnd('/').Substring(ctx.Request.Url.AbsolutePath.TrimEnd('/').LastIndexOf('/') + 1);
                 lock (labels) reply = Answer(form, method);
             }
