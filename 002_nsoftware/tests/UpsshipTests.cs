@@ -4,6 +4,10 @@ using System.ComponentModel;
 using nsoftware.InShip;
 using Xunit;
 
+// Mono now and then crashes or hangs when these tests build components on several threads at
+// once, so they run one at a time.
+[assembly: CollectionBehavior(DisableTestParallelization = true)]
+
 namespace nsoftware.Tests
 {
     public class UpsshipTests
