@@ -4,15 +4,6 @@ namespace nsoftware.InShip {
   /// <summary>The exception that is thrown when an exceptional condition has occurred.</summary>
   [System.Serializable]
   public class InShipEzaddressException : InShipException {
-   public InShipEzaddressException() : base() {}
-   public InShipEzaddressException(string msg) : base(msg) { }
-   public InShipEzaddressException(string msg, System.Exception e) : base(msg, e) { }
-   protected InShipEzaddressException(System.Runtime.Serialization.SerializationInfo info, System.Runtime.Serialization.StreamingContext context) : base(info, context) { }
-
-   [System.Security.Permissions.SecurityPermissionAttribute(System.Security.Permissions.SecurityAction.Demand, SerializationFormatter=true)]
-   public override void GetObjectData(System.Runtime.Serialization.SerializationInfo info, System.Runtime.Serialization.StreamingContext context) {
-    base.GetObjectData(info, context);
-   }
 
    /// <summary>
    /// Wraps a core exception so callers only see the public exception hierarchy.

@@ -4,15 +4,6 @@ namespace nsoftware.InShip {
   /// <summary>The exception that is thrown when an exceptional condition has occurred.</summary>
   [System.Serializable]
   public class InShipEztrackException : InShipException {
-   public InShipEztrackException() : base() {}
-   public InShipEztrackException(string msg) : base(msg) { }
-   public InShipEztrackException(string msg, System.Exception e) : base(msg, e) { }
-   protected InShipEztrackException(System.Runtime.Serialization.SerializationInfo info, System.Runtime.Serialization.StreamingContext context) : base(info, context) { }
-
-   [System.Security.Permissions.SecurityPermissionAttribute(System.Security.Permissions.SecurityAction.Demand, SerializationFormatter=true)]
-   public override void GetObjectData(System.Runtime.Serialization.SerializationInfo info, System.Runtime.Serialization.StreamingContext context) {
-    base.GetObjectData(info, context);
-   }
 
    /// <summary>
    /// Wraps a core exception so callers only see the public exception hierarchy.
