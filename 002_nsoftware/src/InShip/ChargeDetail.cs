@@ -6,13 +6,9 @@ namespace nsoftware.InShip {
 /// One charge of a freight reply: its code, description and value, read from the core record.
 /// </summary>
 [TypeConverter(typeof(ExpandableObjectConverter))]
-public class ChargeDetail : System.ICloneable, System.IDisposable
+public class ChargeDetail : System.ICloneable
 {
   private nsoftware.core.telronex40g4 obj = null;
-
-  public ChargeDetail() {
-    obj = new nsoftware.core.telronex40g4();
-  }
 
   internal ChargeDetail(nsoftware.core.telronex40g4 obj) {
     this.obj = obj;
@@ -35,10 +31,6 @@ public class ChargeDetail : System.ICloneable, System.IDisposable
   [DefaultValue("")]
   public string Value {
     get { return obj.b(); }
-  }
-
-  public void Dispose() {
-    obj = null;
   }
 
   public object Clone() {

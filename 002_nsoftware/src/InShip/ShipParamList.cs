@@ -7,11 +7,9 @@ namespace nsoftware.InShip {
 /// A parameter of the request: a name and its value.
 /// </summary>
 [TypeConverter(typeof(ExpandableObjectConverter))]
-public class ShipParam : ICloneable {
+public class ShipParam {
   private telronex40bu obj = new telronex40bu();
 
-  public ShipParam() {
-  }
   public ShipParam(string name, string value) {
     obj.b(name);
     obj.a(value);
@@ -21,8 +19,6 @@ public class ShipParam : ICloneable {
 
   public string Name { get { return obj.b(); } set { obj.b(value); } }
   public string Value { get { return obj.a(); } set { obj.a(value); } }
-
-  public object Clone() { return new ShipParam((telronex40bu)obj.Clone()); }
 }
 
 public sealed class ShipParamList : WrappedList<ShipParam> {

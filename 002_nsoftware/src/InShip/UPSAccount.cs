@@ -5,13 +5,9 @@ using nsoftware.core;
 namespace nsoftware.InShip{
 	/// <summary>Login information for UPS.</summary>
 	[TypeConverter(typeof(ExpandableObjectConverter))]
-	public class UPSAccount : ICloneable, IDisposable {
+	public class UPSAccount {
 
 		private telronex40bb obj = null;
-		/// <summary>Initializes a new instance of the UPSAccount class.</summary>
-		public UPSAccount() {
-			obj = new telronex40bb();
-		}
 
 		internal UPSAccount(telronex40bb obj) {
 			this.obj = obj;
@@ -94,19 +90,6 @@ namespace nsoftware.InShip{
 					throw new InShipException(ex);
 				}
 			}
-		}
-
-		/// <summary>Close or release any files, handles, sockets, etc. that the current object is holding.</summary>
-		public void Dispose() {
-			if (obj != null && obj is IDisposable) {
-				((IDisposable)obj).Dispose();
-			}
-			obj = null;
-		}
-
-		/// <summary>Copies an object.</summary>
-		public Object Clone() {
-			return new UPSAccount((telronex40bb)obj.Clone());
 		}
 	}
 }
