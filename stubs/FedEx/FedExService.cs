@@ -32,7 +32,6 @@ namespace FedEx
             public string TrackingNumber, Account, Service, Packaging, Units, Weight, Recipient;
             public XmlElement From, To;
             public DateTime Shipped, Due;
-            public int Count;
         }
 
         static readonly CultureInfo Inv = CultureInfo.InvariantCulture;
@@ -393,7 +392,6 @@ namespace FedEx
             string master = T(shipment, "MasterTrackingId/TrackingNumber");
             lock (booked)
             {
-                booking.Count = booked.Count;
                 long number = (Hash(booking.Account + T(shipment, "Recipient/Address/PostalCode") + booking.Shipped.ToString("s", Inv) + T(item, "SequenceNumber")) + 7919L * booked.Count) % 1000000000000L;
                 booking.TrackingNumber = (service >= 5 ? 600000000000L + number % 100000000000L : number).ToString("000000000000", Inv);
                 booked[booking.TrackingNumber] = booking;

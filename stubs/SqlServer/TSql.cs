@@ -20,7 +20,6 @@ namespace SqlServer
         public bool Is(string w) { return (K == TK.Word || K == TK.Op) && string.Equals(T, w, StringComparison.OrdinalIgnoreCase); }
         public bool IsName { get { return (K == TK.Word && T[0] != '@') || K == TK.Quoted; } }
         public string Name { get { return K == TK.Quoted ? T.Substring(1, T.Length - 2).Replace("]]", "]").Replace("\"\"", "\"") : T; } }
-        public override string ToString() { return T; }
     }
 
     /// <summary>An error the stand-in reports to the client as a SQL Server error.</summary>
@@ -292,7 +291,7 @@ namespace SqlServer
     /// <summary>Runs T-SQL for one connection (or one procedure call) against the connection's SQLite database.</summary>
     sealed class Exec
     {
-        public SqliteConnection Db; public Catalogs Cats; public string Catalog; public bool NoCount, InProc;
+        public SqliteConnection Db; public Catalogs Cats; public string Catalog; public bool NoCount;
         public Dictionary<string, object> Vars = new Dictionary<string, object>(StringComparer.OrdinalIgnoreCase);
         public List<Result> Results = new List<Result>();
         public int ReturnStatus; bool returned;
@@ -367,7 +366,7 @@ namespace SqlServer
         /// <summary>Runs a procedure with the given (name or position, value) arguments in its own catalog.</summary>
         public Exec Call(Proc p, List<KeyValuePair<string, object>> args)
         {
-            var x = new Exec { Db = Db, Cats = Cats, Catalog = p.Catalog, InProc = true };
+            var x = new Exec { Db = Db, Cats = Cats, Catalog = p.Catalog };
             for (int i = 0; i < args.Count; i++)
             {
                 var pp = args[i].Key == null ? (i < p.Params.Count ? p.Params[i] : null)

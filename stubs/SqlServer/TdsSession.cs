@@ -189,7 +189,6 @@ namespace SqlServer
                 if (proc.Equals("sp_executesql", StringComparison.OrdinalIgnoreCase))
                 {
                     if (ps.Count == 0) throw new SqlError("Procedure expects parameter '@statement'.", 201);
-                    x.InProc = true;
                     foreach (var p in ps.Skip(2)) x.Vars[p.Name] = Exec.Bindable(p.Value);
                     x.RunBatch(Convert.ToString(ps[0].Value));
                 }

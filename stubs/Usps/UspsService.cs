@@ -33,7 +33,7 @@ namespace Usps
 
         class Label
         {
-            public string Number, Service, FromName, FromCity, FromState, FromZip, ToName, ToCity, ToState, ToZip, Account;
+            public string Number, FromCity, FromState, FromZip, ToName, ToCity, ToState, ToZip, Account;
             public DateTime Date;
             public int Days;
             public decimal Postage;
@@ -360,11 +360,11 @@ namespace Usps
             }
         }
 
-        Label Book(string prefix, string service, XmlElement r, string fromName, string toName, string fromZip, string toZip, string fromCity, string fromState, string toCity, string toState, decimal postage, string account, bool international)
+        Label Book(string prefix, string toName, string fromZip, string toZip, string fromCity, string fromState, string toCity, string toState, decimal postage, string account, bool international)
         {
             var label = new Label
             {
-                Number = Number(prefix, fromZip, toZip, international), Service = service, FromName = fromName, ToName = toName, FromZip = fromZip, ToZip = toZip,
+                Number = Number(prefix, fromZip, toZip, international), ToName = toName, FromZip = fromZip, ToZip = toZip,
                 FromCity = fromCity, FromState = fromState, ToCity = toCity, ToState = toState, Postage = postage, Account = account, Date = DateTime.Today
             };
             label.Days = international ? 6 : 1 + Zone(Zip5(fromZip).Length == 5 ? fromZip : "00000", Zip5(toZip).Length == 5 ? toZip : "99999") / 3;
@@ -385,7 +385,7 @@ namespace Usps
             string fromName = merch ? T(r, "CustomerName") : (T(r, "FromName") + T(r, "FromFirstName") + " " + T(r, "FromLastName")).Trim();
             string toName = merch ? T(r, "RetailerName") : (T(r, "ToName") + T(r, "ToFirstName") + " " + T(r, "ToLastName")).Trim();
             string service = express ? "Express Mail" : merch ? "Merchandise Return" : T(r, "ServiceType");
-            Label label = Book(express ? "EA" : kind.StartsWith("Signature") ? "9402" : "9400", service, r, fromName, toName, fromZip, toZip,
+            Label label = Book(express ? "EA" : kind.StartsWith("Signature") ? "9402" : "9400", toName, fromZip, toZip,
                 merch ? T(r, "CustomerCity") : T(r, "FromCity"), merch ? T(r, "CustomerState") : T(r, "FromState"), merch ? T(r, "PDUCity") : T(r, "ToCity"), merch ? T(r, "PDUState") : T(r, "ToState"),
                 postage, "", express);
             string prefix = express ? (hold ? "EMHFP" : "EM") : kind.StartsWith("Signature") ? "SignatureConfirmation" : "DeliveryConfirmation";
@@ -416,7 +416,7 @@ namespace Usps
             var reply = new StringBuilder("<" + root + ">");
             if (kind.StartsWith("Customs"))
             {
-                Label form = Book("LZ", kind, r, fromName, toName, T(r, "FromZip5"), "", T(r, "FromCity"), T(r, "FromState"), T(r, "ToCity"), country, 0, "", true);
+                Label form = Book("LZ", toName, T(r, "FromZip5"), "", T(r, "FromCity"), T(r, "FromState"), T(r, "ToCity"), country, 0, "", true);
                 string image = Png(kind.Contains("CN22") ? "CN22 CUSTOMS DECLARATION" : "CP72 CUSTOMS DECLARATION", form.Number, new[] { fromName, T(r, "FromCity") }, new[] { T(r, "ToAddress1"), T(r, "ToCity"), country }, Money(total) + " USD");
                 reply.Append(E("CustomsBarcodeNumber", form.Number) + E("TotalValue", Money(total)));
                 if (kind.Contains("CN22")) reply.Append(E("CN22V2FormImage", image) + E("CN22V2InstructionsImage", image));
@@ -427,7 +427,7 @@ namespace Usps
             int id = kind.StartsWith("Express") ? 1 : kind.StartsWith("Priority") ? 2 : 13;
             string service = id == 1 ? "Express Mail International" : id == 2 ? "Priority Mail International" : "First-Class Mail International";
             decimal postage = (id == 1 ? 30m : id == 2 ? 24m : 6m) + Math.Max(1, Math.Ceiling(pounds)) * (id == 1 ? 4.10m : id == 2 ? 3.20m : 1.60m) * Group(country);
-            Label label = Book(id == 1 ? "EC" : id == 2 ? "CP" : "LC", service, r, fromName, toName, T(r, "FromZip5"), "", T(r, "FromCity"), T(r, "FromState"), T(r, "ToCity"), country, postage, "", true);
+            Label label = Book(id == 1 ? "EC" : id == 2 ? "CP" : "LC", toName, T(r, "FromZip5"), "", T(r, "FromCity"), T(r, "FromState"), T(r, "ToCity"), country, postage, "", true);
             string labelImage = Png(service, label.Number, new[] { fromName, T(r, "FromAddress2"), T(r, "FromCity") + " " + T(r, "FromState") + " " + T(r, "FromZip5") },
                 new[] { toName, T(r, "ToAddress1"), T(r, "ToCity") + " " + T(r, "ToPostalCode"), country }, pounds.ToString("0.##", Inv) + " lb");
             reply.Append(E("Postage", Money(postage)) + E("TotalValue", Money(total)) + E("SDRValue", Money(Math.Round(total * 0.7m, 2))) + E("BarcodeNumber", label.Number) + E("LabelImage", labelImage)
@@ -562,7 +562,7 @@ namespace Usps
                         return E("Zone", zone) + "<Postage>" + E("MailService", Classes[classId]) + E("Rate", Money(rate)) + "</Postage>";
                     if (account.Balance < rate) throw new Refusal("1103", "Insufficient postage: the balance is " + Money(account.Balance) + ".");
                     account.Balance -= rate;
-                    Label label = Book(classId == 3 ? "EA" : "9405", Classes[classId], r, T(r, "FromName"), T(r, "ToName"), T(r, "FromPostalCode"), T(r, "ToPostalCode"),
+                    Label label = Book(classId == 3 ? "EA" : "9405", T(r, "ToName"), T(r, "FromPostalCode"), T(r, "ToPostalCode"),
                         T(r, "FromCity"), T(r, "FromState"), T(r, "ToCity"), T(r, "ToState").Length > 0 ? T(r, "ToState") : T(r, "ToCountryCode"), rate, accountId, classId == 3);
                     string image = Png(Classes[classId], label.Number, new[] { T(r, "FromName"), T(r, "ReturnAddress1"), T(r, "FromCity") + " " + T(r, "FromState") + " " + T(r, "FromPostalCode") },
                         new[] { T(r, "ToName"), T(r, "ToAddress1"), T(r, "ToCity") + " " + T(r, "ToState") + " " + T(r, "ToPostalCode") }, T(r, "WeightOz") + " oz");
