@@ -39,6 +39,8 @@ Public Class DataSyncTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
 
+        ' Closing the form leaves its Timer1 running; unticked, its countdown stops.
+        frm.cbxTimer.Checked = False
         frm.Close()
         smtpServer.Stop()
         sqlServer.Stop()
