@@ -19,7 +19,7 @@ using System.Xml;
 
 namespace FedEx
 {
-    public class FedExService
+    public class FedExService : Stubs.HttpStandIn
     {
         class Refusal : Exception
         {
@@ -35,45 +35,15 @@ namespace FedEx
         }
 
         static readonly CultureInfo Inv = CultureInfo.InvariantCulture;
-        readonly int port;
         readonly Dictionary<string, Shipment> booked = new Dictionary<string, Shipment>();
-        HttpListener listener;
-        Thread loop;
 
-        public FedExService(int port)
+        public FedExService(int port) : base(port)
         {
-            this.port = port;
         }
 
         public string Url { get { return "http://127.0.0.1:" + port + "/web-services"; } }
 
-        public void Start()
-        {
-            listener = new HttpListener();
-            listener.Prefixes.Add("http://127.0.0.1:" + port + "/");
-            listener.Start();
-            loop = new Thread(Serve) { IsBackground = true };
-            loop.Start();
-        }
-
-        public void Stop()
-        {
-            listener.Close();
-            loop.Join();
-        }
-
-        void Serve()
-        {
-            while (true)
-            {
-                HttpListenerContext ctx;
-                try { ctx = listener.GetContext(); }
-                catch (Exception) { return; }  // the listener was closed
-                ThreadPool.QueueUserWorkItem(_ => Handle(ctx));
-            }
-        }
-
-        void Handle(HttpListenerContext ctx)
+        protected override void Handle(HttpListenerContext ctx)
         {
             string reply;
             try

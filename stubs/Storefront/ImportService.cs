@@ -15,17 +15,13 @@ using System.Xml;
 
 namespace Storefront
 {
-    public class ImportService
+    public class ImportService : Stubs.HttpStandIn
     {
         const string SoapNs = "http://schemas.xmlsoap.org/soap/envelope/";
-        readonly int port;
         readonly string conn, user, password;
-        HttpListener listener;
-        Thread loop;
 
-        public ImportService(int port, string conn, string user, string password)
+        public ImportService(int port, string conn, string user, string password) : base(port)
         {
-            this.port = port;
             this.conn = conn;
             this.user = user;
             this.password = password;
@@ -33,33 +29,7 @@ namespace Storefront
 
         public string Url { get { return "http://127.0.0.1:" + port + "/ipx.asmx"; } }
 
-        public void Start()
-        {
-            listener = new HttpListener();
-            listener.Prefixes.Add("http://127.0.0.1:" + port + "/");
-            listener.Start();
-            loop = new Thread(Serve) { IsBackground = true };
-            loop.Start();
-        }
-
-        public void Stop()
-        {
-            listener.Close();
-            loop.Join();
-        }
-
-        void Serve()
-        {
-            while (true)
-            {
-                HttpListenerContext ctx;
-                try { ctx = listener.GetContext(); }
-                catch (Exception) { return; }  // the listener was closed
-                ThreadPool.QueueUserWorkItem(_ => Handle(ctx));
-            }
-        }
-
-        void Handle(HttpListenerContext ctx)
+        protected override void Handle(HttpListenerContext ctx)
         {
             try
             {

@@ -20,7 +20,7 @@ using System.Xml;
 
 namespace Ups
 {
-    public class UpsService
+    public class UpsService : Stubs.HttpStandIn
     {
         class Refusal : Exception
         {
@@ -76,48 +76,18 @@ namespace Ups
         };
 
         static readonly CultureInfo Inv = CultureInfo.InvariantCulture;
-        readonly int port;
         readonly object sync = new object();
         readonly Dictionary<string, Shipment> pending = new Dictionary<string, Shipment>();
         readonly Dictionary<string, Shipment> booked = new Dictionary<string, Shipment>();
         int serial;
-        HttpListener listener;
-        Thread loop;
 
-        public UpsService(int port)
+        public UpsService(int port) : base(port)
         {
-            this.port = port;
         }
 
         public string Url { get { return "http://127.0.0.1:" + port + "/"; } }
 
-        public void Start()
-        {
-            listener = new HttpListener();
-            listener.Prefixes.Add(Url);
-            listener.Start();
-            loop = new Thread(Serve) { IsBackground = true };
-            loop.Start();
-        }
-
-        public void Stop()
-        {
-            listener.Close();
-            loop.Join();
-        }
-
-        void Serve()
-        {
-            while (true)
-            {
-                HttpListenerContext ctx;
-                try { ctx = listener.GetContext(); }
-                catch (Exception) { return; }  // the listener was closed
-                ThreadPool.QueueUserWorkItem(_ => Handle(ctx));
-            }
-        }
-
-        void Handle(HttpListenerContext ctx)
+        protected override void Handle(HttpListenerContext ctx)
         {
             string path = ctx.Request.Url.AbsolutePath.TrimEnd('/');
             string body = new StreamReader(ctx.Request.InputStream, Encoding.UTF8).ReadToEnd();

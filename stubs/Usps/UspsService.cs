@@ -23,7 +23,7 @@ using System.Xml;
 
 namespace Usps
 {
-    public class UspsService
+    public class UspsService : Stubs.HttpStandIn
     {
         class Refusal : Exception
         {
@@ -48,48 +48,18 @@ namespace Usps
 
         static readonly CultureInfo Inv = CultureInfo.InvariantCulture;
         static readonly string[] Classes = { "First-Class Mail", "Priority Mail", "", "Express Mail", "Parcel Post", "", "Media Mail", "Library Mail" };
-        readonly int port;
         readonly Dictionary<string, Label> labels = new Dictionary<string, Label>();
         readonly Dictionary<string, XmlElement> pickups = new Dictionary<string, XmlElement>();
         readonly Dictionary<string, Account> accounts = new Dictionary<string, Account>();
         int sequence;
-        HttpListener listener;
-        Thread loop;
 
-        public UspsService(int port)
+        public UspsService(int port) : base(port)
         {
-            this.port = port;
         }
 
         public string Url { get { return "http://127.0.0.1:" + port + "/ShippingAPI.dll"; } }
 
-        public void Start()
-        {
-            listener = new HttpListener();
-            listener.Prefixes.Add("http://127.0.0.1:" + port + "/");
-            listener.Start();
-            loop = new Thread(Serve) { IsBackground = true };
-            loop.Start();
-        }
-
-        public void Stop()
-        {
-            listener.Close();
-            loop.Join();
-        }
-
-        void Serve()
-        {
-            while (true)
-            {
-                HttpListenerContext ctx;
-                try { ctx = listener.GetContext(); }
-                catch (Exception) { return; }  // the listener was closed
-                ThreadPool.QueueUserWorkItem(_ => Handle(ctx));
-            }
-        }
-
-        void Handle(HttpListenerContext ctx)
+        protected override void Handle(HttpListenerContext ctx)
         {
             string reply;
             try
