@@ -213,16 +213,19 @@ namespace nsoftware.Tests
         }
 
         [Fact]
-        public void UpstrackFollowsAShipmentItBooked()
+        public void UpstrackFollowsEachPackageOfAShipmentItBooked()
         {
             Upsship ups = Book();
             Upstrack track = new Upstrack(components);
             SignIn(track.UPSAccount, "Track");
 
-            track.obj.f(ups.Packages[1].TrackingNumber);
+            track.IdentifierType = UpstrackIdentifierTypes.uitMasterTrackingNumber;
+            track.obj.f(ups.MasterTrackingNumber);
 
             Assert.Equal(ups.MasterTrackingNumber, track.MasterTrackingNumber);
-            Assert.Equal(1, track.PackageCount);
+            Assert.Equal(2, track.PackageCount);
+            track.PackageIndex = 1;
+            Assert.Equal("1001", track.PackageReferences);
             Assert.Equal(ups.Packages[1].TrackingNumber, track.PackageTrackingNumber);
             Assert.Equal("7", track.PackageWeight);
             Assert.Equal("Madison", track.RecipientAddress.City);

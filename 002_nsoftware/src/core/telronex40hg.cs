@@ -486,10 +486,12 @@ internal class telronex40hg: telronex40c5
           
 
 
-          // This appends "Package" to the caller's shipmentPath buffer on every iteration, so the
-          // buffer keeps growing across packages and is also mutated for the caller.
-          shipmentPath.k("Package");
-          int referenceCount = c(shipmentPath.a(), "ReferenceNumber");
+          telronex40be packagePath = new telronex40be();
+          packagePath.m(shipmentPath.a());
+          packagePath.k("Package[");
+          packagePath.f(package + 1);
+          packagePath.k("]");
+          int referenceCount = c(packagePath.a(), "ReferenceNumber");
           telronex40be references = new telronex40be();
           
           // Builds a comma-separated list of reference values. The separator is skipped after the
