@@ -171,10 +171,10 @@ namespace nsoftware.Tests
             Uspsship ship = Shipper("12207", "80202");
             string file = Path.Combine(folder, "label.png");
             ship.ServiceType = ServiceTypes.stUSPSPriority;
-            ship.Packages.Add(new PackageDetail { Weight = "0 lbs 20 oz", ShippingLabelFile = file });
+            ship.Packages.Add(new PackageDetail { Weight = "1 lbs 4 oz", ShippingLabelFile = file });
             ship.obj.l();
             Assert.StartsWith("9402", ship.Packages[0].TrackingNumber);
-            Assert.Equal("12.70", ship.Packages[0].NetCharge);  // 5.00 + 2 lbs (from the 20 oz) x 0.55 x zone 7
+            Assert.Equal("12.70", ship.Packages[0].NetCharge);  // 5.00 + 2 lbs (1 lb 4 oz rounded up) x 0.55 x zone 7
             byte[] png = File.ReadAllBytes(file);
             Assert.Equal(0x89, png[0]);
             Assert.Contains(ship.Packages[0].TrackingNumber, ship.CustomerReceipt);

@@ -298,7 +298,7 @@ namespace nsoftware.core
             request.a("ToState", aym.j(), true);
             request.a("ToZip5", aym.i(), true);
             request.a("ToZip4", aym.k(), true);
-            request.a("WeightInOunces", ai(package.p()), true);
+            request.a("WeightInOunces", ag(package.p()) * 16 + ai(package.p()), true);
             request.a("ServiceType", getServiceTypeName(serviceType), true);
             request.k("<WaiverOfSignature></WaiverOfSignature>\r\n");
             request.a("SeparateReceiptPage", ayz ? "True" : "False");
@@ -520,7 +520,7 @@ namespace nsoftware.core
                 request.a("ToContactMessaging", "", true);
                 request.a("FacilityID", bac.a());
             }
-            request.a("WeightInOunces", ai(package.p()), true);
+            request.a("WeightInOunces", ag(package.p()) * 16 + ai(package.p()), true);
             // These four package type codes are flat-rate packaging, so FlatRate is TRUE. Every
             // other type is sent as FALSE.
             if (package.n() == 18 || package.n() == 4 || package.n() == 21 || package.n() == 19){
