@@ -181,16 +181,11 @@ namespace nsoftware.Tests
                 SignIn(track.Account, provider, "Track");
                 track.obj.d(number);
                 Assert.NotEqual(0, track.TrackEvents.Count);
-                if (provider == UspsProvider)
-                {
-                    Assert.Equal("ANN SMITH", track.PackageSignedBy);
-                    Assert.Equal("DENVER", track.TrackEvents[0].City);
-                }
-                else
+                Assert.Equal("Albany", track.TrackEvents[0].City, true);
+                if (provider != UspsProvider)
                 {
                     Assert.Equal(1, track.PackageCount);
                     Assert.Equal(number, track.PackageTrackingNumber);
-                    Assert.Equal("Albany", track.TrackEvents[0].City, true);
                 }
             }
         }

@@ -199,12 +199,11 @@ namespace nsoftware.Tests
             Uspstrack track = new Uspstrack();
             SignIn(track.USPSAccount);
             track.obj.a(ship.Packages[0].TrackingNumber);
-            Assert.Equal(5, track.TrackEvents.Count);
-            Assert.Equal("Delivered", track.TrackEvents[0].Status);
-            Assert.Equal("DENVER", track.TrackEvents[0].City);
-            Assert.Equal("Shipping Label Created", track.TrackEvents[4].Status);
-            Assert.Equal("12207", track.TrackEvents[4].ZipCode);
-            Assert.Equal("ANN SMITH", track.PackageSignedBy);
+            Assert.Equal(2, track.TrackEvents.Count);
+            Assert.Equal("Accepted", track.TrackEvents[0].Status);
+            Assert.Equal("Shipping Label Created", track.TrackEvents[1].Status);
+            Assert.Equal("12207", track.TrackEvents[1].ZipCode);
+            Assert.Equal("", track.PackageSignedBy);
         }
 
         [Fact]

@@ -335,7 +335,7 @@ namespace Usps
             var label = new Label
             {
                 Number = Number(prefix, fromZip, toZip, international), ToName = toName, FromZip = fromZip, ToZip = toZip,
-                FromCity = fromCity, FromState = fromState, ToCity = toCity, ToState = toState, Postage = postage, Account = account, Date = DateTime.Today
+                FromCity = fromCity, FromState = fromState, ToCity = toCity, ToState = toState, Postage = postage, Account = account, Date = DateTime.Now
             };
             label.Days = international ? 6 : 1 + Zone(Zip5(fromZip).Length == 5 ? fromZip : "00000", Zip5(toZip).Length == 5 ? toZip : "99999") / 3;
             labels[label.Number] = label;
@@ -412,25 +412,29 @@ namespace Usps
             Label label;
             if (!labels.TryGetValue(number, out label))
                 return "<TrackInfo ID=\"" + SecurityElement.Escape(number) + "\"><Error><Number>-2147219283</Number><Description>The Postal Service could not locate the tracking information for your request.</Description></Error></TrackInfo>";
-            // The events of a label: created and accepted where it was sent, through a facility on
-            // the way, delivered where it goes after its transit days; newest first.
+            // The events of a label up to now, newest first: created and accepted where it was sent
+            // when it was made, through a facility on the way, delivered where it goes once its
+            // transit days have passed.
+            DateTime delivered = label.Date.Date.AddDays(label.Days);
+            var events = new List<string>();
+            if (delivered.AddHours(16.1) <= DateTime.Now) events.Add(Event(delivered.AddHours(16.1), "Delivered", label.ToCity, label.ToState, label.ToZip));
+            if (delivered.AddHours(7.5) <= DateTime.Now) events.Add(Event(delivered.AddHours(7.5), "Out for Delivery", label.ToCity, label.ToState, label.ToZip));
+            if (delivered.AddHours(-2) <= DateTime.Now) events.Add(Event(delivered.AddHours(-2), "Arrived at facility", label.FromCity, label.FromState, label.FromZip));
+            events.Add(Event(label.Date, "Accepted", label.FromCity, label.FromState, label.FromZip));
+            events.Add(Event(label.Date, "Shipping Label Created", label.FromCity, label.FromState, label.FromZip));
             var reply = new StringBuilder("<TrackInfo ID=\"" + number + "\">");
-            reply.Append(E("SignedBy", label.ToName.ToUpperInvariant()));
-            DateTime delivered = label.Date.AddDays(label.Days);
-            reply.Append("<TrackSummary>" + Event(delivered, "16:05", "Delivered", label.ToCity, label.ToState, label.ToZip) + "</TrackSummary>");
+            if (delivered.AddHours(16.1) <= DateTime.Now) reply.Append(E("SignedBy", label.ToName.ToUpperInvariant()));
+            reply.Append("<TrackSummary>" + events[0] + "</TrackSummary>");
             if (type != "Summary")
             {
-                reply.Append("<TrackDetail>" + Event(delivered, "07:40", "Out for Delivery", label.ToCity, label.ToState, label.ToZip) + "</TrackDetail>");
-                reply.Append("<TrackDetail>" + Event(label.Date.AddDays(Math.Max(0, label.Days - 1)), "22:10", "Arrived at facility", label.FromCity, label.FromState, label.FromZip) + "</TrackDetail>");
-                reply.Append("<TrackDetail>" + Event(label.Date, "17:30", "Accepted", label.FromCity, label.FromState, label.FromZip) + "</TrackDetail>");
-                reply.Append("<TrackDetail>" + Event(label.Date, "09:00", "Shipping Label Created", label.FromCity, label.FromState, label.FromZip) + "</TrackDetail>");
+                for (int i = 1; i < events.Count; i++) reply.Append("<TrackDetail>" + events[i] + "</TrackDetail>");
             }
             return reply.Append("</TrackInfo>").ToString();
         }
 
-        static string Event(DateTime date, string time, string text, string city, string state, string zip)
+        static string Event(DateTime when, string text, string city, string state, string zip)
         {
-            return E("Date", date.ToString("MMMM d, yyyy", Inv)) + E("Time", time) + E("Event", text) + E("City", city.ToUpperInvariant()) + E("State", state) + E("ZIPCode", Zip5(zip)) + E("Country", state.Length == 2 ? "" : state);
+            return E("Date", when.ToString("MMMM d, yyyy", Inv)) + E("Time", when.ToString("HH:mm", Inv)) + E("Event", text) + E("City", city.ToUpperInvariant()) + E("State", state) + E("ZIPCode", Zip5(zip)) + E("Country", state.Length == 2 ? "" : state);
         }
 
         // Schedule, Change, Cancel, Inquiry and Availability of a carrier pickup; the pickups are kept
@@ -520,7 +524,9 @@ namespace Usps
                 case "CalculatePostageRateXML":
                 case "GetPostageLabelXML":
                 {
-                    int zone = r.Name == "LabelRequest" && T(r, "ToCountry").Length > 0 && T(r, "ToCountry") != "US" ? 8 : Zone(T(r, "FromPostalCode"), T(r, "ToPostalCode"));
+                    // The international label sends ToCountryCode, the domestic one ToCountry.
+                    string country = T(r, "ToCountryCode") + T(r, "ToCountry");
+                    int zone = r.Name == "LabelRequest" && country.Length > 0 && country != "US" ? 8 : Zone(T(r, "FromPostalCode"), T(r, "ToPostalCode"));
                     string mailClass = T(r, "MailClass");
                     int classId = Array.FindIndex(Classes, c => c.Replace(" ", "").Replace("-", "").StartsWith(mailClass.Replace("International", ""), StringComparison.OrdinalIgnoreCase) && c.Length > 0);
                     if (mailClass.EndsWith("International")) classId = mailClass.StartsWith("Express") ? 3 : 1;
