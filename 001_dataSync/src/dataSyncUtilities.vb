@@ -55,18 +55,23 @@ Public Module dataSyncUtilities
                     ' is left out.
                     While intRow < dgvPrint.Rows.Count
                         If Not dgvPrint.Rows(intRow).IsNewRow Then
-                            If sngTop + sngLine > rctPage.Bottom Then
+                            ' A row is as tall as its longest cell needs, so every cell prints whole.
+                            Dim rowPrint As DataGridViewRow = dgvPrint.Rows(intRow)
+                            Dim sngRow As Single = Math.Max(sngLine, colsPrint.Max(Function(col) _
+                                e.Graphics.MeasureString(Convert.ToString(rowPrint.Cells(col.Index).FormattedValue), _
+                                                         dgvPrint.Font, CInt(col.Width * sngScale)).Height + 3))
+                            If sngTop + sngRow > rctPage.Bottom Then
                                 e.HasMorePages = True
                                 Exit Sub
                             End If
                             sngLeft = rctPage.Left
                             For Each col In colsPrint
-                                e.Graphics.DrawString(Convert.ToString(dgvPrint.Rows(intRow).Cells(col.Index).FormattedValue), _
+                                e.Graphics.DrawString(Convert.ToString(rowPrint.Cells(col.Index).FormattedValue), _
                                                       dgvPrint.Font, Brushes.Black, _
-                                                      New RectangleF(sngLeft, sngTop, col.Width * sngScale, sngLine))
+                                                      New RectangleF(sngLeft, sngTop, col.Width * sngScale, sngRow))
                                 sngLeft += col.Width * sngScale
                             Next
-                            sngTop += sngLine
+                            sngTop += sngRow
                         End If
                         intRow += 1
                     End While

@@ -147,7 +147,7 @@ Public Class DataSyncTests
     Public Sub PrintGridPrintsTheNotImportedGridUnderItsTitle()
 
         Dim strPLU As String = "P" & Guid.NewGuid.ToString("N").Substring(0, 8).ToUpper
-        AddItem(strPLU, "X900", "MatrixSub", "X900", "Grey", "XL", 10, 1, "Lost Glove")
+        AddItem(strPLU, "X900", "MatrixSub", "X900", "Grey", "XL", 10, 1, "Unnamed item keyed at the till")
         frm.btnCompareData.PerformClick()
         Dim strPdfDir As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "PDF")
         Dim dtPrinted As DateTime = Now.AddSeconds(-2)
@@ -171,7 +171,8 @@ Public Class DataSyncTests
         Assert.Contains(strPLU, strText)
         Assert.Contains("Menu Items Not Imported to AspDotNetStorefront: ", strText)
         Assert.Matches("PLU\s+Description\s+Ext_Desc", strText)
-        Assert.Matches(strPLU & "\s+Lost Glove", strText)
+        ' A cell too long for its column goes on under itself.
+        Assert.Matches(strPLU & "\s+Unnamed item keyed at\s[^\n]*\n\s+the till", strText)
 
     End Sub
 
