@@ -415,15 +415,15 @@ namespace Usps
             // The events of a label up to now, newest first: created and accepted where it was sent
             // when it was made, through a facility on the way, delivered where it goes once its
             // transit days have passed.
-            DateTime delivered = label.Date.Date.AddDays(label.Days);
+            DateTime delivered = label.Date.Date.AddDays(label.Days).AddHours(16.1);
             var events = new List<string>();
-            if (delivered.AddHours(16.1) <= DateTime.Now) events.Add(Event(delivered.AddHours(16.1), "Delivered", label.ToCity, label.ToState, label.ToZip));
-            if (delivered.AddHours(7.5) <= DateTime.Now) events.Add(Event(delivered.AddHours(7.5), "Out for Delivery", label.ToCity, label.ToState, label.ToZip));
-            if (delivered.AddHours(-2) <= DateTime.Now) events.Add(Event(delivered.AddHours(-2), "Arrived at facility", label.FromCity, label.FromState, label.FromZip));
+            if (delivered <= DateTime.Now) events.Add(Event(delivered, "Delivered", label.ToCity, label.ToState, label.ToZip));
+            if (delivered.AddHours(-8.6) <= DateTime.Now) events.Add(Event(delivered.AddHours(-8.6), "Out for Delivery", label.ToCity, label.ToState, label.ToZip));
+            if (delivered.AddHours(-18.1) <= DateTime.Now) events.Add(Event(delivered.AddHours(-18.1), "Arrived at facility", label.FromCity, label.FromState, label.FromZip));
             events.Add(Event(label.Date, "Accepted", label.FromCity, label.FromState, label.FromZip));
             events.Add(Event(label.Date, "Shipping Label Created", label.FromCity, label.FromState, label.FromZip));
             var reply = new StringBuilder("<TrackInfo ID=\"" + number + "\">");
-            if (delivered.AddHours(16.1) <= DateTime.Now) reply.Append(E("SignedBy", label.ToName.ToUpperInvariant()));
+            if (delivered <= DateTime.Now) reply.Append(E("SignedBy", label.ToName.ToUpperInvariant()));
             reply.Append("<TrackSummary>" + events[0] + "</TrackSummary>");
             if (type != "Summary")
             {
