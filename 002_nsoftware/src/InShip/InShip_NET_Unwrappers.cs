@@ -427,7 +427,7 @@ namespace nsoftware.InShip {
     /// </summary>
     public object Clone() {
       core.j2cs.telronex40j array = new core.j2cs.telronex40j();
-      for (int i = 0; i < this.Count; i++) { array.Add(this[i].Clone()); }
+      for (int i = 0; i < this.Count; i++) { array.Add(UnwrapHelper(this[i].Clone())); }
       return new EzAccountList(array, readOnly);
     }
 }
@@ -905,7 +905,7 @@ namespace nsoftware.InShip {
     /// </summary>
     public object Clone() {
       core.j2cs.telronex40j array = new core.j2cs.telronex40j();
-      for (int i = 0; i < this.Count; i++) { array.Add(this[i].Clone()); }
+      for (int i = 0; i < this.Count; i++) { array.Add(UnwrapHelper(this[i].Clone())); }
       return new AddressDetailList(array, readOnly);
     }
 }
@@ -1375,7 +1375,7 @@ namespace nsoftware.InShip {
     /// </summary>
     public object Clone() {
       core.j2cs.telronex40j array = new core.j2cs.telronex40j();
-      for (int i = 0; i < this.Count; i++) { array.Add(this[i].Clone()); }
+      for (int i = 0; i < this.Count; i++) { array.Add(UnwrapHelper(this[i].Clone())); }
       return new FirewallList(array, readOnly);
     }
 }
