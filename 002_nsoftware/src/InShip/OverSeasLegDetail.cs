@@ -375,7 +375,7 @@ public sealed class OverSeasLegDetailList : System.ICloneable, System.Collection
     
     for (int i = 0; i < this.Count; i++)
     {
-      list.Add(this[i].Clone());
+      list.Add(UnwrapHelper(this[i].Clone()));
     }
     
     return new OverSeasLegDetailList(list, readOnly);
