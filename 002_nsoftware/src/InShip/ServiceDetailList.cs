@@ -169,7 +169,7 @@ namespace nsoftware.InShip {
 			// list's read-only flag.
 			telronex40j l = new telronex40j();
 			for (int i = 0; i < Count; i++) {
-				l.Add(this[i].Clone());
+				l.Add(UnwrapHelper(this[i].Clone()));
 			}
 			return new ServiceDetailList(l, readOnly);
 		}
