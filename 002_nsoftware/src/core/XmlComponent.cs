@@ -128,10 +128,10 @@ namespace nsoftware.core
                     xml.o(step);
                     // A match on the first name form counts once; the second form is only tried
                     // when the first does not match.
-                    if (this.f(xml.r(), name) != 0)
+                    if (this.f(xml.r(), name) == 0)
                         count++;
                     else
-                        if (this.f(xml.x(), name) != 0)
+                        if (this.f(xml.x(), name) == 0)
                         count++;
                     // On a match the loop breaks while still inside the child, so the cursor is
                     // left on the found element.
@@ -308,13 +308,14 @@ namespace nsoftware.core
             builder.c('.');
             // Pads the fraction to five digits: 4567 gets one zero ("0.04567"), 45 gets three
             // ("0.00045").
+            if (value % 100000 < 10000)
+                builder.c('0');
             if (value % 100000 < 1000)
                 builder.c('0');
             if (value % 100000 < 100)
                 builder.c('0');
-            // This test looks at value % 1000, not the five-digit remainder, so the third zero
-            // depends only on the last three digits.
-            if (value % 1000 < 10)
+            // A fourth zero is added when the five-digit remainder is below 10.
+            if (value % 100000 < 10)
                 builder.c('0');
             builder.f(value % 100000);
         }
