@@ -334,6 +334,7 @@ namespace nsoftware.core
             this.codRemitToAddress.a();
             this.codRemitToContact.h();
             this.atl.g();
+            this.shipDate.g();
             // These are reset to empty rather than via g; the writers below test length with e(),
             // so an empty value means the element is omitted.
             this.piecesToSort.m("");
@@ -1028,19 +1029,20 @@ namespace nsoftware.core
                 writer.a("Code", telronex40dj.d(this.codBillingOption));
                 writer.c("CODBillingOption");
                 // When the remit-to address, city, state and postal code are all empty, the
-                // remit-to address becomes the same object as the sender address (arp). This
-                // replaces the field, so the value persists across requests until cw runs.
+                // sender address (arp) is written as the remit-to address for this request only.
+                telronex40at remitAddress = this.codRemitToAddress;
                 if (((this.bd(this.codRemitToAddress.g()) == 0) && (this.bd(this.codRemitToAddress.c()) == 0)) && ((this.bd(this.codRemitToAddress.j()) == 0) && this.bd(this.codRemitToAddress.d()) == 0))
                 {
-                    this.codRemitToAddress = this.arp;
+                    remitAddress = this.arp;
                 }
-                // When the remit-to contact has no name, the sender contact object is shared in
-                // the same way.
+                // When the remit-to contact has no name, the sender contact is used in the same
+                // way.
+                telronex40hp remitContact = this.codRemitToContact;
                 if (this.bd(this.codRemitToContact.i()) == 0)
                 {
-                    this.codRemitToContact = this.senderContact;
+                    remitContact = this.senderContact;
                 }
-                this.a(writer, "RemitTo", this.codRemitToContact.i(), this.codRemitToAddress.g(), this.codRemitToAddress.h(), this.codRemitToAddress3.a(), this.codRemitToAddress.c(), this.codRemitToAddress.j(), this.codRemitToTown.a(), this.codRemitToAddress.d(), this.codRemitToAddress.e(), this.codRemitToContact.a(), this.codRemitToContact.e());
+                this.a(writer, "RemitTo", remitContact.i(), remitAddress.g(), remitAddress.h(), this.codRemitToAddress3.a(), remitAddress.c(), remitAddress.j(), this.codRemitToTown.a(), remitAddress.d(), remitAddress.e(), remitContact.a(), remitContact.e());
                 writer.c("COD");
             }
         }
