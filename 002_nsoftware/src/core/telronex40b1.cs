@@ -330,11 +330,11 @@ internal class telronex40b1 : telronex40dl {
 	}
 
 	private void WriteShipFromExportDetails(telronex40eu A_0) {
-		A_0.a("CompanyName", auo.i());
-		A_0.a("AttentionName", auo.d());
+		A_0.a("CompanyName", aup.i());
+		A_0.a("AttentionName", aup.d());
 		A_0.a("TaxIdentificationNumber", avy.i(), true);
-		A_0.a("PhoneNumber", auo.a());
-		A_0.a("EMailAddress", auo.e());
+		A_0.a("PhoneNumber", aup.a());
+		A_0.a("EMailAddress", aup.e());
 	}
 
 	private void WriteSoldToContact(telronex40eu A_0) {
