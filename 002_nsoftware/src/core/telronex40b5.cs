@@ -952,15 +952,15 @@ namespace nsoftware.core{
 			for(index = 0; index < customsItems.a(); index++){
 				item = (telronex40b7)customsItems.d(index);
 				// Each item value is split at the '.': the whole part adds its value times 100
-				// cents and the digits after the point are added as cents. "12.5" gives 1200 + 5 =
-				// 1205, not 1250, so fractions need two digits.
+				// cents and the digits after the point are added as cents. A single digit counts
+				// as tenths, so "12.5" gives 1200 + 50 = 1250.
 				cents += bc(item.l()) * 100;
 				value = new telronex40be();
 				value.m(item.l());
 				check = value.b('.') <= -1;
 				if(!check){
 					value.b(value.b('.') + 1);
-					cents += value.e() == 0 ? 0 : bc(value.a());
+					cents += value.e() == 0 ? 0 : (value.e() == 1 ? bc(value.a()) * 10 : bc(value.a()));
 				}
 			}
 			total = new telronex40be();
