@@ -101,6 +101,11 @@ namespace nsoftware.Tests
             // Ground from 122xx to 537xx is zone 6: (8.00 + 0.60 per further pound) x 1.32, for
             // 3 lb (12.14) and 7 lb (15.31).
             Assert.Equal("27.45", ups.TotalBaseCharge);
+
+            // Booked again without a reset, the shipment is confirmed at the confirm address anew.
+            string first = ups.MasterTrackingNumber;
+            ups.obj.a();
+            Assert.NotEqual(first, ups.MasterTrackingNumber);
         }
 
         [Fact]

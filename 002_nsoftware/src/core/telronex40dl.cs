@@ -318,7 +318,7 @@ namespace nsoftware.core
         /// Parses up to two reference numbers from a string shaped like "CC:value;CC:value". Each
         /// code is two characters, and the value starts three characters after the code's start.
         /// For "PO:123;IK:77", the first pair is PO and 123, and the second is IK and 77, read from
-        /// pos + 2 onward.
+        /// pos + 1 onward.
         /// </summary>
         public  void a(telronex40eu A_0, String A_1)
         {
@@ -361,12 +361,12 @@ namespace nsoftware.core
             if (pos > 0 && pos < bd(A_1) - 1)
             {
                 work.m(A_1);
-                work.a(pos + 2, pos + 4);
+                work.a(pos + 1, pos + 3);
                 code.m(work.a());
                 work.m(A_1);
                 work.k(";");
                 end = work.c(";", pos + 4);
-                work.a(pos + 5, end);
+                work.a(pos + 4, end);
                 value.m(work.a());
                 A_0.k("<ReferenceNumber>\r\n");
                 A_0.a("Code", code.a());
@@ -732,6 +732,7 @@ namespace nsoftware.core
             o(aq("/ShipmentConfirmResponse/ShipmentDigest"));
             telronex40be expressionStringBuilder3 = new telronex40be();
             int num = 0;
+            String confirmUrl = arm.a();
             expressionStringBuilder3.m(arm.a());
             // Replaces everything from "ShipConfirm" onward in the server URL with "ShipAccept".
             // The two known hosts are then set explicitly to the full ShipAccept path.
@@ -761,7 +762,14 @@ namespace nsoftware.core
             request.k("<XpciVersion>1.0001</XpciVersion>\r\n</TransactionReference>\r\n</Request>\r\n");
             request.a("ShipmentDigest", auk.a());
             request.k("</ShipmentAcceptRequest>");
-            t(request.a());
+            try
+            {
+                t(request.a());
+            }
+            finally
+            {
+                arm.c(confirmUrl);
+            }
             expressionStringBuilder.k(base.j.a());
             expressionStringBuilder2.k(base.k.a());
             aug.m(base.j.a());
