@@ -183,12 +183,12 @@ namespace nsoftware.core
 		}
 
 		/// <summary>
-		/// The selected TrackDetails position is found with the one-based package index plus one,
+		/// The package's TrackDetails position is found with the one-based package index plus one,
 		/// and the added one is taken back off before counting OtherIdentifiers under that detail.
 		/// </summary>
-		private int otherIdentifierCount()
+		private int otherIdentifierCount(int package)
 		{
-			int detailPosition = c("/TrackReply/", "TrackDetails", t() + 1) + 1;
+			int detailPosition = c("/TrackReply/", "TrackDetails", package + 1) + 1;
 			return b("/TrackReply/", "OtherIdentifiers", detailPosition - 1);
 		}
 
@@ -196,9 +196,9 @@ namespace nsoftware.core
 		/// The reply cursor is moved back to /TrackReply before the nested lookup, because q
 		/// searches relative to the current element.
 		/// </summary>
-		private string otherIdentifierValue(string path, int index)
+		private string otherIdentifierValue(string path, int package, int index)
 		{
-			int detailPosition = c("/TrackReply/", "TrackDetails", t() + 1);
+			int detailPosition = c("/TrackReply/", "TrackDetails", package + 1);
 			((telronex40h)this).ap.o("/TrackReply");
 			return a("/TrackReply/", detailPosition - 1, q(detailPosition, "OtherIdentifiers", index + 1) - 1, path);
 		}
@@ -241,15 +241,14 @@ namespace nsoftware.core
 				statusDescriptions.a(package, a("/TrackReply/", detailIndex, "/StatusDescription"));
 				packageWeights.a(package, a("/TrackReply/", detailIndex, "/PackageWeight/Value"));
 				telronex40be identifiers = new telronex40be();
-				// The count is recomputed on every pass from the current package index, not the
-				// loop's package. For example, two identifiers give "Type: Value; Type: Value",
-				// with no separator after the last.
-				for (int identifier = 0; identifier < otherIdentifierCount(); identifier++)
+				// The count is taken from the loop's package. For example, two identifiers give
+				// "Type: Value; Type: Value", with no separator after the last.
+				for (int identifier = 0; identifier < otherIdentifierCount(package); identifier++)
 				{
-					identifiers.k(otherIdentifierValue("/Type", identifier));
+					identifiers.k(otherIdentifierValue("/Type", package, identifier));
 					identifiers.k(": ");
-					identifiers.k(otherIdentifierValue("/Value", identifier));
-					bool isLast = identifier >= otherIdentifierCount() - 1;
+					identifiers.k(otherIdentifierValue("/Value", package, identifier));
+					bool isLast = identifier >= otherIdentifierCount(package) - 1;
 					if (!isLast)
 					{
 						identifiers.k("; ");
@@ -656,6 +655,7 @@ namespace nsoftware.core
 			}
 			// Error 527 is raised with the collected message only when no events are held and
 			// messages were recorded during reply handling.
+			akh.Clear();
 			if (akh.a() == 0 && agd.e() > 0)
 			{
 				throw new telronex40eh(527, agd.a());
