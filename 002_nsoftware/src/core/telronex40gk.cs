@@ -910,12 +910,14 @@ internal class telronex40gk:telronex40h {
 			grams += toGrams(package.o());
 			index++;
 		}
-		// The remainder is written as a plain integer with no zero padding, so 3050 grams comes
-		// out as "3.50".
+		// The remainder is padded with zeros to three digits, so 3050 grams comes
+		// out as "3.050".
 		total.f(grams / 1000);
 		grams %= 1000;
 		if (grams > 0) {
 			total.k(".");
+			if (grams < 100) total.k("0");
+			if (grams < 10) total.k("0");
 			total.f(grams);
 		}
 	}
@@ -935,7 +937,7 @@ internal class telronex40gk:telronex40h {
 		else {
 			telronex40be digits = new telronex40be();
 			int point = text.b('.');
-			if (point < 0) digits.k("000"); else {
+			if (point < 0) { digits.k(text.a()); digits.k("000"); } else {
 				digits.b(text.a(), point);
 				int decimals = text.e() - point - 1;
 				if (decimals >= 3) digits.d(text.e(point + 1), 3); else {
