@@ -364,7 +364,7 @@ internal class telronex40ih: telronex40c5 {
         c("/AddressValidationResponse/" + step, match);
         matchesXml.k(match.a());
       }
-      else ap.o("..");
+      ap.o("..");
     }
     matchesXml.k("</ListOfMatches>");
   }
