@@ -373,9 +373,8 @@ namespace  nsoftware.core {
                 case 2:
                     return "NOT_SOLD";
                 case 3:
-                    // The returned word ends with a trailing space, and it is sent exactly as
-                    // written.
-                    return "PERSONAL_EFFECTS ";
+                    // The returned word is sent exactly as written.
+                    return "PERSONAL_EFFECTS";
                 case 6:
                     return "REPAIR_AND_RETURN";
                 case 7:
@@ -401,8 +400,8 @@ namespace  nsoftware.core {
                 case 5:
                     return "CIF_OR_CIP";
                 case 8:
-                    // This word also ends with a trailing space.
-                    return "DDP ";
+                    // This word is also sent exactly as written.
+                    return "DDP";
                 case 9:
                     return "DDU";
                 case 12:
