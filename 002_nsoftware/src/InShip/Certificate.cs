@@ -511,7 +511,7 @@ namespace nsoftware.InShip
 		/// <summary>
 		/// [DESIGN-ONLY] Creates a copy of the CertificateList holding copies of its elements.
 		/// </summary>
-		public object Clone() { telronex40j retVal = new telronex40j(); for (int i = 0; i < Count; i++) { retVal.Add(this[i].Clone()); } return new CertificateList(retVal, readOnly); }
+		public object Clone() { telronex40j retVal = new telronex40j(); for (int i = 0; i < Count; i++) { retVal.Add(UnwrapHelper(this[i].Clone())); } return new CertificateList(retVal, readOnly); }
 	}
 
 	/// <summary>

@@ -268,7 +268,7 @@ public sealed class ChargeDetailList : System.ICloneable, System.Collections.Gen
     
     for (int i = 0; i < this.Count; i++)
     {
-      list.Add(this[i].Clone());
+      list.Add(UnwrapHelper(this[i].Clone()));
     }
     
     return new ChargeDetailList(list, readOnly);

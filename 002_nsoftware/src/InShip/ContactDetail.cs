@@ -411,7 +411,7 @@ namespace nsoftware.InShip {
         public object Clone() {
             nsoftware.core.j2cs.telronex40j clone = new nsoftware.core.j2cs.telronex40j();
             for (int i = 0; (i < this.Count); i = (i + 1)) {
-                clone.Add(this[i].Clone());
+                clone.Add(UnwrapHelper(this[i].Clone()));
             }
             return new ContactDetailList(clone, this.readOnly);
         }

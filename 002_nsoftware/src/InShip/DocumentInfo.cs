@@ -372,7 +372,7 @@ public sealed class DocumentInfoList : System.ICloneable, System.Collections.Gen
     
     for (int i = 0; i < this.Count; i++)
     {
-      list.Add(this[i].Clone());
+      list.Add(UnwrapHelper(this[i].Clone()));
     }
     
     return new DocumentInfoList(list, readOnly);

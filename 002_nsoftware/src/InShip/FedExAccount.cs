@@ -387,7 +387,7 @@ namespace nsoftware.InShip{
 		public Object Clone() {
 			telronex40j l = new telronex40j();
 			for (int i = 0; i < Count; i++) {
-				l.Add(this[i].Clone());
+				l.Add(UnwrapHelper(this[i].Clone()));
 			}
 			return new FedExAccountList(l, readOnly);
 		}
@@ -790,7 +790,7 @@ namespace nsoftware.InShip{
 		public Object Clone() {
 			telronex40j l = new telronex40j();
 			for (int i = 0; i < Count; i++) {
-				l.Add(this[i].Clone());
+				l.Add(UnwrapHelper(this[i].Clone()));
 			}
 			return new LocationDetailList(l, readOnly);
 		}
@@ -1161,7 +1161,7 @@ namespace nsoftware.InShip{
 		public Object Clone() {
 			telronex40j l = new telronex40j();
 			for (int i = 0; i < Count; i++) {
-				l.Add(this[i].Clone());
+				l.Add(UnwrapHelper(this[i].Clone()));
 			}
 			return new CloseDetailList(l, readOnly);
 		}

@@ -157,7 +157,7 @@ namespace nsoftware.InShip
 		/// <summary>
 		/// Creates a copy of the MatchDetailList holding copies of its elements.
 		/// </summary>
-		public object Clone() { telronex40j retVal = new telronex40j(); for (int i = 0; i < Count; i++) { retVal.Add(this[i].Clone()); } return new MatchDetailList(retVal, readOnly); }
+		public object Clone() { telronex40j retVal = new telronex40j(); for (int i = 0; i < Count; i++) { retVal.Add(UnwrapHelper(this[i].Clone())); } return new MatchDetailList(retVal, readOnly); }
 	}
 
 	/// <summary>

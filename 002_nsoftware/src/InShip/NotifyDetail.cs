@@ -552,7 +552,7 @@ namespace nsoftware.InShip
 			nsoftware.core.j2cs.telronex40j list = new nsoftware.core.j2cs.telronex40j();
 			for(int i = 0; i < this.Count; i++)
 			{
-				list.Add(this[i].Clone());
+				list.Add(UnwrapHelper(this[i].Clone()));
 			}
 			return new NotifyDetailList(list, readOnly);
 		}
@@ -1104,7 +1104,7 @@ namespace nsoftware.InShip
 			nsoftware.core.j2cs.telronex40j list = new nsoftware.core.j2cs.telronex40j();
 			for(int i = 0; i < this.Count; i++)
 			{
-				list.Add(this[i].Clone());
+				list.Add(UnwrapHelper(this[i].Clone()));
 			}
 			return new CommercialInvoiceDetailList(list, readOnly);
 		}

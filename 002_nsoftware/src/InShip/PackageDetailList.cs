@@ -174,7 +174,7 @@ namespace nsoftware.InShip {
 			// with this one; the read-only flag carries over to the copy.
 			telronex40j l = new telronex40j();
 			for (int i = 0; i < Count; i++) {
-				l.Add(this[i].Clone());
+				l.Add(UnwrapHelper(this[i].Clone()));
 			}
 			return new PackageDetailList(l, readOnly);
 		}

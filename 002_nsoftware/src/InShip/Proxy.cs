@@ -304,7 +304,7 @@ namespace nsoftware.InShip
 		/// <summary>
 		/// [DESIGN-ONLY] Creates a copy of the ProxyList holding copies of its elements.
 		/// </summary>
-		public object Clone() { telronex40j retVal = new telronex40j(); for (int i = 0; i < Count; i++) { retVal.Add(this[i].Clone()); } return new ProxyList(retVal, readOnly); }
+		public object Clone() { telronex40j retVal = new telronex40j(); for (int i = 0; i < Count; i++) { retVal.Add(UnwrapHelper(this[i].Clone())); } return new ProxyList(retVal, readOnly); }
 	}
 
 	/// <summary>

@@ -368,7 +368,7 @@ namespace nsoftware.InShip {
         public object Clone() {
             nsoftware.core.j2cs.telronex40j clone = new nsoftware.core.j2cs.telronex40j();
             for (int i = 0; (i < this.Count); i = (i + 1)) {
-                clone.Add(this[i].Clone());
+                clone.Add(UnwrapHelper(this[i].Clone()));
             }
             return new TrackDetailList(clone, this.readOnly);
         }

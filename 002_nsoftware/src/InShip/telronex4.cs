@@ -192,7 +192,7 @@ namespace nsoftware.InShip
 		public object Clone() {
 			nsoftware.core.j2cs.telronex40j m_List = new nsoftware.core.j2cs.telronex40j();
 			for (int i = 0; i < Count; ++i) {
-				m_List.Add(this[i].Clone());
+				m_List.Add(UnwrapHelper(this[i].Clone()));
 			}
 			return new ReferenceDetailList(m_List, readOnly);
 		}
@@ -575,7 +575,7 @@ namespace nsoftware.InShip
 		public object Clone() {
 			nsoftware.core.j2cs.telronex40j m_List = new nsoftware.core.j2cs.telronex40j();
 			for (int i = 0; i < Count; ++i) {
-				m_List.Add(this[i].Clone());
+				m_List.Add(UnwrapHelper(this[i].Clone()));
 			}
 			return new SEDDetailList(m_List, readOnly);
 		}
@@ -865,7 +865,7 @@ namespace nsoftware.InShip
 		public object Clone() {
 			nsoftware.core.j2cs.telronex40j m_List = new nsoftware.core.j2cs.telronex40j();
 			for (int i = 0; i < Count; ++i) {
-				m_List.Add(this[i].Clone());
+				m_List.Add(UnwrapHelper(this[i].Clone()));
 			}
 			return new USPSAccountList(m_List, readOnly);
 		}
