@@ -1,7 +1,7 @@
 namespace nsoftware.core
 {
 	/// <summary>
-	/// Named only by the interfaces in InShip.3.cs; nothing else uses it.
+	/// Named only by the interfaces in EnumsAndEventSinks.cs; nothing else uses it.
 	/// </summary>
 	internal interface telronex40bl
 	{

@@ -1,7 +1,7 @@
 namespace nsoftware.core
 {
 	/// <summary>
-	/// Base of interfaces in InShip.3.cs; nothing else uses it.
+	/// Base of interfaces in EnumsAndEventSinks.cs; nothing else uses it.
 	/// </summary>
 	internal interface telronex40fj
 	{
