@@ -1,7 +1,7 @@
 Imports System.Drawing.Printing
 
 ''' <summary>
-''' Helpers the form imports (Form1.2.vb): the countdown's time format and grid printing.
+''' Helpers the form imports (Form1.DataSync.vb): the countdown's time format and grid printing.
 ''' </summary>
 Public Module dataSyncUtilities
 

@@ -94,7 +94,7 @@ namespace SqlServer
         readonly Dictionary<string, SqliteConnection> shared = new Dictionary<string, SqliteConnection>();
 
         // The program reaches the storefront catalog through the linked server [REMSF] under these names
-        // (Form1.vb SFDBSrv, Form1.4.vb UpdateProducts); here they all mean the storefront catalog.
+        // (Form1.vb SFDBSrv, Form1.Inventory.vb UpdateProducts); here they all mean the storefront catalog.
         static readonly string[,] Linked = { { "StorefrontDB", "AspDotNetStorefront" }, { "RalteRen", "AspDotNetStorefront" } };
 
         public Catalogs(string dataDir) { this.dataDir = dataDir; }

@@ -2,7 +2,7 @@
 // (001_dataSync/src/ADN/Reference.vb, DoItUsernamePwd) posts to. It checks the user name and
 // password it was started with, runs the SQL of each <Query> in the request against the storefront
 // catalog (through System.Data.SqlClient, here the SQL Server stand-in) and answers the rows as XML
-// in the shape Form1.5.vb's reader takes: one element per row, named by the query's RowName, with
+// in the shape Form1.Shipping.vb's reader takes: one element per row, named by the query's RowName, with
 // one lower-case child per column in SELECT order.
 using System;
 using System.Data.SqlClient;
