@@ -326,7 +326,7 @@ namespace nsoftware.InShip {
   #endregion
 
   #region Constructors and Destructors
-  private void __n6905f790fe1bab9c441093de(string message) {
+  private void FireNotification(string message) {
     if (OnNotification != null) {
       EzratesNotificationEventArgs e = new EzratesNotificationEventArgs();
       e._Message = message;

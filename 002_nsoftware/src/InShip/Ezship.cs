@@ -321,7 +321,7 @@ namespace nsoftware.InShip {
 		/// Raises OnNotification. If the handler throws, OnError runs directly on the current
 		/// thread first, and then the error is passed to the inner object.
 		/// </summary>
-		private void __n2e9396ce02477d2293dbe622(string message) {
+		private void FireNotification(string message) {
 			{
 				if (onNotification != null) {
 					EzshipNotificationEventArgs e = new EzshipNotificationEventArgs();

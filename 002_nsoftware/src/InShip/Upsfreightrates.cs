@@ -241,7 +241,7 @@ namespace nsoftware.InShip
             remove { errorHandler = (OnErrorHandler)System.Delegate.Remove(errorHandler, value); }
         }
 
-        void __n672ed8cceb91bb1de962b045(int errorCode, string description)
+        void FireError(int errorCode, string description)
         {
             // With no subscriber, no event args are built and nothing is reported, including the
             // error itself.
@@ -297,7 +297,7 @@ namespace nsoftware.InShip
             remove { notificationHandler = (OnNotificationHandler)System.Delegate.Remove(notificationHandler, value); }
         }
 
-        void __ncb218eabbbdb3c7179e257c6(string message)
+        void FireNotification(string message)
         {
             // With no subscriber, the message is dropped.
             if (notificationHandler != null) {

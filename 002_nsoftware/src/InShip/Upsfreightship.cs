@@ -213,7 +213,7 @@ namespace nsoftware.InShip {
 		}
 
 		#region Event Handlers
-		private void __nfa65527dfe3690129b1b6c8c(int errorCode, string description)
+		private void FireError(int errorCode, string description)
 		{
 			UpsfreightshipErrorEventArgs args = new UpsfreightshipErrorEventArgs();
 			args._ErrorCode = errorCode;
@@ -249,7 +249,7 @@ namespace nsoftware.InShip {
 			}
 		}
 
-		private void __na67c7371ee9967d16d27039c(string message)
+		private void FireNotification(string message)
 		{
 			UpsfreightshipNotificationEventArgs args = new UpsfreightshipNotificationEventArgs();
 			args._Message = message;

@@ -222,7 +222,7 @@ namespace nsoftware.InShip {
 		}
 		#region Event firing methods
 
-		private void __nb9c823c1516cf1f834ab9045(int errorCode, string description)
+		private void FireError(int errorCode, string description)
 		{
 		  UpsratesErrorEventArgs e;
 		  if (onErrorHandler != null)
@@ -256,7 +256,7 @@ namespace nsoftware.InShip {
 			}
 		}
 
-		private void __ne99b8b81f995455439615ec9(string message)
+		private void FireNotification(string message)
 		{
 		  UpsratesNotificationEventArgs e;
 		  if (onNotificationHandler != null)

@@ -289,7 +289,7 @@ namespace nsoftware.InShip {
     /// Raises OnError; a handler exception is wrapped with code -1 and passed to the inner object
     /// instead of propagating to the caller.
     /// </summary>
-    private void __n87803486863b4034d17f078e(int errorCode, String description) {
+    private void FireError(int errorCode, String description) {
       if (errorHandler != null) {
         UpsshipErrorEventArgs e = new UpsshipErrorEventArgs();
         e._ErrorCode = errorCode;
@@ -318,7 +318,7 @@ namespace nsoftware.InShip {
     /// Raises OnNotification; a handler exception is first reported through OnError, called
     /// directly on this thread even when InvokeThrough is set, then passed to the inner object.
     /// </summary>
-    private void __n0ef21044bd885d37aba2a3c1(String message) {
+    private void FireNotification(String message) {
       if (notificationHandler != null) {
         UpsshipNotificationEventArgs e = new UpsshipNotificationEventArgs();
         e._Message = message;

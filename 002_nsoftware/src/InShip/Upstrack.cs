@@ -230,7 +230,7 @@ namespace nsoftware.InShip {
     /// own handler throws; it only passes the wrapped exception on, which avoids recursing into a
     /// failing handler.
     /// </summary>
-    void __n43ea34eb22f3826649b492be(int errorCode, string description) {
+    void FireError(int errorCode, string description) {
       try {
         if (_onerrorDelegate != null) {
           UpstrackErrorEventArgs e = new UpstrackErrorEventArgs();
@@ -280,7 +280,7 @@ namespace nsoftware.InShip {
 
     private OnNotificationHandler _onnotificationDelegate;
 
-    void __n049a860c35593846bfc24f4f(string message) {
+    void FireNotification(string message) {
       try {
         if (_onnotificationDelegate != null) {
           UpstrackNotificationEventArgs e = new UpstrackNotificationEventArgs();

@@ -285,7 +285,7 @@ namespace nsoftware.InShip {
 		/// that thread. This thread then polls in 10-unit steps until the handler finishes, so the
 		/// call still behaves synchronously.
 		/// </summary>
-		private void __nf6141e0207b680596468a358(int errorCode, string description) {
+		private void FireError(int errorCode, string description) {
 		if (bjb != null) {
 				UspsaddressErrorEventArgs e = new UspsaddressErrorEventArgs();
 				e._ErrorCode = errorCode;
@@ -316,7 +316,7 @@ namespace nsoftware.InShip {
 		/// <summary>
 		/// Raises OnNotification, using the same marshalling and wait pattern as OnError.
 		/// </summary>
-		private void __n39b95a42dd76df86e1eadde6(string message) {
+		private void FireNotification(string message) {
 		if (bjc != null) {
 				UspsaddressNotificationEventArgs e = new UspsaddressNotificationEventArgs();
 				e._Message = message;

@@ -345,7 +345,7 @@ namespace nsoftware.InShip {
 			}
 		}
 
-		private void __nb7d1ecfe55dbb723de30e8f3(int errorCode, string description)
+		private void FireError(int errorCode, string description)
 		{
 			if (OnError != null)
 			{
@@ -382,7 +382,7 @@ namespace nsoftware.InShip {
 			}
 		}
 
-		private void __n70aa87d635331ffe6c43729c(string message)
+		private void FireNotification(string message)
 		{
 			if (OnNotification != null)
 			{

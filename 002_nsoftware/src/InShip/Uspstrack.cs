@@ -189,7 +189,7 @@ namespace nsoftware.InShip {
     }
 
     //event dispatchers
-    private void __nb3e0213eb021f80089bbefe4(int errorCode, string description) {
+    private void FireError(int errorCode, string description) {
       if (OnError != null) {
         UspstrackErrorEventArgs e = new UspstrackErrorEventArgs();
         e._ErrorCode = errorCode;
@@ -218,7 +218,7 @@ namespace nsoftware.InShip {
         }
       }
     }
-    private void __n903a76904ea9838d7e3bba58(string message) {
+    private void FireNotification(string message) {
       if (OnNotification != null) {
         UspstrackNotificationEventArgs e = new UspstrackNotificationEventArgs();
         e._Message = message;

@@ -196,7 +196,7 @@ namespace nsoftware.InShip {
     [Description("Gets or sets an object that can be used to synchronize access to this component.")]
     public object SyncRoot { get { return obj.et(); } set { ((nsoftware.core.telronex40i0)obj).f(value); } }
 
-    private void __n8dcb4af2b520b995d175f838(int errorCode, string description) {
+    private void FireError(int errorCode, string description) {
       if(OnError != null) {
         FedexratesErrorEventArgs e = new FedexratesErrorEventArgs();
         e._ErrorCode = errorCode;
