@@ -872,7 +872,7 @@ namespace nsoftware.InShip {
   }
 
   /// <summary>
-  /// The exception that is thrown when an Ezshipment error occurs.
+  /// The exception that is thrown when an Ezship error occurs.
   /// </summary>
   [System.Serializable]
   public class InShipEzshipException : InShipException {
