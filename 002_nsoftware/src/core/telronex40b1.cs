@@ -37,32 +37,32 @@ internal class telronex40b1 : telronex40dl {
 	public telronex40hp m() {
 		return soldToContact;
 	}
-	public void a(telronex40hp A_0) {
-		soldToContact = A_0;
+	public void a(telronex40hp contact) {
+		soldToContact = contact;
 	}
 	public telronex40at r() {
 		return soldToAddress;
 	}
-	public void a(telronex40at A_0) {
-		soldToAddress = A_0;
+	public void a(telronex40at address) {
+		soldToAddress = address;
 	}
 	public telronex40ax n() {
 		return dutiesPayor;
 	}
-	public void a(telronex40ax A_0) {
-		dutiesPayor = A_0;
+	public void a(telronex40ax payor) {
+		dutiesPayor = payor;
 	}
 	public telronex40ej q() {
 		return commercialInvoice;
 	}
-	public void a(telronex40ej A_0) {
-		commercialInvoice = A_0;
+	public void a(telronex40ej invoice) {
+		commercialInvoice = invoice;
 	}
 	public telronex40es h() {
 		return avy;
 	}
-	public void a(telronex40es A_0) {
-		avy = A_0;
+	public void a(telronex40es exportDeclaration) {
+		avy = exportDeclaration;
 	}
 	public string f() {
 		return exportDate.a();
@@ -97,77 +97,77 @@ internal class telronex40b1 : telronex40dl {
 	public string l() {
 		return invoiceLineTotal.a();
 	}
-	public void e(string A_0) {
-		exportDate.m(A_0);
+	public void e(string value) {
+		exportDate.m(value);
 	}
-	public void c(string A_0) {
-		exportingCarrier.m(A_0);
+	public void c(string value) {
+		exportingCarrier.m(value);
 	}
-	public void g(int A_0) {
-		awi = A_0;
+	public void g(int value) {
+		awi = value;
 	}
-	public void g(string A_0) {
-		awh.m(A_0);
+	public void g(string value) {
+		awh.m(value);
 		awh.f();
 	}
-	public void b(string A_0) {
-		formFile.m(A_0);
+	public void b(string value) {
+		formFile.m(value);
 	}
-	public void i(string A_0) {
-		blanketPeriod.m(A_0);
+	public void i(string value) {
+		blanketPeriod.m(value);
 	}
-	public void a(string A_0) {
-		preferenceCriteria.m(A_0);
+	public void a(string value) {
+		preferenceCriteria.m(value);
 	}
-	public void f(int A_0) {
-		awj = A_0;
+	public void f(int value) {
+		awj = value;
     }
-	public void c(int A_0) {
+	public void c(int value) {
 		// Only 40 to 48 and 50 to 60 are accepted; 49 throws, matching the gap in GetServiceCode
 		// and GetServiceDescription.
-		if (A_0 != 40 && A_0 != 41 && A_0 != 42 && A_0 != 43 && A_0 != 44 && A_0 != 45 && A_0 != 46 && A_0 != 47 && A_0 != 48 && A_0 != 50 && A_0 != 51 && A_0 != 52 && A_0 != 53 && A_0 != 54 && A_0 != 55 && A_0 != 56 && A_0 != 57 && A_0 != 58 && A_0 != 59 && A_0 != 60) {
+		if (value != 40 && value != 41 && value != 42 && value != 43 && value != 44 && value != 45 && value != 46 && value != 47 && value != 48 && value != 50 && value != 51 && value != 52 && value != 53 && value != 54 && value != 55 && value != 56 && value != 57 && value != 58 && value != 59 && value != 60) {
 			throw(new telronex40eh(528, "UPS International service type is invalid."));
 		}
-		ary = A_0;
+		ary = value;
 	}
-	public void f(string A_0) {
-		description.m(A_0);
+	public void f(string value) {
+		description.m(value);
 	}
-	public void h(string A_0) {
-		shipmentOption.m(A_0);
+	public void h(string value) {
+		shipmentOption.m(value);
 	}
-	public void d(string A_0) {
-		invoiceLineTotal.m(A_0);
+	public void d(string value) {
+		invoiceLineTotal.m(value);
 	}
-	public string j(int A_0) {
-		return telronex40dj.j(A_0);
+	public string j(int value) {
+		return telronex40dj.j(value);
 	}
-	public string i(int A_0) {
-		return telronex40dj.l(A_0);
+	public string i(int value) {
+		return telronex40dj.l(value);
 	}
-	public string h(int A_0) {
-		return telronex40dj.i(A_0);
+	public string h(int value) {
+		return telronex40dj.i(value);
 	}
-	public string d(int A_0) {
-		return telronex40dj.n(A_0);
+	public string d(int value) {
+		return telronex40dj.n(value);
 	}
-	public string b(int A_0) {
-		return telronex40dj.o(A_0);
+	public string b(int value) {
+		return telronex40dj.o(value);
 	}
-	public string e(int A_0) {
-		return telronex40dj.m(A_0);
+	public string e(int value) {
+		return telronex40dj.m(value);
 	}
 	/// <summary>
 	/// Maps the internal service type to the carrier's two-digit code. Several types share a code
 	/// (45 and 46 give "08"), and 41 and 50 also depend on the origin and destination countries. An
 	/// unknown type yields an empty string.
 	/// </summary>
-	private static string GetServiceCode(int A_0, string A_1, string A_2) {
+	private static string GetServiceCode(int serviceType, string originCountry, string destinationCountry) {
 		telronex40be origin = new telronex40be();
 		telronex40be destination = new telronex40be();
-		origin.m(A_1);
-		destination.m(A_2);
-		switch (A_0) {
+		origin.m(originCountry);
+		destination.m(destinationCountry);
+		switch (serviceType) {
 			case 40: {
 				return "01";
 			}
@@ -243,8 +243,8 @@ internal class telronex40b1 : telronex40dl {
 		}
 		return "";
 	}
-	private static string GetServiceDescription(int A_0) {
-		switch (A_0) {
+	private static string GetServiceDescription(int value) {
+		switch (value) {
 			case 40: {
 				return "UPS Next Day Air®";
 			}
@@ -311,99 +311,99 @@ internal class telronex40b1 : telronex40dl {
 	/// <summary>
 	/// The constructor ignores the reset's error so construction never fails on it.
 	/// </summary>
-	public telronex40b1(object A_0, object A_1) : base(A_0, A_1) {
-		if (A_0 is telronex40bc) {
-			awk = (telronex40bc)A_0;
+	public telronex40b1(object owner, object context) : base(owner, context) {
+		if (owner is telronex40bc) {
+			awk = (telronex40bc)owner;
 		}
 		try {
 			cw();
 		} catch (telronex40eh) {}
 	}
 
-	private void WriteShipperExportDetails(telronex40eu A_0) {
-		A_0.a("Name", auo.i());
-		A_0.a("AttentionName", auo.d());
-		A_0.a("ShipperNumber", arm.d(), true);
-		A_0.a("TaxIdentificationNumber", avy.i(), true);
-		A_0.a("PhoneNumber", auo.a());
-		A_0.a("EMailAddress", auo.e());
+	private void WriteShipperExportDetails(telronex40eu request) {
+		request.a("Name", auo.i());
+		request.a("AttentionName", auo.d());
+		request.a("ShipperNumber", arm.d(), true);
+		request.a("TaxIdentificationNumber", avy.i(), true);
+		request.a("PhoneNumber", auo.a());
+		request.a("EMailAddress", auo.e());
 	}
 
-	private void WriteShipFromExportDetails(telronex40eu A_0) {
-		A_0.a("CompanyName", aup.i());
-		A_0.a("AttentionName", aup.d());
-		A_0.a("TaxIdentificationNumber", avy.i(), true);
-		A_0.a("PhoneNumber", aup.a());
-		A_0.a("EMailAddress", aup.e());
+	private void WriteShipFromExportDetails(telronex40eu request) {
+		request.a("CompanyName", aup.i());
+		request.a("AttentionName", aup.d());
+		request.a("TaxIdentificationNumber", avy.i(), true);
+		request.a("PhoneNumber", aup.a());
+		request.a("EMailAddress", aup.e());
 	}
 
-	private void WriteSoldToContact(telronex40eu A_0) {
+	private void WriteSoldToContact(telronex40eu request) {
 		// When all four sold-to contact fields are empty, the ship-to contact is used in its
 		// place. This replaces the field itself, so later reads see the ship-to contact object.
 		if ((bd(soldToContact.i()) == 0 && bd(soldToContact.d()) == 0 && bd(soldToContact.a()) == 0) && bd(soldToContact.e()) == 0) {
 			soldToContact = auq;
 		}
-		A_0.a("CompanyName", soldToContact.i(), true);
-		A_0.a("AttentionName", soldToContact.d(), true);
-		A_0.a("PhoneNumber", soldToContact.a(), true);
-		A_0.a("EMailAddress", soldToContact.e());
+		request.a("CompanyName", soldToContact.i(), true);
+		request.a("AttentionName", soldToContact.d(), true);
+		request.a("PhoneNumber", soldToContact.a(), true);
+		request.a("EMailAddress", soldToContact.e());
 	}
 
-	private void WriteSoldToAddress(telronex40eu A_0) {
+	private void WriteSoldToAddress(telronex40eu request) {
 		// Same fallback for the address: an empty sold-to address takes the ship-to address
 		// object.
 		if ((bd(soldToAddress.g()) == 0 && bd(soldToAddress.c()) == 0 && bd(soldToAddress.j()) == 0) && bd(soldToAddress.d()) == 0) {
 			soldToAddress = aro;
 		}
-		A_0.k("<Address>\r\n");
-		A_0.a("AddressLine1", soldToAddress.g(), true);
-		A_0.a("AddressLine2", soldToAddress.h());
-		A_0.a("City", soldToAddress.c(), true);
-		A_0.a("StateProvinceCode", soldToAddress.j());
-		A_0.a("PostalCode", soldToAddress.d());
-		A_0.a("CountryCode", soldToAddress.e(), true);
-		A_0.k("</Address>\r\n");
+		request.k("<Address>\r\n");
+		request.a("AddressLine1", soldToAddress.g(), true);
+		request.a("AddressLine2", soldToAddress.h());
+		request.a("City", soldToAddress.c(), true);
+		request.a("StateProvinceCode", soldToAddress.j());
+		request.a("PostalCode", soldToAddress.d());
+		request.a("CountryCode", soldToAddress.e(), true);
+		request.k("</Address>\r\n");
 	}
 
-	private void WriteShipmentCharge(telronex40eu A_0, telronex40ax A_1, string A_2) {
-		A_0.k("<ShipmentCharge>\r\n");
-		A_0.a("Type", A_2);
+	private void WriteShipmentCharge(telronex40eu request, telronex40ax payor, string chargeType) {
+		request.k("<ShipmentCharge>\r\n");
+		request.a("Type", chargeType);
 		// Payor type 0 bills the shipper and copies the shipper account into the payor so later
 		// reads see it. Types 1 and 2 bill the receiver and a third party. Any other value writes
 		// a ShipmentCharge holding only its Type.
-		if (A_1.g() == 0) {
-			A_1.e(arm.d());
-			A_0.k("<BillShipper>\r\n");
-			A_0.a("AccountNumber", arm.d());
-			A_0.k("</BillShipper>\r\n");
+		if (payor.g() == 0) {
+			payor.e(arm.d());
+			request.k("<BillShipper>\r\n");
+			request.a("AccountNumber", arm.d());
+			request.k("</BillShipper>\r\n");
 		}
-		else if (A_1.g() == 1) {
-			A_0.k("<BillReceiver>\r\n");
-			A_0.a("AccountNumber", A_1.h(), true);
-			if (bd(A_1.c()) != 0) {
-				A_0.k("<Address>\r\n");
-				A_0.a("PostalCode", A_1.c());
-				A_0.k("</Address>\r\n");
+		else if (payor.g() == 1) {
+			request.k("<BillReceiver>\r\n");
+			request.a("AccountNumber", payor.h(), true);
+			if (bd(payor.c()) != 0) {
+				request.k("<Address>\r\n");
+				request.a("PostalCode", payor.c());
+				request.k("</Address>\r\n");
 			}
-			A_0.k("</BillReceiver>\r\n");
+			request.k("</BillReceiver>\r\n");
 		}
-		else if (A_1.g() == 2) {
-			A_0.k("<BillThirdParty>\r\n<BillThirdPartyShipper>\r\n");
-			A_0.a("AccountNumber", A_1.h(), true);
-			A_0.k("<ThirdParty>\r\n<Address>\r\n");
-			A_0.a("PostalCode", A_1.c());
-			A_0.a("CountryCode", A_1.d(), true);
-			A_0.k("</Address>\r\n</ThirdParty>\r\n");
-			A_0.k("</BillThirdPartyShipper>\r\n</BillThirdParty>\r\n");
+		else if (payor.g() == 2) {
+			request.k("<BillThirdParty>\r\n<BillThirdPartyShipper>\r\n");
+			request.a("AccountNumber", payor.h(), true);
+			request.k("<ThirdParty>\r\n<Address>\r\n");
+			request.a("PostalCode", payor.c());
+			request.a("CountryCode", payor.d(), true);
+			request.k("</Address>\r\n</ThirdParty>\r\n");
+			request.k("</BillThirdPartyShipper>\r\n</BillThirdParty>\r\n");
 		}
-		A_0.k("</ShipmentCharge>\r\n");
+		request.k("</ShipmentCharge>\r\n");
 	}
 
 	/// <summary>
 	/// Writes InvoiceLineTotal only when no package has type 2, the origin is US and the
 	/// destination is Canada or Puerto Rico; otherwise nothing is written.
 	/// </summary>
-	private void WriteInvoiceLineTotal(telronex40eu A_0) {
+	private void WriteInvoiceLineTotal(telronex40eu request) {
 		telronex40be unitValue = new telronex40be();
 		int total = 0;
 		bool skipTotal = false;
@@ -436,57 +436,57 @@ internal class telronex40b1 : telronex40dl {
 		if (invoiceLineTotal.g(".") > 0) {
 			monetaryValue.a(0, invoiceLineTotal.g("."));
 		}
-		A_0.k("<InvoiceLineTotal>\r\n");
-		A_0.a("CurrencyCode", bd(), true);
-		A_0.a("MonetaryValue", monetaryValue.a(), true);
-		A_0.k("</InvoiceLineTotal>\r\n");
+		request.k("<InvoiceLineTotal>\r\n");
+		request.a("CurrencyCode", bd(), true);
+		request.a("MonetaryValue", monetaryValue.a(), true);
+		request.k("</InvoiceLineTotal>\r\n");
 	}
 
-	private void WriteServiceOptions(telronex40eu A_0) {
-		o(A_0);
-		t(A_0);
-		p(A_0);
-		l(A_0);
+	private void WriteServiceOptions(telronex40eu request) {
+		o(request);
+		t(request);
+		p(request);
+		l(request);
 	}
 
-	protected internal void l(telronex40eu A_0) {
+	protected internal void l(telronex40eu request) {
         
 		if (awi > 0) {
-			A_0.k("<InternationalForms>\r\n");
+			request.k("<InternationalForms>\r\n");
 			// Return shipments with a commercial invoice send form type "05" instead of the
 			// per-form codes.
 			if (awl && (auw || aux || auy || ((arz & telronex40h.ab) != 0))) {
-				A_0.a("FormType", "05", true);
+				request.a("FormType", "05", true);
 			}
 			else {
 				if (awl) {
-					A_0.a("FormType", "01", true);
+					request.a("FormType", "01", true);
 				}
 				if (awm) {
-					A_0.a("FormType", "02", true);
+					request.a("FormType", "02", true);
 				}
 				if (u) {
-					A_0.a("FormType", "03", true);
+					request.a("FormType", "03", true);
 				}
 				if (t) {
-					A_0.a("FormType", "04", true);
+					request.a("FormType", "04", true);
 				}
 			}
 			if (awm) {
 				// SEDFilingOption "02" or "01" follows the export-filing flag on avy.
 				if (avy.g()) {
-					A_0.a("SEDFilingOption", "02");
+					request.a("SEDFilingOption", "02");
 				}
 				else {
-					A_0.a("SEDFilingOption", "01");
+					request.a("SEDFilingOption", "01");
 				}
 			}
-			WriteProducts(A_0);
+			WriteProducts(request);
 			if (awl) {
-				WriteInvoiceDetails(A_0);
+				WriteInvoiceDetails(request);
 			}
 			if (t) {
-				WriteBlanketPeriod(A_0);
+				WriteBlanketPeriod(request);
 			}
 			if (awm || u) {
 				// An empty export date falls back to w(), and that value is stored in exportDate,
@@ -494,102 +494,102 @@ internal class telronex40b1 : telronex40dl {
 				if (bd(f()) == 0) {
 					e(w());
 				}
-				A_0.a("ExportDate", f(), true);
-				A_0.a("ExportingCarrier", e(), true);
+				request.a("ExportDate", f(), true);
+				request.a("ExportingCarrier", e(), true);
 				if (awm) {
-					WriteSedDetails(A_0);
+					WriteSedDetails(request);
 				}
 			}
 			if (awm || t) {
-				WriteContacts(A_0);
+				WriteContacts(request);
 			}
-			A_0.k("</InternationalForms>\r\n");
+			request.k("</InternationalForms>\r\n");
 		}
 	}
 
-	private void WriteProducts(telronex40eu A_0) {
+	private void WriteProducts(telronex40eu request) {
 		for (int index = 0; index < aus.a(); index++) {
 			telronex40b7 product = (telronex40b7) (aus.d(index));
-			A_0.k("<Product>\r\n");
-			A_0.a("Description", product.n(), true);
+			request.k("<Product>\r\n");
+			request.a("Description", product.n(), true);
 			if (awl) {
-				A_0.k("<Unit>\r\n");
-				A_0.a("Number", product.q(), awl);
-				A_0.a("Value", product.k(), awl);
-				A_0.k("<UnitOfMeasurement>\r\n");
-				A_0.a("Code", product.i(), true);
-				A_0.k("</UnitOfMeasurement>\r\n</Unit>\r\n");
+				request.k("<Unit>\r\n");
+				request.a("Number", product.q(), awl);
+				request.a("Value", product.k(), awl);
+				request.k("<UnitOfMeasurement>\r\n");
+				request.a("Code", product.i(), true);
+				request.k("</UnitOfMeasurement>\r\n</Unit>\r\n");
 			}
-			A_0.a("CommodityCode", product.j(), awm);
+			request.a("CommodityCode", product.j(), awm);
 			if (awl || u || t) {
-				A_0.a("OriginCountryCode", product.b(), true);
+				request.a("OriginCountryCode", product.b(), true);
 			}
 			if (t) {
-				A_0.a("NetCostCode", "NC");
-				A_0.a("PreferenceCriteria", preferenceCriteria.a());
-				A_0.a("ProducerInfo", d(awj));
+				request.a("NetCostCode", "NC");
+				request.a("PreferenceCriteria", preferenceCriteria.a());
+				request.a("ProducerInfo", d(awj));
 			}
 			if (u) {
-				A_0.a("NumberOfPackagesPerCommodity", product.e(), u);
+				request.a("NumberOfPackagesPerCommodity", product.e(), u);
 			}
 			if (u || awm) {
-				A_0.k("<ProductWeight>\r\n");
-				A_0.k("<UnitOfMeasurement>\r\n");
-				A_0.a("Code", bm(), true);
-				A_0.a("Description", bm(), true);
-				A_0.k("</UnitOfMeasurement>\r\n");
-				A_0.a("Weight", product.g(), true);
-				A_0.k("</ProductWeight>\r\n");
+				request.k("<ProductWeight>\r\n");
+				request.k("<UnitOfMeasurement>\r\n");
+				request.a("Code", bm(), true);
+				request.a("Description", bm(), true);
+				request.k("</UnitOfMeasurement>\r\n");
+				request.a("Weight", product.g(), true);
+				request.k("</ProductWeight>\r\n");
 			}
 			if (awm) {
-				A_0.k("<ScheduleB>\r\n");
-				A_0.a("Number", product.h(), true);
-				A_0.k("<UnitOfMeasurement>\r\n");
-				A_0.a("Code", "X");
-				A_0.a("Description", "No quantity required");
-				A_0.k("</UnitOfMeasurement>\r\n");
-				A_0.k("</ScheduleB>\r\n");
+				request.k("<ScheduleB>\r\n");
+				request.a("Number", product.h(), true);
+				request.k("<UnitOfMeasurement>\r\n");
+				request.a("Code", "X");
+				request.a("Description", "No quantity required");
+				request.k("</UnitOfMeasurement>\r\n");
+				request.k("</ScheduleB>\r\n");
 				// SEDTotalValue is unit value times quantity, passed through b to format it.
-				A_0.a("ExportType", i(product.c()), true);
+				request.a("ExportType", i(product.c()), true);
 				telronex40be totalValue = new telronex40be();
 				totalValue.m(product.k());
 				int total = base.c(totalValue) * product.q();
 				b(total, totalValue);
-				A_0.a("SEDTotalValue", totalValue.a(), true);
+				request.a("SEDTotalValue", totalValue.a(), true);
 			}
-			A_0.k("</Product>\r\n");
+			request.k("</Product>\r\n");
 		}
 	}
 
-	private void WriteInvoiceDetails(telronex40eu A_0) {
-		A_0.a("InvoiceNumber", commercialInvoice.b());
+	private void WriteInvoiceDetails(telronex40eu request) {
+		request.a("InvoiceNumber", commercialInvoice.b());
 		if (bd(commercialInvoice.g()) == 0) {
 			commercialInvoice.a(w());
 		}
-		A_0.a("InvoiceDate", commercialInvoice.g());
-		A_0.a("TermsOfShipment", e(commercialInvoice.d()));
-		A_0.a("ReasonForExport", b(commercialInvoice.e()));
-		A_0.a("Comments", commercialInvoice.a());
+		request.a("InvoiceDate", commercialInvoice.g());
+		request.a("TermsOfShipment", e(commercialInvoice.d()));
+		request.a("ReasonForExport", b(commercialInvoice.e()));
+		request.a("Comments", commercialInvoice.a());
 		// Freight and insurance are written only when the value is non-empty and not "0.00". A
 		// value such as "0" still passes this check.
 		if (f(commercialInvoice.f(), "0.00") != 0 && bd(commercialInvoice.f()) > 0) {
-			A_0.k("<FreightCharges>\r\n");
-			A_0.a("MonetaryValue", commercialInvoice.f(), true);
-			A_0.k("</FreightCharges>\r\n");
+			request.k("<FreightCharges>\r\n");
+			request.a("MonetaryValue", commercialInvoice.f(), true);
+			request.k("</FreightCharges>\r\n");
 		}
 		if (f(commercialInvoice.c(), "0.00") != 0 && bd(commercialInvoice.c()) > 0) {
-			A_0.k("<InsuranceCharges>\r\n");
-			A_0.a("MonetaryValue", commercialInvoice.c(), true);
-			A_0.k("</InsuranceCharges>\r\n");
+			request.k("<InsuranceCharges>\r\n");
+			request.a("MonetaryValue", commercialInvoice.c(), true);
+			request.k("</InsuranceCharges>\r\n");
 		}
-		A_0.a("CurrencyCode", bd(), true);
+		request.a("CurrencyCode", bd(), true);
 	}
 
 	/// <summary>
 	/// blanketPeriod is expected as "begin-end" split at the first hyphen. With no hyphen, g
 	/// returns a negative index, so the begin part and the remainder are not well defined.
 	/// </summary>
-	private void WriteBlanketPeriod(telronex40eu A_0) {
+	private void WriteBlanketPeriod(telronex40eu request) {
 		telronex40be beginDate = new telronex40be();
 		telronex40be endDate = new telronex40be();
 		int separator = 0;
@@ -598,39 +598,39 @@ internal class telronex40b1 : telronex40dl {
 		beginDate.a(0, separator);
 		endDate.a(blanketPeriod);
 		endDate.b((separator + 1));
-		A_0.k("<BlanketPeriod>\r\n");
-		A_0.a("BeginDate", beginDate.a(), true);
-		A_0.a("EndDate", endDate.a(), true);
-		A_0.k("</BlanketPeriod>\r\n");
+		request.k("<BlanketPeriod>\r\n");
+		request.a("BeginDate", beginDate.a(), true);
+		request.a("EndDate", endDate.a(), true);
+		request.k("</BlanketPeriod>\r\n");
 	}
 
-	private void WriteSedDetails(telronex40eu A_0) {
-		A_0.a("InBondCode", h(avy.c()), true);
+	private void WriteSedDetails(telronex40eu request) {
+		request.a("InBondCode", h(avy.c()), true);
 		if (avy.c() != 0) {
-			A_0.a("EntryNumber", avy.h(), true);
+			request.a("EntryNumber", avy.h(), true);
 		}
-		A_0.a("PointOfOrigin", avy.b(), true);
-		A_0.a("ModeOfTransport", avy.f(), true);
-		A_0.a("PartiesToTransaction", "N", true);
-		A_0.k("<License>\r\n");
+		request.a("PointOfOrigin", avy.b(), true);
+		request.a("ModeOfTransport", avy.f(), true);
+		request.a("PartiesToTransaction", "N", true);
+		request.k("<License>\r\n");
 		if (avy.d() == 0) {
-			A_0.a("Number", avy.k(), true);
-			A_0.a("Date", avy.e(), true);
+			request.a("Number", avy.k(), true);
+			request.a("Date", avy.e(), true);
 		}
 		else {
-			A_0.a("ExceptionCode", j(avy.d()), true);
+			request.a("ExceptionCode", j(avy.d()), true);
 			// An ECCN number is written only for license exception codes 6, 7, 8, 12 and 13.
 			if (avy.d() == 6 || avy.d() == 7 || avy.d() == 8 || avy.d() == 12 || avy.d() == 13) {
-				A_0.a("ECCNNumber", avy.j(), true);
+				request.a("ECCNNumber", avy.j(), true);
 			}
 		}
-		A_0.k("</License>\r\n");
+		request.k("</License>\r\n");
 	}
 
-	private void WriteContacts(telronex40eu A_0) {
-		A_0.k("<Contacts>\r\n");
+	private void WriteContacts(telronex40eu request) {
+		request.k("<Contacts>\r\n");
 		if (awm) {
-			A_0.k("<UltimateConsignee>\r\n");
+			request.k("<UltimateConsignee>\r\n");
 			// An empty company name falls back to the ship-to company. If that is empty too, the
 			// ship-to attention name is used.
 			if (bd(soldToContact.i()) == 0) {
@@ -639,16 +639,16 @@ internal class telronex40b1 : telronex40dl {
 			if (bd(soldToContact.i()) == 0) {
 				soldToContact.e(auq.d());
 			}
-			A_0.a("CompanyName", soldToContact.i(), true);
-			WriteSoldToAddress(A_0);
-			A_0.k("</UltimateConsignee>\r\n");
+			request.a("CompanyName", soldToContact.i(), true);
+			WriteSoldToAddress(request);
+			request.k("</UltimateConsignee>\r\n");
 		}
 		if (t) {
-			A_0.k("<Producer>\r\n");
-			A_0.a("Option", "01");
-			A_0.k("</Producer>\r\n");
+			request.k("<Producer>\r\n");
+			request.a("Option", "01");
+			request.k("</Producer>\r\n");
 		}
-		A_0.k("</Contacts>\r\n");
+		request.k("</Contacts>\r\n");
 	}
 
 	/// <summary>
@@ -728,32 +728,32 @@ internal class telronex40b1 : telronex40dl {
 		d(p(), awh);
 	}
 
-	protected internal override void af(telronex40eu A_0) {
+	protected internal override void af(telronex40eu request) {
         
 		// The access credentials form a separate XML document placed before the
 		// ShipmentConfirmRequest document, and both are sent together in one body.
-		A_0.k("<?xml version=\"1.0\"?>\r\n<AccessRequest xml:lang=\"en-US\">\r\n");
-		A_0.a("AccessLicenseNumber", arm.e());
-		A_0.a("UserId", arm.b());
-		A_0.a("Password", arm.f());
-		A_0.k("</AccessRequest>\r\n");
-		A_0.k("<?xml version=\"1.0\"?>\r\n<ShipmentConfirmRequest xml:lang=\"en-US\">\r\n");
-		A_0.k("<Request>\r\n<RequestAction>ShipConfirm</RequestAction>\r\n<RequestOption>validate</RequestOption>\r\n");
-		A_0.k("<TransactionReference>\r\n<CustomerContext>Ship Confirm Request</CustomerContext>\r\n");
-		A_0.k("<XpciVersion>1.0001</XpciVersion>\r\n</TransactionReference>\r\n</Request>\r\n<Shipment>\r\n");
+		request.k("<?xml version=\"1.0\"?>\r\n<AccessRequest xml:lang=\"en-US\">\r\n");
+		request.a("AccessLicenseNumber", arm.e());
+		request.a("UserId", arm.b());
+		request.a("Password", arm.f());
+		request.k("</AccessRequest>\r\n");
+		request.k("<?xml version=\"1.0\"?>\r\n<ShipmentConfirmRequest xml:lang=\"en-US\">\r\n");
+		request.k("<Request>\r\n<RequestAction>ShipConfirm</RequestAction>\r\n<RequestOption>validate</RequestOption>\r\n");
+		request.k("<TransactionReference>\r\n<CustomerContext>Ship Confirm Request</CustomerContext>\r\n");
+		request.k("<XpciVersion>1.0001</XpciVersion>\r\n</TransactionReference>\r\n</Request>\r\n<Shipment>\r\n");
 		// Description is written only when origin and destination countries differ.
 		if (f(arp.e(), aro.e()) != 0) {
-			A_0.k("<Description>");
-			A_0.k(i());
-			A_0.k("</Description>\r\n");
+			request.k("<Description>");
+			request.k(i());
+			request.k("</Description>\r\n");
 		}
 		if (auw || aux || auy || ((arz & telronex40h.ab) != 0)) {
-			n(A_0);
+			n(request);
 		}
 		if (a1()) {
-			A_0.k("<DocumentsOnly/>\r\n");
+			request.k("<DocumentsOnly/>\r\n");
 		}
-		A_0.k("<Shipper>\r\n");
+		request.k("<Shipper>\r\n");
 		// Empty shipper contact or address falls back to the ship-from values. This must happen
 		// before the Shipper element is written.
 		if ((bd(auo.i()) == 0 && bd(auo.d()) == 0 && bd(auo.a()) == 0) && bd(auo.e()) == 0) {
@@ -763,102 +763,102 @@ internal class telronex40b1 : telronex40dl {
 			arn = arp;
 		}
 		if (awm) {
-			WriteShipperExportDetails(A_0);
+			WriteShipperExportDetails(request);
 		}
 		else {
-			this.a(A_0, auo, true);
+			this.a(request, auo, true);
 		}
-		this.a(A_0, arn, aua.a());
-		A_0.k("</Shipper>\r\n<ShipTo>\r\n");
-		this.a(A_0, auq);
-		this.a(A_0, aro, true, base.i.a());
-		A_0.k("</ShipTo>\r\n<ShipFrom>\r\n");
+		this.a(request, arn, aua.a());
+		request.k("</Shipper>\r\n<ShipTo>\r\n");
+		this.a(request, auq);
+		this.a(request, aro, true, base.i.a());
+		request.k("</ShipTo>\r\n<ShipFrom>\r\n");
 		if (awm) {
-			WriteShipFromExportDetails(A_0);
+			WriteShipFromExportDetails(request);
 		}
 		else {
-			this.a(A_0, aup);
+			this.a(request, aup);
 		}
-		this.a(A_0, arp, aue.a());
-		A_0.k("</ShipFrom>\r\n");
+		this.a(request, arp, aue.a());
+		request.k("</ShipFrom>\r\n");
 		if (awl || t) {
-			A_0.k("<SoldTo>\r\n");
-			WriteSoldToContact(A_0);
-			WriteSoldToAddress(A_0);
-			A_0.k("</SoldTo>\r\n");
+			request.k("<SoldTo>\r\n");
+			WriteSoldToContact(request);
+			WriteSoldToAddress(request);
+			request.k("</SoldTo>\r\n");
 		}
 		// A single payment block is used when freight and duties payors match, or for domestic
 		// routes other than US to Puerto Rico or Puerto Rico to US. Otherwise freight "01" and
 		// duties "02" are itemized.
 		if (aur.g() == dutiesPayor.g() || (f(arp.e(), aro.e()) == 0 && (f(arp.e(), "US") != 0 || f(aro.e(), "PR") == 0) && (f(arp.e(), "PR") != 0 || f(aro.e(), "US") == 0))) {
-			m(A_0);
+			m(request);
 		}
 		else {
-			A_0.k("<ItemizedPaymentInformation>\r\n");
-			WriteShipmentCharge(A_0, aur, "01");
-			WriteShipmentCharge(A_0, dutiesPayor, "02");
-			A_0.k("</ItemizedPaymentInformation>\r\n");
+			request.k("<ItemizedPaymentInformation>\r\n");
+			WriteShipmentCharge(request, aur, "01");
+			WriteShipmentCharge(request, dutiesPayor, "02");
+			request.k("</ItemizedPaymentInformation>\r\n");
 		}
-		A_0.k("<RateInformation>\r\n<NegotiatedRatesIndicator/>\r\n</RateInformation>\r\n");
+		request.k("<RateInformation>\r\n<NegotiatedRatesIndicator/>\r\n</RateInformation>\r\n");
 		if (bd(c()) > 0) {
-			this.a(A_0, c());
+			this.a(request, c());
         }
-		A_0.k("<Service>\r\n");
-		A_0.k("<Code>");
-		A_0.k(GetServiceCode(ary, arp.e(), aro.e()));
-		A_0.k("</Code>\r\n");
-		A_0.k("<Description>");
-		A_0.k(GetServiceDescription(ary));
-		A_0.k("</Description>\r\n</Service>\r\n");
-		WriteInvoiceLineTotal(A_0);
-		A_0.k("<ShipmentServiceOptions>\r\n");
-		WriteServiceOptions(A_0);
-		A_0.k("</ShipmentServiceOptions>\r\n");
-		r(A_0);
-		A_0.k("</Shipment>\r\n");
-		s(A_0);
-		A_0.k("</ShipmentConfirmRequest>");
+		request.k("<Service>\r\n");
+		request.k("<Code>");
+		request.k(GetServiceCode(ary, arp.e(), aro.e()));
+		request.k("</Code>\r\n");
+		request.k("<Description>");
+		request.k(GetServiceDescription(ary));
+		request.k("</Description>\r\n</Service>\r\n");
+		WriteInvoiceLineTotal(request);
+		request.k("<ShipmentServiceOptions>\r\n");
+		WriteServiceOptions(request);
+		request.k("</ShipmentServiceOptions>\r\n");
+		r(request);
+		request.k("</Shipment>\r\n");
+		s(request);
+		request.k("</ShipmentConfirmRequest>");
 	}
 
 	/// <summary>
 	/// Handles the extra configuration settings. A getter returns the value; a setter stores it and
 	/// falls through to the shared return value.
 	/// </summary>
-	protected internal override string dv(telronex40aa A_0) {
-		if (A_0.a("Documents")) {
-			if (A_0.b()) {
+	protected internal override string dv(telronex40aa setting) {
+		if (setting.a("Documents")) {
+			if (setting.b()) {
 				return (arv) ? "True" : "False";
 			}
 			else {
-				arv = A_0.h();
+				arv = setting.h();
 			}
 		}
-		else if (A_0.a("ExportDate")) {
-			if (A_0.b()) {
+		else if (setting.a("ExportDate")) {
+			if (setting.b()) {
 				return f();
 			}
 			else {
-				e(A_0.c());
+				e(setting.c());
 			}
 		}
-		else if (A_0.a("ExportingCarrier")) {
-			if (A_0.b()) {
+		else if (setting.a("ExportingCarrier")) {
+			if (setting.b()) {
 				return e();
 			}
 			else {
-				c(A_0.c());
+				c(setting.c());
 			}
 		}
-		else if (A_0.a("CurrencyCode")) {
-			if (A_0.b()) {
+		else if (setting.a("CurrencyCode")) {
+			if (setting.b()) {
 				return bd();
 			}
 			else {
-				x(A_0.c());
+				x(setting.c());
 			}
 		}
 		else {
-			return base.dv(A_0);
+			return base.dv(setting);
 		}
 		return telronex40i0.io;
 	}

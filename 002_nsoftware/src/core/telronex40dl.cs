@@ -40,7 +40,7 @@ namespace nsoftware.core
         protected internal j2cs.telronex40j aus = new j2cs.telronex40j ();	
         protected internal j2cs.telronex40j aut = new j2cs.telronex40j ();	
         protected internal j2cs.telronex40j auu = new j2cs.telronex40j ();	
-        public telronex40dl(Object A_0, Object A_1):base(A_0, A_1)
+        public telronex40dl(Object owner, Object context):base(owner, context)
         {}
 
 
@@ -59,9 +59,9 @@ namespace nsoftware.core
             return auo;
         }
 
-        public  void d(telronex40hp A_0)
+        public  void d(telronex40hp contact)
         {
-            auo = A_0;
+            auo = contact;
         }
 
         public  telronex40hp an()
@@ -69,9 +69,9 @@ namespace nsoftware.core
             return aup;
         }
 
-        public  void c(telronex40hp A_0)
+        public  void c(telronex40hp contact)
         {
-            aup = A_0;
+            aup = contact;
         }
 
         public  telronex40hp ae()
@@ -79,9 +79,9 @@ namespace nsoftware.core
             return auq;
         }
 
-        public  void b(telronex40hp A_0)
+        public  void b(telronex40hp contact)
         {
-            auq = A_0;
+            auq = contact;
         }
 
         public  telronex40ax am()
@@ -89,9 +89,9 @@ namespace nsoftware.core
             return aur;
         }
 
-        public  void b(telronex40ax A_0)
+        public  void b(telronex40ax payor)
         {
-            aur = A_0;
+            aur = payor;
         }
 
         public bool ag()
@@ -130,15 +130,15 @@ namespace nsoftware.core
         }
 
 
-        public  void j(string A_0)
+        public  void j(string value)
         {
-            auc.m(A_0);
+            auc.m(value);
             auc.f();
         }
 
-        public  void k(string A_0)
+        public  void k(string value)
         {
-            aud.m(A_0);
+            aud.m(value);
         }
 
         /// <summary>
@@ -146,39 +146,39 @@ namespace nsoftware.core
         /// selects the GIF/HTML label path in s, and every other value gets a 4 by 6 label stock
         /// size.
         /// </summary>
-        public  void k(int A_0)
+        public  void k(int value)
         {
-            if (!(A_0 >= 0 && A_0 < 5))
+            if (!(value >= 0 && value < 5))
             {
                 throw new telronex40eh(528, "Label Image Format type is invalid.");
             }
 
-            auz = A_0;
+            auz = value;
         }
 
-        public  void p(string A_0)
+        public  void p(string value)
         {
-            e.m(A_0);
+            e.m(value);
         }
 
-        public  void r(string A_0)
+        public  void r(string value)
         {
-            f.m(A_0);
+            f.m(value);
         }
 
-        public  void n(string A_0)
+        public  void n(string value)
         {
-            g.m(A_0);
+            g.m(value);
         }
 
-        public  void q(string A_0)
+        public  void q(string value)
         {
-            auf.m(A_0);
+            auf.m(value);
         }
 
-        public  void o(string A_0)
+        public  void o(string value)
         {
-            auk.m(A_0);
+            auk.m(value);
         }
 
         public  string ad()
@@ -186,9 +186,9 @@ namespace nsoftware.core
             return m("/NegotiatedRates/NetSummaryCharges/GrandTotal/MonetaryValue");
         }
 
-        public  string m(string A_0)
+        public  string m(string value)
         {
-            return b("/ShipmentAcceptResponse/ShipmentResults", A_0);
+            return b("/ShipmentAcceptResponse/ShipmentResults", value);
         }
 
         public  string u()
@@ -221,27 +221,27 @@ namespace nsoftware.core
         /// return booleans, and among those the first one set wins in the order auw, aux, auy. If
         /// none applies, an empty ReturnService element is still written.
         /// </summary>
-        protected internal void n(telronex40eu A_0)
+        protected internal void n(telronex40eu request)
         {
-            A_0.k("<ReturnService>\r\n");
+            request.k("<ReturnService>\r\n");
             if ((arz & telronex40h.ab) != 0)
             {
-                A_0.a("Code", "9");
+                request.a("Code", "9");
             }
             else if (auw)
             {
-                A_0.a("Code", "2");
+                request.a("Code", "2");
             }
             else if (aux)
             {
-                A_0.a("Code", "3");
+                request.a("Code", "3");
             }
             else if (auy)
             {
-                A_0.a("Code", "5");
+                request.a("Code", "5");
             }
 
-            A_0.k("</ReturnService>\r\n");
+            request.k("</ReturnService>\r\n");
         }
 
         /// <summary>
@@ -256,21 +256,21 @@ namespace nsoftware.core
             }
         }
 
-        protected internal void o(telronex40eu A_0)
+        protected internal void o(telronex40eu request)
         {
             if ((arz & telronex40h.ac) != 0)
             {
-                A_0.k("<SaturdayDelivery/>\r\n");
+                request.k("<SaturdayDelivery/>\r\n");
             }
 
             if ((arz & telronex40h.ad) != 0)
             {
-                A_0.k("<SaturdayPickup/>\r\n");
+                request.k("<SaturdayPickup/>\r\n");
             }
 
             if ((arz & telronex40h.ao) != 0)
             {
-                q(A_0);
+                q(request);
             }
         }
 
@@ -278,14 +278,14 @@ namespace nsoftware.core
         /// Calls ab before writing PickupDate, so the pickup block always carries a date even when
         /// ShipDate was left empty.
         /// </summary>
-        public  void q(telronex40eu A_0)
+        public  void q(telronex40eu request)
         {
-            A_0.k("<OnCallAir>\r\n<PickupDetails>\r\n");
+            request.k("<OnCallAir>\r\n<PickupDetails>\r\n");
             ab();
-            A_0.a("PickupDate", w(), true);
-            A_0.a("EarliestTimeReady", al(), true);
-            A_0.a("LatestTimeReady", aa(), true);
-            A_0.k("</PickupDetails>\r\n</OnCallAir>\r\n");
+            request.a("PickupDate", w(), true);
+            request.a("EarliestTimeReady", al(), true);
+            request.a("LatestTimeReady", aa(), true);
+            request.k("</PickupDetails>\r\n</OnCallAir>\r\n");
         }
 
         /// <summary>
@@ -293,23 +293,23 @@ namespace nsoftware.core
         /// of the generated EMailMessage block. Only items with empty raw text are built from their
         /// code, address and message.
         /// </summary>
-        protected internal void p(telronex40eu A_0)
+        protected internal void p(telronex40eu request)
         {
             for (int i = 0; i < auu.a(); i++)
             {
                 telronex40dk item = (telronex40dk) auu.d(i);
                 if (bd(item.h()) == 0)
                 {
-                    A_0.k("<Notification>\r\n");
-                    A_0.a("NotificationCode", n(item.f()));
-                    A_0.k("<EMailMessage>\r\n");
-                    A_0.a("EMailAddress", item.k(), true);
-                    A_0.a("EMailMessage", item.a(), true);
-                    A_0.k("</EMailMessage>\r\n</Notification>\r\n");
+                    request.k("<Notification>\r\n");
+                    request.a("NotificationCode", n(item.f()));
+                    request.k("<EMailMessage>\r\n");
+                    request.a("EMailAddress", item.k(), true);
+                    request.a("EMailMessage", item.a(), true);
+                    request.k("</EMailMessage>\r\n</Notification>\r\n");
                 }
                 else
                 {
-                    A_0.k(item.h());
+                    request.k(item.h());
                 }
             }
         }
@@ -320,17 +320,17 @@ namespace nsoftware.core
         /// For "PO:123;IK:77", the first pair is PO and 123, and the second is IK and 77, read from
         /// pos + 1 onward.
         /// </summary>
-        public  void a(telronex40eu A_0, String A_1)
+        public  void a(telronex40eu request, String references)
         {
             telronex40be work = new telronex40be();
             telronex40be code = new telronex40be();
             telronex40be value = new telronex40be();
             int pos = 0;
             int end = 0;
-            work.m(A_1);
+            work.m(references);
             work.a(pos, pos + 2);
             code.m(work.a());
-            work.m(A_1);
+            work.m(references);
             // The search starts at index 3, so a separator inside the code prefix is ignored. If
             // no ';' is found, one is appended so the single value runs to the end of the string.
             // In that case pos ends up at the appended ';', and the second-pair test below fails.
@@ -344,72 +344,72 @@ namespace nsoftware.core
 
             work.a(3, pos);
             value.m(work.a());
-            A_0.k("<ReferenceNumber>\r\n");
+            request.k("<ReferenceNumber>\r\n");
             // The bar code indicator is only written for the first reference number, never for the
             // second.
             if (ag())
             {
-                A_0.k("<BarCodeIndicator/>\r\n");
+                request.k("<BarCodeIndicator/>\r\n");
             }
 
-            A_0.a("Code", code.a());
-            A_0.a("Value", value.a());
-            A_0.k("</ReferenceNumber>\r\n");
+            request.a("Code", code.a());
+            request.a("Value", value.a());
+            request.k("</ReferenceNumber>\r\n");
             // A second pair is only read when the first ';' is not the last character. The
             // trailing ';' appended at 329 guarantees that the end search at 330 finds a
             // terminator.
-            if (pos > 0 && pos < bd(A_1) - 1)
+            if (pos > 0 && pos < bd(references) - 1)
             {
-                work.m(A_1);
+                work.m(references);
                 work.a(pos + 1, pos + 3);
                 code.m(work.a());
-                work.m(A_1);
+                work.m(references);
                 work.k(";");
                 end = work.c(";", pos + 4);
                 work.a(pos + 4, end);
                 value.m(work.a());
-                A_0.k("<ReferenceNumber>\r\n");
-                A_0.a("Code", code.a());
-                A_0.a("Value", value.a());
-                A_0.k("</ReferenceNumber>\r\n");
+                request.k("<ReferenceNumber>\r\n");
+                request.a("Code", code.a());
+                request.a("Value", value.a());
+                request.k("</ReferenceNumber>\r\n");
             }
         }
 
-        protected internal void r(telronex40eu A_0)
+        protected internal void r(telronex40eu request)
         {
             for (int i = 0; i < aut.a(); i++)
             {
                 telronex40de item = (telronex40de) aut.d(i);
-                A_0.k("<Package>\r\n");
+                request.k("<Package>\r\n");
                 // A package Description is only sent for return shipments, meaning the
                 // ReturnService flag bit or any of the three return options.
                 if (auw || aux || auy || (arz & telronex40h.ab) != 0)
                 {
-                    A_0.a("Description", item.w(), true);
+                    request.a("Description", item.w(), true);
                 }
 
-                A_0.k("<PackagingType>\r\n");
-                A_0.a("Code", t(item.n()), true);
-                A_0.a("Description", u(item.n()), true);
-                A_0.k("</PackagingType>\r\n");
+                request.k("<PackagingType>\r\n");
+                request.a("Code", t(item.n()), true);
+                request.a("Description", u(item.n()), true);
+                request.k("</PackagingType>\r\n");
 
                 // Dimensions are always sent for packaging type 30. For type 31 they are sent only
                 // when the shipment stays inside GB or inside PL, with both countries compared.
                 if (item.n() == 30 || (item.n() == 31 && ((f(arp.e(), "GB") == 0 && f(aro.e(), "GB") == 0) || 
                     (f(arp.e(), "PL") == 0 && f(aro.e(), "PL") == 0))))
                 {
-                    a(A_0, i);
+                    a(request, i);
                 }
 
                 // Packaging type 2 is sent without a PackageWeight element.
                 if (item.n() != 2)
                 {
-                    A_0.k("<PackageWeight>\r\n");
-                    A_0.k("<UnitOfMeasurement>\r\n");
-                    A_0.a("Code", bm());
-                    A_0.k("</UnitOfMeasurement>\r\n");
-                    A_0.a("Weight", item.p(), true);
-                    A_0.k("</PackageWeight>\r\n");
+                    request.k("<PackageWeight>\r\n");
+                    request.k("<UnitOfMeasurement>\r\n");
+                    request.a("Code", bm());
+                    request.k("</UnitOfMeasurement>\r\n");
+                    request.a("Weight", item.p(), true);
+                    request.k("</PackageWeight>\r\n");
                 }
 
                 long num = item.h();
@@ -417,125 +417,125 @@ namespace nsoftware.core
                 // AdditionalHandling.
                 if ((num & 16L) != 0)
                 {
-                    A_0.k("<LargePackageIndicator/>\r\n");
+                    request.k("<LargePackageIndicator/>\r\n");
                 }
 
                 if (bd(item.d()) > 0)
                 {
-                    a(A_0, item.d());
+                    a(request, item.d());
                 }
 
                 if ((num & 64L) != 0)
                 {
-                    A_0.k("<AdditionalHandling/>\r\n");
+                    request.k("<AdditionalHandling/>\r\n");
                 }
 
-                A_0.k("<PackageServiceOptions>\r\n");
+                request.k("<PackageServiceOptions>\r\n");
                 if (item.a() != 0)
                 {
-                    A_0.k("<DeliveryConfirmation>\r\n");
-                    A_0.a("DCISType", l(item.a()));
-                    A_0.k("</DeliveryConfirmation>\r\n");
+                    request.k("<DeliveryConfirmation>\r\n");
+                    request.a("DCISType", l(item.a()));
+                    request.k("</DeliveryConfirmation>\r\n");
                 }
 
                 // An empty amount or exactly "0.00" omits the InsuredValue element. "0" or "0.0"
                 // would still be sent, because the comparison is on the string.
                 if (bd(item.j()) != 0 && f(item.j(), "0.00") != 0)
                 {
-                    A_0.k("<InsuredValue>\r\n");
-                    A_0.a("CurrencyCode", bd());
-                    A_0.a("MonetaryValue", item.j());
-                    A_0.k("</InsuredValue>\r\n");
+                    request.k("<InsuredValue>\r\n");
+                    request.a("CurrencyCode", bd());
+                    request.a("MonetaryValue", item.j());
+                    request.k("</InsuredValue>\r\n");
                 }
 
                 // COD uses the same empty or "0.00" rule as insured value. CODCode is always "3".
                 if (bd(item.z()) != 0 && f(item.z(), "0.00") != 0)
                 {
-                    A_0.k("<COD>\r\n");
-                    A_0.a("CODCode", "3", true);
-                    A_0.a("CODFundsCode", q(item.q()), true);
-                    A_0.k("<CODAmount>\r\n");
-                    A_0.a("CurrencyCode", bd(), true);
-                    A_0.a("MonetaryValue", item.z(), true);
-                    A_0.k("</CODAmount>\r\n");
-                    A_0.k("</COD>\r\n");
+                    request.k("<COD>\r\n");
+                    request.a("CODCode", "3", true);
+                    request.a("CODFundsCode", q(item.q()), true);
+                    request.k("<CODAmount>\r\n");
+                    request.a("CurrencyCode", bd(), true);
+                    request.a("MonetaryValue", item.z(), true);
+                    request.k("</CODAmount>\r\n");
+                    request.k("</COD>\r\n");
                 }
 
                 // Delivery confirmation type 1 also adds ShipperReleaseIndicator.
                 if (item.a() == 1)
                 {
-                    A_0.k("<ShipperReleaseIndicator/>\r\n");
+                    request.k("<ShipperReleaseIndicator/>\r\n");
                 }
 
-                A_0.k("</PackageServiceOptions>\r\n");
-                A_0.k("</Package>\r\n");
+                request.k("</PackageServiceOptions>\r\n");
+                request.k("</Package>\r\n");
             }
         }
 
-        protected internal  void a(telronex40eu A_0, telronex40hp A_1)
+        protected internal  void a(telronex40eu request, telronex40hp contact)
         {
-            a(A_0, A_1, false);
+            a(request, contact, false);
         }
 
         /// <summary>
-        /// A_2 selects the shipper layout, which uses Name instead of CompanyName and adds the
+        /// shipper selects the shipper layout, which uses Name instead of CompanyName and adds the
         /// account's ShipperNumber. FaxNumber is only written when it is non-empty.
         /// </summary>
-        protected internal  void a(telronex40eu A_0, telronex40hp A_1, bool A_2)
+        protected internal  void a(telronex40eu request, telronex40hp contact, bool shipper)
         {
-            if (A_2)
+            if (shipper)
             {
-                A_0.a("Name", A_1.i());
+                request.a("Name", contact.i());
             }
             else
             {
-                A_0.a("CompanyName", A_1.i());
+                request.a("CompanyName", contact.i());
             }
 
-            A_0.a("AttentionName", A_1.d());
-            if (A_2)
+            request.a("AttentionName", contact.d());
+            if (shipper)
             {
-                A_0.a("ShipperNumber", arm.d(), true);
+                request.a("ShipperNumber", arm.d(), true);
             }
 
-            A_0.a("PhoneNumber", A_1.a());
-            if (bd(A_1.b()) > 0)
+            request.a("PhoneNumber", contact.a());
+            if (bd(contact.b()) > 0)
             {
-                A_0.a("FaxNumber", A_1.b());
+                request.a("FaxNumber", contact.b());
             }
 
-            A_0.a("EMailAddress", A_1.e());
+            request.a("EMailAddress", contact.e());
         }
 
-        protected internal  void a(telronex40eu A_0, telronex40at A_1, String A_2)
+        protected internal  void a(telronex40eu request, telronex40at address, String addressLine3)
         {
-            a(A_0, A_1, false, A_2);
+            a(request, address, false, addressLine3);
         }
 
         /// <summary>
         /// AddressLine3 comes from a separate argument and is omitted when empty.
-        /// ResidentialAddress needs both A_2 and the address's own residential flag.
+        /// ResidentialAddress needs both residential and the address's own residential flag.
         /// </summary>
-        protected internal  void a(telronex40eu A_0, telronex40at A_1, bool A_2, String A_3)
+        protected internal  void a(telronex40eu request, telronex40at address, bool residential, String addressLine3)
         {
-            A_0.k("<Address>\r\n");
-            A_0.a("AddressLine1", A_1.g(), true);
-            A_0.a("AddressLine2", A_1.h());
-            if (bd(A_3) > 0)
+            request.k("<Address>\r\n");
+            request.a("AddressLine1", address.g(), true);
+            request.a("AddressLine2", address.h());
+            if (bd(addressLine3) > 0)
             {
-                A_0.a("AddressLine3", A_3);
+                request.a("AddressLine3", addressLine3);
             }
 
-            A_0.a("City", A_1.c(), true);
-            A_0.a("StateProvinceCode", A_1.j());
-            A_0.a("PostalCode", A_1.d());
-            A_0.a("CountryCode", A_1.e(), true);
-            if (A_2 && A_1.l())
+            request.a("City", address.c(), true);
+            request.a("StateProvinceCode", address.j());
+            request.a("PostalCode", address.d());
+            request.a("CountryCode", address.e(), true);
+            if (residential && address.l())
             {
-                A_0.k("<ResidentialAddress/>\r\n");
+                request.k("<ResidentialAddress/>\r\n");
             }
 
-            A_0.k("</Address>\r\n");
+            request.k("</Address>\r\n");
         }
 
         /// <summary>
@@ -543,75 +543,75 @@ namespace nsoftware.core
         /// freight collect, with an optional receiver postal code. Type 2 bills a third party. Any
         /// other value writes an empty PaymentInformation element.
         /// </summary>
-        public  void m(telronex40eu A_0)
+        public  void m(telronex40eu request)
         {
-            A_0.k("<PaymentInformation>\r\n");
+            request.k("<PaymentInformation>\r\n");
             if (aur.g() == 0)
             {
                 aur.e(arm.d());
-                A_0.k("<Prepaid>\r\n<BillShipper>\r\n");
-                A_0.a("AccountNumber", arm.d());
-                A_0.k("</BillShipper>\r\n</Prepaid>\r\n");
+                request.k("<Prepaid>\r\n<BillShipper>\r\n");
+                request.a("AccountNumber", arm.d());
+                request.k("</BillShipper>\r\n</Prepaid>\r\n");
             }
             else if (aur.g() == 1)
             {
-                A_0.k("<FreightCollect>\r\n<BillReceiver>\r\n");
-                A_0.a("AccountNumber", aur.h(), true);
+                request.k("<FreightCollect>\r\n<BillReceiver>\r\n");
+                request.a("AccountNumber", aur.h(), true);
                 if (bd(aur.c()) != 0)
                 {
-                    A_0.k("<Address>\r\n");
-                    A_0.a("PostalCode", aur.c());
-                    A_0.k("</Address>\r\n");
+                    request.k("<Address>\r\n");
+                    request.a("PostalCode", aur.c());
+                    request.k("</Address>\r\n");
                 }
 
-                A_0.k("</BillReceiver>\r\n</FreightCollect>\r\n");
+                request.k("</BillReceiver>\r\n</FreightCollect>\r\n");
             }
             else if (aur.g() == 2)
             {
-                A_0.k("<BillThirdParty>\r\n<BillThirdPartyShipper>\r\n");
-                A_0.a("AccountNumber", aur.h(), true);
-                A_0.k("<ThirdParty>\r\n<Address>\r\n");
-                A_0.a("PostalCode", aur.c());
-                A_0.a("CountryCode", aur.d(), true);
-                A_0.k("</Address>\r\n</ThirdParty>\r\n");
-                A_0.k("</BillThirdPartyShipper>\r\n</BillThirdParty>\r\n");
+                request.k("<BillThirdParty>\r\n<BillThirdPartyShipper>\r\n");
+                request.a("AccountNumber", aur.h(), true);
+                request.k("<ThirdParty>\r\n<Address>\r\n");
+                request.a("PostalCode", aur.c());
+                request.a("CountryCode", aur.d(), true);
+                request.k("</Address>\r\n</ThirdParty>\r\n");
+                request.k("</BillThirdPartyShipper>\r\n</BillThirdParty>\r\n");
             }
 
-            A_0.k("</PaymentInformation>\r\n");
+            request.k("</PaymentInformation>\r\n");
         }
 
         /// <summary>
         /// No label specification is sent for the print-and-mail or attempt-based return options.
         /// </summary>
-        protected internal void s(telronex40eu A_0)
+        protected internal void s(telronex40eu request)
         {
             if (!auw && !aux && !auy)
             {
-                A_0.k("<LabelSpecification>\r\n");
-                A_0.k("<LabelPrintMethod>\r\n");
-                A_0.a("Code", m(auz));
-                A_0.k("</LabelPrintMethod>\r\n");
+                request.k("<LabelSpecification>\r\n");
+                request.k("<LabelPrintMethod>\r\n");
+                request.a("Code", m(auz));
+                request.k("</LabelPrintMethod>\r\n");
                 if (auz == 0)
                 {
-                    A_0.k("<HTTPUserAgent>Mozilla/4.5</HTTPUserAgent>\r\n");
+                    request.k("<HTTPUserAgent>Mozilla/4.5</HTTPUserAgent>\r\n");
                 }
 
                 if (auz != 0)
                 {
-                    A_0.k("<LabelStockSize>\r\n");
-                    A_0.a("Height", "4");
-                    A_0.a("Width", "6");
-                    A_0.k("</LabelStockSize>\r\n");
+                    request.k("<LabelStockSize>\r\n");
+                    request.a("Height", "4");
+                    request.a("Width", "6");
+                    request.k("</LabelStockSize>\r\n");
                 }
 
                 if (auz == 0)
                 {
-                    A_0.k("<LabelImageFormat>\r\n");
-                    A_0.a("Code", "GIF");
-                    A_0.k("</LabelImageFormat>\r\n");
+                    request.k("<LabelImageFormat>\r\n");
+                    request.a("Code", "GIF");
+                    request.k("</LabelImageFormat>\r\n");
                 }
 
-                A_0.k("</LabelSpecification>\r\n");
+                request.k("</LabelSpecification>\r\n");
             }
         }
 
@@ -619,10 +619,10 @@ namespace nsoftware.core
         /// The dimension unit follows the weight unit: LBS maps to IN, and any other unit maps to
         /// CM.
         /// </summary>
-        public void a(telronex40eu A_0, int A_1)
+        public void a(telronex40eu request, int package)
         {
-            A_0.k("<Dimensions>\r\n");
-            A_0.k("<UnitOfMeasurement>\r\n");
+            request.k("<Dimensions>\r\n");
+            request.k("<UnitOfMeasurement>\r\n");
             String str = "";
             if (f(bm(), "LBS") == 0)
             {
@@ -633,13 +633,13 @@ namespace nsoftware.core
                 str = "CM";
             }
 
-            telronex40de item = (telronex40de) aut.d(A_1);
-            A_0.a("Code", str);
-            A_0.k("</UnitOfMeasurement>\r\n");
-            A_0.a("Length", item.x());
-            A_0.a("Width", item.l());
-            A_0.a("Height", item.ae());
-            A_0.k("</Dimensions>\r\n");
+            telronex40de item = (telronex40de) aut.d(package);
+            request.a("Code", str);
+            request.k("</UnitOfMeasurement>\r\n");
+            request.a("Length", item.x());
+            request.a("Width", item.l());
+            request.a("Height", item.ae());
+            request.k("</Dimensions>\r\n");
         }
 
         /// <summary>
@@ -825,19 +825,19 @@ namespace nsoftware.core
             base.k.m(expressionStringBuilder2.a());
         }
 
-        protected internal virtual void af(telronex40eu A_0)
+        protected internal virtual void af(telronex40eu request)
         {}
 
         /// <summary>
-        /// Voids single packages of the shipment identified by A_0. A_1 is converted by base.a
+        /// Voids single packages of the shipment identified by shipmentId. trackingNumber is converted by base.a
         /// before being sent as the TrackingNumber. A Description directly under
         /// PackageLevelResults takes precedence over the per-package status description.
         /// </summary>
-        public void a(String A_0, String A_1)
+        public void a(String shipmentId, String trackingNumber)
         {
             telronex40eu request = new telronex40eu();
             telronex40be expressionStringBuilder = new telronex40be();
-            p(A_0);
+            p(shipmentId);
             request.k("<?xml version=\"1.0\"?>\r\n<AccessRequest xml:lang=\"en-US\">\r\n");
             request.a("AccessLicenseNumber", arm.e());
             request.a("UserId", arm.b());
@@ -848,7 +848,7 @@ namespace nsoftware.core
             request.k("<CustomerContext>Void Packages Request</CustomerContext>\r\n<XpciVersion>1.0001</XpciVersion>\r\n");
             request.k("</TransactionReference>\r\n</Request>\r\n<ExpandedVoidShipment>\r\n");
             request.a("ShipmentIdentificationNumber", e.a());
-            base.a(expressionStringBuilder, A_1);
+            base.a(expressionStringBuilder, trackingNumber);
             request.a("TrackingNumber", expressionStringBuilder.a(), true);
             request.k("</ExpandedVoidShipment>\r\n</VoidShipmentRequest>");
             t(request.a());
@@ -869,10 +869,10 @@ namespace nsoftware.core
         /// <summary>
         /// Voids the whole shipment. The status description is read before s checks the response.
         /// </summary>
-        public void l(String A_0)
+        public void l(String value)
         {
             telronex40eu request = new telronex40eu();
-            p(A_0);
+            p(value);
             request.k("<?xml version=\"1.0\"?>\r\n<AccessRequest xml:lang=\"en-US\">\r\n");
             request.a("AccessLicenseNumber", arm.e());
             request.a("UserId", arm.b());
@@ -927,233 +927,233 @@ namespace nsoftware.core
         }
 
         /// <summary>
-        /// Handles the extra named settings. An A_0.b() of true means a read and returns the value.
+        /// Handles the extra named settings. An setting.b() of true means a read and returns the value.
         /// Otherwise the value is set. Read-only names ignore writes, and unknown names go to the
         /// base class.
         /// </summary>
-        protected internal override String dv(telronex40aa A_0)
+        protected internal override String dv(telronex40aa setting)
         {
-            if (A_0.a("Overwrite"))
+            if (setting.a("Overwrite"))
             {
-                if (!A_0.b())
+                if (!setting.b())
                 {
-                    ar = A_0.h();
+                    ar = setting.h();
                 }
                 else
                 {
                     return ar ? "True" : "False";
                 }
             }
-            else if (A_0.a("WeightUnit"))
+            else if (setting.a("WeightUnit"))
             {
-                if (!A_0.b())
+                if (!setting.b())
                 {
-                    z(A_0.c());
+                    z(setting.c());
                 }
                 else
                 {
                     return bm();
                 }
             }
-            else if (A_0.a("BarCodeReference"))
+            else if (setting.a("BarCodeReference"))
             {
-                if (!A_0.b())
+                if (!setting.b())
                 {
-                    auv = A_0.h();
+                    auv = setting.h();
                 }
                 else
                 {
                     return auv ? "True" : "False";
                 }
             }
-            else if (A_0.a("HighValueReport"))
+            else if (setting.a("HighValueReport"))
             {
-                if (A_0.b())
+                if (setting.b())
                 {
                     return z();
                 }
             }
-            else if (A_0.a("HighValueReportFileName"))
+            else if (setting.a("HighValueReportFileName"))
             {
-                if (!A_0.b())
+                if (!setting.b())
                 {
-                    k(A_0.c());
+                    k(setting.c());
                 }
                 else
                 {
                     return ac();
                 }
             }
-            else if (A_0.a("ReturnPrintAndMail"))
+            else if (setting.a("ReturnPrintAndMail"))
             {
-                if (!A_0.b())
+                if (!setting.b())
                 {
-                    auw = A_0.h();
+                    auw = setting.h();
                 }
                 else
                 {
                     return auw + "";
                 }
             }
-            else if (A_0.a("ReturnServiceFirstAttempt"))
+            else if (setting.a("ReturnServiceFirstAttempt"))
             {
-                if (!A_0.b())
+                if (!setting.b())
                 {
-                    aux = A_0.h();
+                    aux = setting.h();
                 }
                 else
                 {
                     return aux + "";
                 }
             }
-            else if (A_0.a("ReturnServiceThirdAttempt"))
+            else if (setting.a("ReturnServiceThirdAttempt"))
             {
-                if (!A_0.b())
+                if (!setting.b())
                 {
-                    auy = A_0.h();
+                    auy = setting.h();
                 }
                 else
                 {
                     return auy + "";
                 }
             }
-            else if (A_0.a("ShipmentConfirmRequest"))
+            else if (setting.a("ShipmentConfirmRequest"))
             {
-                if (A_0.b())
+                if (setting.b())
                 {
                     return aui.a();
                 }
             }
-            else if (A_0.a("ShipmentConfirmResponse"))
+            else if (setting.a("ShipmentConfirmResponse"))
             {
-                if (A_0.b())
+                if (setting.b())
                 {
                     return auj.a();
                 }
             }
-            else if (A_0.a("ShipmentAcceptRequest"))
+            else if (setting.a("ShipmentAcceptRequest"))
             {
-                if (A_0.b())
+                if (setting.b())
                 {
                     return aug.a();
                 }
             }
-            else if (A_0.a("ShipmentAcceptResponse"))
+            else if (setting.a("ShipmentAcceptResponse"))
             {
-                if (A_0.b())
+                if (setting.b())
                 {
                     return auh.a();
                 }
             }
-            else if (A_0.a("PackageShippingLabelHTML"))
+            else if (setting.a("PackageShippingLabelHTML"))
             {
-                if (A_0.b())
+                if (setting.b())
                 {
                     // The package index comes from the setting name. No range check is made here
                     // before indexing the package list.
-                    return ((telronex40de) aut.d(A_0.d())).ac();
+                    return ((telronex40de) aut.d(setting.d())).ac();
                 }
             }
-            else if (A_0.a("PackageShippingLabelFileHTML"))
+            else if (setting.a("PackageShippingLabelFileHTML"))
             {
-                if (!A_0.b())
+                if (!setting.b())
                 {
-                    ((telronex40de) aut.d(A_0.d())).b(A_0.c());
+                    ((telronex40de) aut.d(setting.d())).b(setting.c());
                 }
                 else
                 {
-                    return ((telronex40de) aut.d(A_0.d())).i();
+                    return ((telronex40de) aut.d(setting.d())).i();
                 }
             }
-            else if (A_0.a("CertifyDirectory"))
+            else if (setting.a("CertifyDirectory"))
             {
-                if (!A_0.b())
+                if (!setting.b())
                 {
-                    aub.m(A_0.c());
+                    aub.m(setting.c());
                 }
                 else
                 {
                     return aub.a();
                 }
             }
-            else if (A_0.a("ShippingLabelHTMLDirectory"))
+            else if (setting.a("ShippingLabelHTMLDirectory"))
             {
-                if (!A_0.b())
+                if (!setting.b())
                 {
-                    aul.m(A_0.c());
+                    aul.m(setting.c());
                 }
                 else
                 {
                     return aul.a();
                 }
             }
-            else if (A_0.a("AccountTotalNetCharge"))
+            else if (setting.a("AccountTotalNetCharge"))
             {
-                if (A_0.b())
+                if (setting.b())
                 {
                     return ad();
                 }
             }
-            else if (A_0.a("ShipDate"))
+            else if (setting.a("ShipDate"))
             {
-                if (!A_0.b())
+                if (!setting.b())
                 {
-                    q(A_0.c());
+                    q(setting.c());
                 }
                 else
                 {
                     return w();
                 }
             }
-            else if (A_0.a("PickupEarliestTime"))
+            else if (setting.a("PickupEarliestTime"))
             {
-                if (!A_0.b())
+                if (!setting.b())
                 {
-                    r(A_0.c());
+                    r(setting.c());
                 }
                 else
                 {
                     return al();
                 }
             }
-            else if (A_0.a("PickupLatestTime"))
+            else if (setting.a("PickupLatestTime"))
             {
-                if (!A_0.b())
+                if (!setting.b())
                 {
-                    n(A_0.c());
+                    n(setting.c());
                 }
                 else
                 {
                     return aa();
                 }
             }
-            else if (A_0.a("AccountAddress3"))
+            else if (setting.a("AccountAddress3"))
             {
-                if (!A_0.b())
+                if (!setting.b())
                 {
-                    aua.m(A_0.c());
+                    aua.m(setting.c());
                 }
                 else
                 {
                     return aua.a();
                 }
             }
-            else if (A_0.a("RecipientAddress3"))
+            else if (setting.a("RecipientAddress3"))
             {
-                if (!A_0.b())
+                if (!setting.b())
                 {
-                    i.m(A_0.c());
+                    i.m(setting.c());
                 }
                 else
                 {
                     return i.a();
                 }
             }
-            else if (A_0.a("SenderAddress3"))
+            else if (setting.a("SenderAddress3"))
             {
-                if (!A_0.b())
+                if (!setting.b())
                 {
-                    aue.m(A_0.c());
+                    aue.m(setting.c());
                 }
                 else
                 {
@@ -1162,7 +1162,7 @@ namespace nsoftware.core
             }
             else
             {
-                return base.dv(A_0);
+                return base.dv(setting);
             }
 
             return telronex40i0.io;

@@ -29,12 +29,12 @@ namespace nsoftware.core
         
         private telronex40be pickupLatestTime = new telronex40be();
         
-        public telronex40do(object A_0, object A_1) : 
-                base(A_0, A_1)
+        public telronex40do(object owner, object context) : 
+                base(owner, context)
         {
-            if ((A_0 is telronex40f1))
+            if ((owner is telronex40f1))
             {
-                this.m = ((telronex40f1)(A_0));
+                this.m = ((telronex40f1)(owner));
             }
             try
             {
@@ -55,14 +55,14 @@ namespace nsoftware.core
             return this.pickupRequester;
         }
         
-        public void a(telronex40hp A_0)
+        public void a(telronex40hp contact)
         {
-            this.pickupRequester = A_0;
+            this.pickupRequester = contact;
         }
         
-        public void b(int A_0)
+        public void b(int value)
         {
-            this.ary = A_0;
+            this.ary = value;
         }
         
         public string c()
@@ -293,43 +293,43 @@ namespace nsoftware.core
             }
         }
         
-        private void writePickupRequest(telronex40eu A_0)
+        private void writePickupRequest(telronex40eu request)
         {
             if ((this.bd(this.pickupRequester.i()) > 0))
             {
-                A_0.b("PickupRequest");
-                A_0.b("Requester");
-                A_0.k("<AttentionName>");
-                A_0.k(this.pickupRequester.g());
-                A_0.k(this.pickupRequester.f());
-                A_0.k("</AttentionName>");
-                A_0.a("EMailAddress", this.pickupRequester.e());
-                A_0.a("Name", this.pickupRequester.i());
-                this.b(A_0, this.pickupRequester.a());
-                A_0.c("Requester");
+                request.b("PickupRequest");
+                request.b("Requester");
+                request.k("<AttentionName>");
+                request.k(this.pickupRequester.g());
+                request.k(this.pickupRequester.f());
+                request.k("</AttentionName>");
+                request.a("EMailAddress", this.pickupRequester.e());
+                request.a("Name", this.pickupRequester.i());
+                this.b(request, this.pickupRequester.a());
+                request.c("Requester");
                 this.w();
-                A_0.a("PickupDate", this.h());
+                request.a("PickupDate", this.h());
                 if ((this.pickupEarliestTime.e() > 0))
                 {
-                    A_0.a("EarliestTimeReady", this.pickupEarliestTime.a());
+                    request.a("EarliestTimeReady", this.pickupEarliestTime.a());
                 }
                 if ((this.pickupLatestTime.e() > 0))
                 {
-                    A_0.a("LatestTimeReady", this.pickupLatestTime.a());
+                    request.a("LatestTimeReady", this.pickupLatestTime.a());
                 }
-                A_0.c("PickupRequest");
+                request.c("PickupRequest");
             }
         }
         
-        private void writeReferenceLabel(telronex40eu A_0, string A_1, string A_2)
+        private void writeReferenceLabel(telronex40eu request, string label, string value)
         {
-            A_0.b("Reference");
-            A_0.a("Label", A_1);
-            A_0.a("Value", A_2);
-            A_0.c("Reference");
+            request.b("Reference");
+            request.a("Label", label);
+            request.a("Value", value);
+            request.c("Reference");
         }
         
-        private void writePackingList(telronex40eu A_0)
+        private void writePackingList(telronex40eu request)
         {
             int index;
             telronex40er reference;
@@ -339,20 +339,20 @@ namespace nsoftware.core
             index = this.findDocumentByType(4);
             if ((index >= 0))
             {
-                A_0.b("PackingList");
-                this.a(A_0, "ShipFrom", this.p(), this.arp.g(), this.arp.h(), this.n(), this.arp.c(), this.arp.j(), this.z(), this.arp.d(), this.arp.e(), this.q(), this.x());
-                this.a(A_0, "ShipTo", this.al(), this.aro.g(), this.aro.h(), this.ag(), this.aro.c(), this.aro.j(), this.@as(), this.aro.d(), this.aro.e(), this.af(), base.m());
+                request.b("PackingList");
+                this.a(request, "ShipFrom", this.p(), this.arp.g(), this.arp.h(), this.n(), this.arp.c(), this.arp.j(), this.z(), this.arp.d(), this.arp.e(), this.q(), this.x());
+                this.a(request, "ShipTo", this.al(), this.aro.g(), this.aro.h(), this.ag(), this.aro.c(), this.aro.j(), this.@as(), this.aro.d(), this.aro.e(), this.af(), base.m());
                 for (index = 0; ((index < this.ask.a()) 
                             && (index < 2)); index = (index + 1))
                 {
                     reference = ((telronex40er)(this.ask.d(index)));
-                    this.writeReferenceLabel(A_0, telronex40dj.b(reference.b()), reference.d());
+                    this.writeReferenceLabel(request, telronex40dj.b(reference.b()), reference.d());
                 }
-                A_0.b("HandlingUnit");
-                base.a(A_0, true);
+                request.b("HandlingUnit");
+                base.a(request, true);
                 if ((this.specialInstructions.e() > 0))
                 {
-                    A_0.a("SpecialInstructions", this.specialInstructions.a());
+                    request.a("SpecialInstructions", this.specialInstructions.a());
                 }
                 totalPieces = 0;
                 totalWeight = 0;
@@ -362,49 +362,49 @@ namespace nsoftware.core
                     totalPieces = (totalPieces + package.e());
                     totalWeight = (totalWeight + package.m());
                 }
-                A_0.a("TotalNumberOfPieces", totalPieces);
-                A_0.a("TotalWeight", totalWeight);
-                A_0.b("UnitOfMeasurement");
-                A_0.a("Code", this.bm());
-                A_0.c("UnitOfMeasurement");
-                A_0.a("CurrencyCode", this.bd());
-                A_0.c("HandlingUnit");
-                A_0.c("PackingList");
+                request.a("TotalNumberOfPieces", totalPieces);
+                request.a("TotalWeight", totalWeight);
+                request.b("UnitOfMeasurement");
+                request.a("Code", this.bm());
+                request.c("UnitOfMeasurement");
+                request.a("CurrencyCode", this.bd());
+                request.c("HandlingUnit");
+                request.c("PackingList");
             }
         }
         
-        private void writePrintSize(telronex40eu A_0, int A_1)
+        private void writePrintSize(telronex40eu request, int printSize)
         {
             int length = 0;
             int width = 0;
-            if ((A_1 == 0))
+            if ((printSize == 0))
             {
                 length = 4;
                 width = 6;
             }
             else
             {
-                if ((A_1 == 1))
+                if ((printSize == 1))
                 {
                     length = 4;
                     width = 8;
                 }
                 else
                 {
-                    if ((A_1 == 2))
+                    if ((printSize == 2))
                     {
                         length = 8;
                         width = 11;
                     }
                 }
             }
-            A_0.b("PrintSize");
-            A_0.a("Length", length);
-            A_0.a("Width", width);
-            A_0.c("PrintSize");
+            request.b("PrintSize");
+            request.a("Length", length);
+            request.a("Width", width);
+            request.c("PrintSize");
         }
 
-        private void writeImages(telronex40eu A_0)
+        private void writeImages(telronex40eu request)
         {
             telronex40hj document;
             for (int index = 0; (index < this.asl.a()); index = (index + 1))
@@ -412,123 +412,123 @@ namespace nsoftware.core
                 document = ((telronex40hj)(this.asl.d(index)));
                 if ((document.i() == false))
                 {
-                    A_0.b("Image");
-                    A_0.b("Type");
-                    A_0.a("Code", document.h());
-                    A_0.c("Type");
+                    request.b("Image");
+                    request.b("Type");
+                    request.a("Code", document.h());
+                    request.c("Type");
                     if ((document.b() == true))
                     {
-                        A_0.a("LabelsPerPage", document.e());
+                        request.a("LabelsPerPage", document.e());
                     }
-                    A_0.b("Format");
-                    A_0.a("Code", "01");
-                    A_0.c("Format");
+                    request.b("Format");
+                    request.a("Code", "01");
+                    request.c("Format");
                     if ((document.b() == true))
                     {
-                        A_0.b("PrintFormat");
-                        A_0.a("Code", telronex40dj.a(document.c()));
-                        A_0.c("PrintFormat");
-                        this.writePrintSize(A_0, document.d());
+                        request.b("PrintFormat");
+                        request.a("Code", telronex40dj.a(document.c()));
+                        request.c("PrintFormat");
+                        this.writePrintSize(request, document.d());
                     }
-                    A_0.c("Image");
+                    request.c("Image");
                 }
             }
         }
         
-        private void writeDocuments(telronex40eu A_0)
+        private void writeDocuments(telronex40eu request)
         {
             if ((this.asl.a() > 0))
             {
-                A_0.b("Documents");
-                this.writeImages(A_0);
-                this.writePackingList(A_0);
-                A_0.c("Documents");
+                request.b("Documents");
+                this.writeImages(request);
+                this.writePackingList(request);
+                request.c("Documents");
             }
         }
         
-        private void writeShipFromTo(telronex40eu A_0)
+        private void writeShipFromTo(telronex40eu request)
         {
-            this.a(A_0, "ShipFrom", this.p(), this.arp.g(), this.arp.h(), this.n(), this.arp.c(), this.arp.j(), this.z(), this.arp.d(), this.arp.e(), this.q(), this.x());
-            A_0.a("ShipperNumber", this.arm.d());
-            this.a(A_0, "ShipTo", this.al(), this.aro.g(), this.aro.h(), this.ag(), this.aro.c(), this.aro.j(), this.@as(), this.aro.d(), this.aro.e(), this.af(), base.m());
+            this.a(request, "ShipFrom", this.p(), this.arp.g(), this.arp.h(), this.n(), this.arp.c(), this.arp.j(), this.z(), this.arp.d(), this.arp.e(), this.q(), this.x());
+            request.a("ShipperNumber", this.arm.d());
+            this.a(request, "ShipTo", this.al(), this.aro.g(), this.aro.h(), this.ag(), this.aro.c(), this.aro.j(), this.@as(), this.aro.d(), this.aro.e(), this.af(), base.m());
         }
         
-        private void writeExistingShipmentId(telronex40eu A_0)
+        private void writeExistingShipmentId(telronex40eu request)
         {
             if (((this.shipmentNumber.e() > 0) 
                         || (this.bolId.e() > 0)))
             {
-                A_0.b("ExistingShipmentID");
+                request.b("ExistingShipmentID");
                 if ((this.shipmentNumber.e() > 0))
                 {
-                    A_0.a("ShipmentNumber", this.shipmentNumber.a());
+                    request.a("ShipmentNumber", this.shipmentNumber.a());
                 }
                 if ((this.bolId.e() > 0))
                 {
-                    A_0.b("ConfirmationNumber");
-                    A_0.b("Type");
-                    A_0.a("Code", "01");
-                    A_0.c("Type");
-                    A_0.a("Value", this.bolId.a());
-                    A_0.c("ConfirmationNumber");
+                    request.b("ConfirmationNumber");
+                    request.b("Type");
+                    request.a("Code", "01");
+                    request.c("Type");
+                    request.a("Value", this.bolId.a());
+                    request.c("ConfirmationNumber");
                 }
-                A_0.c("ExistingShipmentID");
+                request.c("ExistingShipmentID");
             }
         }
         
-        private void writeInstructions(telronex40eu A_0)
+        private void writeInstructions(telronex40eu request)
         {
             if ((this.handlingInstructions.e() > 0))
             {
-                A_0.a("HandlingInstructions", this.handlingInstructions.a());
+                request.a("HandlingInstructions", this.handlingInstructions.a());
             }
             if ((this.deliveryInstructions.e() > 0))
             {
-                A_0.a("DeliveryInstructions", this.deliveryInstructions.a());
+                request.a("DeliveryInstructions", this.deliveryInstructions.a());
             }
             if ((this.pickupInstructions.e() > 0))
             {
-                A_0.a("PickupInstructions", this.pickupInstructions.a());
+                request.a("PickupInstructions", this.pickupInstructions.a());
             }
             if ((this.specialInstructions.e() > 0))
             {
-                A_0.a("SpecialInstructions", this.specialInstructions.a());
+                request.a("SpecialInstructions", this.specialInstructions.a());
             }
         }
         
-        private void writeReferences(telronex40eu A_0)
+        private void writeReferences(telronex40eu request)
         {
             for (int index = 0; (index < this.ask.a()); index = (index + 1))
             {
                 telronex40er reference = ((telronex40er)(this.ask.d(index)));
-                A_0.b("Reference");
-                A_0.b("Number");
-                A_0.a("Code", telronex40dj.b(reference.b()));
-                A_0.a("Value", reference.d());
-                A_0.c("Number");
+                request.b("Reference");
+                request.b("Number");
+                request.a("Code", telronex40dj.b(reference.b()));
+                request.a("Value", reference.d());
+                request.c("Number");
                 if (((index == 0) 
                             && this.barCodeReference))
                 {
-                    A_0.d("BarCodeIndicator");
+                    request.d("BarCodeIndicator");
                 }
-                A_0.a("NumberOfCartons", reference.c());
-                A_0.b("Weight");
-                A_0.b("UnitOfMeasurement");
-                A_0.a("Code", this.bm());
-                A_0.c("UnitOfMeasurement");
-                A_0.a("Value", reference.a());
-                A_0.c("Weight");
-                A_0.c("Reference");
+                request.a("NumberOfCartons", reference.c());
+                request.b("Weight");
+                request.b("UnitOfMeasurement");
+                request.a("Code", this.bm());
+                request.c("UnitOfMeasurement");
+                request.a("Value", reference.a());
+                request.c("Weight");
+                request.c("Reference");
             }
         }
         
-        private int findDocumentByType(int A_0)
+        private int findDocumentByType(int value)
         {
             int index;
             for (index = 0; (index < this.asl.a()); index = (index + 1))
             {
                 telronex40hj document = ((telronex40hj)(this.asl.d(index)));
-                if ((document.j() == A_0))
+                if ((document.j() == value))
                 {
                     return index;
                 }
@@ -536,13 +536,13 @@ namespace nsoftware.core
             return -1;
         }
         
-        private int findDocumentByCode(string A_0)
+        private int findDocumentByCode(string value)
         {
             int index;
             for (index = 0; (index < this.asl.a()); index = (index + 1))
             {
                 telronex40hj document = ((telronex40hj)(this.asl.d(index)));
-                if ((this.f(document.h(), A_0) == 0))
+                if ((this.f(document.h(), value) == 0))
                 {
                     return index;
                 }
@@ -550,98 +550,98 @@ namespace nsoftware.core
             return -1;
         }
         
-        protected internal override string dv(telronex40aa A_0)
+        protected internal override string dv(telronex40aa setting)
         {
-            if (A_0.a("HandlingInstructions"))
+            if (setting.a("HandlingInstructions"))
             {
-                if (A_0.b())
+                if (setting.b())
                 {
                     return this.handlingInstructions.a();
                 }
-                this.handlingInstructions.m(A_0.f());
+                this.handlingInstructions.m(setting.f());
                 return telronex40i0.io;
             }
-            if (A_0.a("DeliveryInstructions"))
+            if (setting.a("DeliveryInstructions"))
             {
-                if (A_0.b())
+                if (setting.b())
                 {
                     return this.deliveryInstructions.a();
                 }
-                this.deliveryInstructions.m(A_0.f());
+                this.deliveryInstructions.m(setting.f());
                 return telronex40i0.io;
             }
-            if (A_0.a("PickupInstructions"))
+            if (setting.a("PickupInstructions"))
             {
-                if (A_0.b())
+                if (setting.b())
                 {
                     return this.pickupInstructions.a();
                 }
-                this.pickupInstructions.m(A_0.f());
+                this.pickupInstructions.m(setting.f());
                 return telronex40i0.io;
             }
-            if (A_0.a("SpecialInstructions"))
+            if (setting.a("SpecialInstructions"))
             {
-                if (A_0.b())
+                if (setting.b())
                 {
                     return this.specialInstructions.a();
                 }
-                this.specialInstructions.m(A_0.f());
+                this.specialInstructions.m(setting.f());
                 return telronex40i0.io;
             }
-            if (A_0.a("PickupEarliestTime"))
+            if (setting.a("PickupEarliestTime"))
             {
-                if (A_0.b())
+                if (setting.b())
                 {
                     return this.pickupEarliestTime.a();
                 }
-                this.pickupEarliestTime.m(A_0.f());
+                this.pickupEarliestTime.m(setting.f());
                 return telronex40i0.io;
             }
-            if (A_0.a("PickupLatestTime"))
+            if (setting.a("PickupLatestTime"))
             {
-                if (A_0.b())
+                if (setting.b())
                 {
                     return this.pickupLatestTime.a();
                 }
-                this.pickupLatestTime.m(A_0.f());
+                this.pickupLatestTime.m(setting.f());
                 return telronex40i0.io;
             }
-            if (A_0.a("BarCodeReference"))
+            if (setting.a("BarCodeReference"))
             {
-                if (A_0.b())
+                if (setting.b())
                 {
                     return telronex40i0.a(this.barCodeReference);
                 }
-                this.barCodeReference = A_0.h();
+                this.barCodeReference = setting.h();
                 return telronex40i0.io;
             }
-            if (A_0.a("PickupRequestConfirmationNumber"))
+            if (setting.a("PickupRequestConfirmationNumber"))
             {
-                if (A_0.b())
+                if (setting.b())
                 {
                     return this.pickupConfirmationNumber.a();
                 }
                 return telronex40i0.io;
             }
-            if (A_0.a("Overwrite"))
+            if (setting.a("Overwrite"))
             {
-                if (A_0.b())
+                if (setting.b())
                 {
                     return ((telronex40h)this).ar ? "True" : "False";
                 }
-                ((telronex40h)this).ar = A_0.h();
+                ((telronex40h)this).ar = setting.h();
                 return telronex40i0.io;
             }
-            return base.dv(A_0);
+            return base.dv(setting);
         }
     }
     
     internal class telronex40dj
     {
         
-        public static string w(int A_0)
+        public static string w(int value)
         {
-            switch (A_0)
+            switch (value)
             {
                 case 0:
                     return "01";
@@ -662,9 +662,9 @@ namespace nsoftware.core
             }
         }
         
-        public static string v(int A_0)
+        public static string v(int value)
         {
-            switch (A_0)
+            switch (value)
             {
                 case 0:
                     return "01";
@@ -677,9 +677,9 @@ namespace nsoftware.core
             }
         }
         
-        public static string u(int A_0)
+        public static string u(int value)
         {
-            switch (A_0)
+            switch (value)
             {
                 case 2:
                     return "01";
@@ -708,9 +708,9 @@ namespace nsoftware.core
             }
         }
         
-        public static string t(int A_0)
+        public static string t(int value)
         {
-            switch (A_0)
+            switch (value)
             {
                 case 2:
                     return "UPS Letter";
@@ -739,9 +739,9 @@ namespace nsoftware.core
             }
         }
         
-        public static string s(int A_0)
+        public static string s(int value)
         {
-            switch (A_0)
+            switch (value)
             {
                 case 4:
                     return "1";
@@ -754,9 +754,9 @@ namespace nsoftware.core
             }
         }
         
-        public static string r(int A_0)
+        public static string r(int value)
         {
-            switch (A_0)
+            switch (value)
             {
                 case 0:
                     return "1";
@@ -767,9 +767,9 @@ namespace nsoftware.core
             }
         }
         
-        public static string q(int A_0)
+        public static string q(int value)
         {
-            switch (A_0)
+            switch (value)
             {
                 case 0:
                     return "0";
@@ -780,24 +780,24 @@ namespace nsoftware.core
             }
         }
         
-        public static string p(int A_0)
+        public static string p(int value)
         {
-            if (((A_0 & 1) 
+            if (((value & 1) 
                         != 0))
             {
                 return "6";
             }
-            if (((A_0 & 2) 
+            if (((value & 2) 
                         != 0))
             {
                 return "7";
             }
-            if (((A_0 & 4) 
+            if (((value & 4) 
                         != 0))
             {
                 return "8";
             }
-            if (((A_0 & 8) 
+            if (((value & 8) 
                         != 0))
             {
                 return "2";
@@ -805,9 +805,9 @@ namespace nsoftware.core
             return "";
         }
         
-        public static string o(int A_0)
+        public static string o(int value)
         {
-            switch (A_0)
+            switch (value)
             {
                 case 0:
                     return "SALE";
@@ -826,9 +826,9 @@ namespace nsoftware.core
             }
         }
         
-        public static string n(int A_0)
+        public static string n(int value)
         {
-            switch (A_0)
+            switch (value)
             {
                 case 0:
                     return "Yes";
@@ -843,9 +843,9 @@ namespace nsoftware.core
             }
         }
         
-        public static string m(int A_0)
+        public static string m(int value)
         {
-            switch (A_0)
+            switch (value)
             {
                 case 3:
                     return "CFR";
@@ -878,9 +878,9 @@ namespace nsoftware.core
             }
         }
         
-        public static string l(int A_0)
+        public static string l(int value)
         {
-            switch (A_0)
+            switch (value)
             {
                 case 0:
                     return "D";
@@ -893,9 +893,9 @@ namespace nsoftware.core
             }
         }
         
-        public static string k(int A_0)
+        public static string k(int value)
         {
-            switch (A_0)
+            switch (value)
             {
                 case 0:
                     return "GIF";
@@ -912,9 +912,9 @@ namespace nsoftware.core
             }
         }
         
-        public static string j(int A_0)
+        public static string j(int value)
         {
-            switch (A_0)
+            switch (value)
             {
                 case 1:
                     return "NLR";
@@ -957,9 +957,9 @@ namespace nsoftware.core
             }
         }
         
-        public static string i(int A_0)
+        public static string i(int value)
         {
-            switch (A_0)
+            switch (value)
             {
                 case 0:
                     return "70";
@@ -980,9 +980,9 @@ namespace nsoftware.core
             }
         }
         
-        public static string h(int A_0)
+        public static string h(int value)
         {
-            switch (A_0)
+            switch (value)
             {
                 case 0:
                     return "10";
@@ -995,9 +995,9 @@ namespace nsoftware.core
             }
         }
 
-        public static string g(int A_0)
+        public static string g(int value)
         {
-            switch (A_0)
+            switch (value)
             {
                 case 0:
                     return "308";
@@ -1008,7 +1008,7 @@ namespace nsoftware.core
             }
         }
         
-        public static int b(string A_0)
+        public static int b(string value)
         {
             telronex40jm x = new telronex40jm();
             x.b("SKD");
@@ -1017,12 +1017,12 @@ namespace nsoftware.core
             x.b("TOT");
             x.b("LOO");
             x.b("OTH");
-            return x.a(A_0);
+            return x.a(value);
         }
         
-        public static string f(int A_0)
+        public static string f(int value)
         {
-            switch (A_0)
+            switch (value)
             {
                 case 0:
                     return "BAG";
@@ -1101,9 +1101,9 @@ namespace nsoftware.core
             }
         }
         
-        public static string e(int A_0)
+        public static string e(int value)
         {
-            switch (A_0)
+            switch (value)
             {
                 case 0:
                     return "C";
@@ -1116,9 +1116,9 @@ namespace nsoftware.core
             }
         }
         
-        public static string d(int A_0)
+        public static string d(int value)
         {
-            switch (A_0)
+            switch (value)
             {
                 case 0:
                     return "01";
@@ -1129,7 +1129,7 @@ namespace nsoftware.core
             }
         }
         
-        public static int a(string A_0)
+        public static int a(string value)
         {
             telronex40jm x = new telronex40jm();
             x.b("2");
@@ -1158,12 +1158,12 @@ namespace nsoftware.core
             x.b("SORTSEG");
             x.b("TOTI");
             x.b("TOTO");
-            return x.a(A_0);
+            return x.a(value);
         }
         
-        public static string c(int A_0)
+        public static string c(int value)
         {
-            switch (A_0)
+            switch (value)
             {
                 case 0:
                     return "Fuel Surcharge";
@@ -1222,9 +1222,9 @@ namespace nsoftware.core
             }
         }
         
-        public static string b(int A_0)
+        public static string b(int value)
         {
-            switch (A_0)
+            switch (value)
             {
                 case 0:
                     return "57";
@@ -1249,9 +1249,9 @@ namespace nsoftware.core
             }
         }
         
-        public static string a(int A_0)
+        public static string a(int value)
         {
-            switch (A_0)
+            switch (value)
             {
                 case 0:
                     return "01";
