@@ -412,10 +412,10 @@ namespace nsoftware.core
                     request.k("</PackageWeight>\r\n");
                 }
 
-                long num = item.h();
+                long options = item.h();
                 // Bit 16 of the package options adds LargePackageIndicator, and bit 64 adds
                 // AdditionalHandling.
-                if ((num & 16L) != 0)
+                if ((options & 16L) != 0)
                 {
                     request.k("<LargePackageIndicator/>\r\n");
                 }
@@ -425,7 +425,7 @@ namespace nsoftware.core
                     a(request, item.d());
                 }
 
-                if ((num & 64L) != 0)
+                if ((options & 64L) != 0)
                 {
                     request.k("<AdditionalHandling/>\r\n");
                 }
@@ -649,17 +649,17 @@ namespace nsoftware.core
         /// </summary>
         private void StorePackageResults()
         {
-            telronex40be expressionStringBuilder = new telronex40be();
-            telronex40be expressionStringBuilder2 = new telronex40be();
-            int num = c("/ShipmentAcceptResponse/ShipmentResults/", "PackageResults", 1) - 1;
+            telronex40be gifFile = new telronex40be();
+            telronex40be htmlFile = new telronex40be();
+            int result = c("/ShipmentAcceptResponse/ShipmentResults/", "PackageResults", 1) - 1;
             ap.o("/");
             for (int i = 0; i < aut.a(); i++)
             {
                 telronex40de item = (telronex40de) aut.d(i);
-                item.u(a("/ShipmentAcceptResponse/ShipmentResults/", num, "/TrackingNumber"));
-                item.m(a("/ShipmentAcceptResponse/ShipmentResults/", num, "/ServiceOptionsCharges/MonetaryValue"));
-                item.e(a("/ShipmentAcceptResponse/ShipmentResults/", num, "/LabelImage/GraphicImage"));
-                item.d(a("/ShipmentAcceptResponse/ShipmentResults/", num, "/LabelImage/HTMLImage"));
+                item.u(a("/ShipmentAcceptResponse/ShipmentResults/", result, "/TrackingNumber"));
+                item.m(a("/ShipmentAcceptResponse/ShipmentResults/", result, "/ServiceOptionsCharges/MonetaryValue"));
+                item.e(a("/ShipmentAcceptResponse/ShipmentResults/", result, "/LabelImage/GraphicImage"));
+                item.d(a("/ShipmentAcceptResponse/ShipmentResults/", result, "/LabelImage/HTMLImage"));
                 // When a certify directory is set, both the GIF and HTML labels are written there
                 // as label<tracking>.gif and label<tracking>.html. Otherwise the HTML directory is
                 // used for the GIF, and the HTML file name already set on the package is appended.
@@ -668,43 +668,43 @@ namespace nsoftware.core
                 {
                     if (aub.e() > 0)
                     {
-                        expressionStringBuilder.m(aub.a());
-                        expressionStringBuilder2.m(aub.a());
-                        expressionStringBuilder2.k("\\label");
-                        expressionStringBuilder2.k(item.aa());
-                        expressionStringBuilder2.k(".html");
-                        item.b(expressionStringBuilder2.a());
+                        gifFile.m(aub.a());
+                        htmlFile.m(aub.a());
+                        htmlFile.k("\\label");
+                        htmlFile.k(item.aa());
+                        htmlFile.k(".html");
+                        item.b(htmlFile.a());
                     }
                     else
                     {
-                        expressionStringBuilder.m(aul.a());
-                        expressionStringBuilder2.m(aul.a());
-                        expressionStringBuilder2.k("\\");
-                        expressionStringBuilder2.k(item.i());
+                        gifFile.m(aul.a());
+                        htmlFile.m(aul.a());
+                        htmlFile.k("\\");
+                        htmlFile.k(item.i());
                     }
 
-                    expressionStringBuilder.k("\\label");
-                    expressionStringBuilder.k(item.aa());
-                    expressionStringBuilder.k(".gif");
-                    item.l(expressionStringBuilder.a());
+                    gifFile.k("\\label");
+                    gifFile.k(item.aa());
+                    gifFile.k(".gif");
+                    item.l(gifFile.a());
                 }
                 else
                 {
-                    expressionStringBuilder.m(item.g());
-                    expressionStringBuilder2.m(item.i());
+                    gifFile.m(item.g());
+                    htmlFile.m(item.i());
                 }
 
-                d(expressionStringBuilder.a(), item.anf);
-                d(expressionStringBuilder2.a(), item.ang);
+                d(gifFile.a(), item.anf);
+                d(htmlFile.a(), item.ang);
                 // A receipt image is only stored for shipments flagged with telronex40h.ab.
                 if ((arz & telronex40h.ab) != 0)
                 {
-                    item.a(a("/ShipmentAcceptResponse/ShipmentResults/", num, "/Receipt/Image/GraphicImage"));
+                    item.a(a("/ShipmentAcceptResponse/ShipmentResults/", result, "/Receipt/Image/GraphicImage"));
                     h.a(item.anc);
                     d(item.r(), h);
                 }
 
-                num++;
+                result++;
             }
         }
 
@@ -715,31 +715,31 @@ namespace nsoftware.core
         /// </summary>
         public void ah()
         {
-            telronex40be expressionStringBuilder = new telronex40be();
-            telronex40be expressionStringBuilder2 = new telronex40be();
+            telronex40be requestLog = new telronex40be();
+            telronex40be responseLog = new telronex40be();
             telronex40eu request = new telronex40eu();
             af(request);
             t(request.a());
             s("/ShipmentConfirmResponse/Response/");
             aui.m(base.j.a());
-            expressionStringBuilder.m(base.j.a());
-            expressionStringBuilder.k("\r\n\r\n===========================================================\r\n\r\n");
+            requestLog.m(base.j.a());
+            requestLog.k("\r\n\r\n===========================================================\r\n\r\n");
             auj.m(base.k.a());
-            expressionStringBuilder2.m(base.k.a());
-            expressionStringBuilder2.k("\r\n\r\n===========================================================\r\n\r\n");
+            responseLog.m(base.k.a());
+            responseLog.k("\r\n\r\n===========================================================\r\n\r\n");
             // The digest from the confirm response is the only link to the accept step and must be
             // stored before the request is rebuilt.
             o(aq("/ShipmentConfirmResponse/ShipmentDigest"));
-            telronex40be expressionStringBuilder3 = new telronex40be();
-            int num = 0;
+            telronex40be location = new telronex40be();
+            int confirmAt = 0;
             String confirmUrl = arm.a();
-            expressionStringBuilder3.m(arm.a());
+            location.m(arm.a());
             // Replaces everything from "ShipConfirm" onward in the server URL with "ShipAccept".
             // The two known hosts are then set explicitly to the full ShipAccept path.
-            num = expressionStringBuilder3.g("ShipConfirm");
-            expressionStringBuilder3.a(0, num);
-            expressionStringBuilder3.k("ShipAccept");
-            arm.c(expressionStringBuilder3.a());
+            confirmAt = location.g("ShipConfirm");
+            location.a(0, confirmAt);
+            location.k("ShipAccept");
+            arm.c(location.a());
             if (f(arm.a(), "https://wwwcie.ups.com/ups.app/xml/ShipConfirm") == 0)
             {
                 arm.c("https://wwwcie.ups.com/ups.app/xml/ShipAccept");
@@ -770,59 +770,59 @@ namespace nsoftware.core
             {
                 arm.c(confirmUrl);
             }
-            expressionStringBuilder.k(base.j.a());
-            expressionStringBuilder2.k(base.k.a());
+            requestLog.k(base.j.a());
+            responseLog.k(base.k.a());
             aug.m(base.j.a());
             auh.m(base.k.a());
             s("/ShipmentAcceptResponse/Response/");
             e.m(m("/ShipmentIdentificationNumber"));
-            base.j.m(expressionStringBuilder.a());
-            base.k.m(expressionStringBuilder2.a());
+            base.j.m(requestLog.a());
+            base.k.m(responseLog.a());
             StorePackageResults();
             j(m("/ControlLogReceipt/GraphicImage"));
-            telronex40be expressionStringBuilder4 = new telronex40be();
+            telronex40be reportFile = new telronex40be();
             // In certify mode, all four request and response XML files are saved under the
             // shipment identification number, and the high value report goes to that directory.
             // Otherwise it goes to the HighValueReport file name setting.
             if (aub.e() > 0)
             {
-                expressionStringBuilder3.m(aub.a());
-                expressionStringBuilder3.k("\\ShipmentConfirmRequest_label");
-                expressionStringBuilder3.k(e.a());
-                expressionStringBuilder3.k(".xml");
-                d(expressionStringBuilder3.a(), aui);
-                expressionStringBuilder3.g();
-                expressionStringBuilder3.m(aub.a());
-                expressionStringBuilder3.k("\\ShipmentConfirmResponse_label");
-                expressionStringBuilder3.k(e.a());
-                expressionStringBuilder3.k(".xml");
-                d(expressionStringBuilder3.a(), auj);
-                expressionStringBuilder3.g();
-                expressionStringBuilder3.m(aub.a());
-                expressionStringBuilder3.k("\\ShipmentAcceptRequest_label");
-                expressionStringBuilder3.k(e.a());
-                expressionStringBuilder3.k(".xml");
-                d(expressionStringBuilder3.a(), aug);
-                expressionStringBuilder3.g();
-                expressionStringBuilder3.m(aub.a());
-                expressionStringBuilder3.k("\\ShipmentAcceptResponse_label");
-                expressionStringBuilder3.k(e.a());
-                expressionStringBuilder3.k(".xml");
-                d(expressionStringBuilder3.a(), auh);
-                expressionStringBuilder4.m(aub.a());
-                expressionStringBuilder4.k("\\HighValueReport.html");
+                location.m(aub.a());
+                location.k("\\ShipmentConfirmRequest_label");
+                location.k(e.a());
+                location.k(".xml");
+                d(location.a(), aui);
+                location.g();
+                location.m(aub.a());
+                location.k("\\ShipmentConfirmResponse_label");
+                location.k(e.a());
+                location.k(".xml");
+                d(location.a(), auj);
+                location.g();
+                location.m(aub.a());
+                location.k("\\ShipmentAcceptRequest_label");
+                location.k(e.a());
+                location.k(".xml");
+                d(location.a(), aug);
+                location.g();
+                location.m(aub.a());
+                location.k("\\ShipmentAcceptResponse_label");
+                location.k(e.a());
+                location.k(".xml");
+                d(location.a(), auh);
+                reportFile.m(aub.a());
+                reportFile.k("\\HighValueReport.html");
             }
             else
             {
-                expressionStringBuilder4.m(ac());
+                reportFile.m(ac());
             }
 
-            d(expressionStringBuilder4.a(), auc);
+            d(reportFile.a(), auc);
             base.e.m(m("/CODTurnInPage/Image/GraphicImage"));
             base.e.f();
             d(base.f.a(), base.e);
-            base.j.m(expressionStringBuilder.a());
-            base.k.m(expressionStringBuilder2.a());
+            base.j.m(requestLog.a());
+            base.k.m(responseLog.a());
         }
 
         protected internal virtual void af(telronex40eu request)
@@ -836,7 +836,7 @@ namespace nsoftware.core
         public void a(String shipmentId, String trackingNumber)
         {
             telronex40eu request = new telronex40eu();
-            telronex40be expressionStringBuilder = new telronex40be();
+            telronex40be converted = new telronex40be();
             p(shipmentId);
             request.k("<?xml version=\"1.0\"?>\r\n<AccessRequest xml:lang=\"en-US\">\r\n");
             request.a("AccessLicenseNumber", arm.e());
@@ -848,12 +848,12 @@ namespace nsoftware.core
             request.k("<CustomerContext>Void Packages Request</CustomerContext>\r\n<XpciVersion>1.0001</XpciVersion>\r\n");
             request.k("</TransactionReference>\r\n</Request>\r\n<ExpandedVoidShipment>\r\n");
             request.a("ShipmentIdentificationNumber", e.a());
-            base.a(expressionStringBuilder, trackingNumber);
-            request.a("TrackingNumber", expressionStringBuilder.a(), true);
+            base.a(converted, trackingNumber);
+            request.a("TrackingNumber", converted.a(), true);
             request.k("</ExpandedVoidShipment>\r\n</VoidShipmentRequest>");
             t(request.a());
             s("/VoidShipmentResponse/Response/");
-            int num = c("/VoidShipmentResponse", "PackageLevelResults", 1) - 1;
+            int result = c("/VoidShipmentResponse", "PackageLevelResults", 1) - 1;
             ap.o("/");
             if (ap.h("/VoidShipmentResponse/PackageLevelResults/Description"))
             {
@@ -862,7 +862,7 @@ namespace nsoftware.core
             }
             else
             {
-                aun.m(a("/VoidShipmentResponse/", num, "/StatusCode/Description"));
+                aun.m(a("/VoidShipmentResponse/", result, "/StatusCode/Description"));
             }
         }
 
