@@ -653,8 +653,8 @@ namespace nsoftware.core
 			{
 				aa("/TrackReply/TrackDetails/");
 			}
-			// Error 527 is raised with the collected message only when no events are held and
-			// messages were recorded during reply handling.
+			// Old events are cleared first, because loadEvents appends. Error 527 is then raised
+			// with the collected message only when messages were recorded during reply handling.
 			akh.Clear();
 			if (akh.a() == 0 && agd.e() > 0)
 			{
@@ -673,9 +673,7 @@ namespace nsoftware.core
 			destinationAddress.e(trackValue("/DestinationAddress/PostalCode"));
 			destinationAddress.a((f(trackValue("/DestinationAddress/Residential"), "true") == 0));
 			ae(trackValue("/ShipmentWeight/Units"));
-			// Old events are cleared before loading, because loadEvents appends. The package lists
-			// must be loaded before cv reads the package count.
-			akh.Clear();
+			// The package lists must be loaded before cv reads the package count.
 			loadTrackDetails();
 			loadEvents();
 			cv();
