@@ -148,6 +148,7 @@ Partial Public Class Form1
             Timer1.Start()
             ' Resetting the start time makes the displayed countdown begin from the full interval.
             dtTimerStart = Now
+            intTimeCount = 0
 
         Else
             Timer1.Stop()
@@ -162,6 +163,7 @@ Partial Public Class Form1
         ' The timer starts even when cbxTimer is unchecked. Ticks do nothing unless it is checked.
         Timer1.Start()
         dtTimerStart = Now
+        intTimeCount = 0
 
     End Sub
 
@@ -245,17 +247,17 @@ Partial Public Class Form1
                 SFtrans.Commit()
                 MMtrans.Commit()
             Else
-                SFtrans.Rollback()
-                MMtrans.Rollback()
+                If SFtrans IsNot Nothing Then SFtrans.Rollback()
+                If MMtrans IsNot Nothing Then MMtrans.Rollback()
             End If
             ' The connections are disposed here, so other actions call InitDBConnections before
             ' they use them.
             dbConnSF.Close()
             dbConnSF.Dispose()
-            SFtrans.Dispose()
+            If SFtrans IsNot Nothing Then SFtrans.Dispose()
             dbConnMM.Close()
             dbConnMM.Dispose()
-            MMtrans.Dispose()
+            If MMtrans IsNot Nothing Then MMtrans.Dispose()
 
         End Try
 
@@ -373,9 +375,9 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Runs one sync step on freshly set connections. A step reports its own errors, but its
-    ''' Finally can still fail (no transaction to end when Open failed), so that is logged here
-    ''' and the run goes on with the next step.
+    ''' Runs one sync step on freshly set connections. A step reports its own errors, but ending
+    ''' its transactions in Finally can still fail, so that is logged here and the run goes on
+    ''' with the next step.
     ''' </summary>
     Private Sub CompareStep(ByVal fnStep As Func(Of Boolean))
 

@@ -134,9 +134,14 @@ Public Class DataSyncTests
         Assert.Matches("^00:01:5\d$", frm.txtTimeLeft.Text)
         Assert.Empty(Rows("AspDotNetStorefront", "SELECT Name FROM Manufacturer"))
 
-        For intTick = 2 To 120
+        ' Unticked and ticked again, the timer counts the whole interval afresh.
+        frm.cbxTimer.Checked = False
+        frm.cbxTimer.Checked = True
+        For intTick = 1 To 119
             onTick.Invoke(frm.Timer1, {EventArgs.Empty})
         Next
+        Assert.Empty(Rows("AspDotNetStorefront", "SELECT Name FROM Manufacturer"))
+        onTick.Invoke(frm.Timer1, {EventArgs.Empty})
         Assert.Equal({"Acme Tees, Inc."}, Rows("AspDotNetStorefront", "SELECT Name FROM Manufacturer"))
         Assert.Equal("00:00:00", frm.txtTimeLeft.Text)
         Assert.Equal("Data merge finished", frm.lblMergeStatus.Text)
