@@ -181,17 +181,20 @@ Partial Public Class Form1
         Finally
             ' The return value chooses commit or rollback for both databases. The store database
             ' is committed before the middle database.
-            If InsertProducts Then
-                trnSF.Commit()
-                trnMM.Commit()
-            Else
-                trnSF.Rollback()
-                trnMM.Rollback()
-            End If
-            dbConnSF.Close()
-            trnSF.Dispose()
-            dbConnMM.Close()
-            trnMM.Dispose()
+            Try
+                If InsertProducts Then
+                    trnSF.Commit()
+                    trnMM.Commit()
+                Else
+                    If trnSF IsNot Nothing Then trnSF.Rollback()
+                    If trnMM IsNot Nothing Then trnMM.Rollback()
+                End If
+            Finally
+                dbConnSF.Close()
+                If trnSF IsNot Nothing Then trnSF.Dispose()
+                dbConnMM.Close()
+                If trnMM IsNot Nothing Then trnMM.Dispose()
+            End Try
         End Try
     End Function
 
