@@ -107,12 +107,16 @@ Partial Public Class Form1
                         MMPLUProdLUSelCmd.Parameters("@CC_PLU").Value = dr1("PLU")
                         MMPLUProdLUSelCmd.Transaction = trnProductsUpdate
                         daMMPLUProdLU.Fill(DsMMPLUProdLU)
-                        If DsMMPLUProdLU.Tables(0).Rows.Count = 0 Then
-                            intProductID = 0
+                    End If
+                    If DsMMPLUProdLU.Tables(0).Rows.Count = 0 Then
+                        intProductID = 0
+                    Else
+                        intProductID = DsMMPLUProdLU.Tables(0).Rows(0)(1)
+                        If DsMMPLUProdLU.Tables(0).Rows(0)(2) = 0 Then
+                            intVariantID = DsMMPLUProdLU.Tables(0).Rows(0)(1)
                         Else
-                            intProductID = DsMMPLUProdLU.Tables(0).Rows(0)(1)
+                            intVariantID = DsMMPLUProdLU.Tables(0).Rows(0)(2)
                         End If
-
                     End If
 
                 Else
@@ -338,17 +342,17 @@ Partial Public Class Form1
                 trnProductuVariantUpdate.Commit()
                 trnProductsUpdate.Commit()
             Else
-                trnProductuVariantUpdate.Rollback()
-                trnProductsUpdate.Rollback()
+                If trnProductuVariantUpdate IsNot Nothing Then trnProductuVariantUpdate.Rollback()
+                If trnProductsUpdate IsNot Nothing Then trnProductsUpdate.Rollback()
             End If
 
             dbConnSF.Close()
             dbConnSF.Dispose()
-            trnProductuVariantUpdate.Dispose()
+            If trnProductuVariantUpdate IsNot Nothing Then trnProductuVariantUpdate.Dispose()
 
             dbConnMM.Close()
             dbConnMM.Dispose()
-            trnProductsUpdate.Dispose()
+            If trnProductsUpdate IsNot Nothing Then trnProductsUpdate.Dispose()
 
         End Try
 
@@ -619,15 +623,15 @@ Partial Public Class Form1
                 trnProductVariantUpdate.Commit()
                 trnProductsUpdate.Commit()
             Else
-                trnProductVariantUpdate.Rollback()
-                trnProductsUpdate.Rollback()
+                If trnProductVariantUpdate IsNot Nothing Then trnProductVariantUpdate.Rollback()
+                If trnProductsUpdate IsNot Nothing Then trnProductsUpdate.Rollback()
             End If
 
             dbConnSF.Close()
-            trnProductVariantUpdate.Dispose()
+            If trnProductVariantUpdate IsNot Nothing Then trnProductVariantUpdate.Dispose()
 
             dbConnMM.Close()
-            trnProductsUpdate.Dispose()
+            If trnProductsUpdate IsNot Nothing Then trnProductsUpdate.Dispose()
 
             ds1.Dispose()
             ds2.Dispose()

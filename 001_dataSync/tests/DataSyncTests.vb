@@ -88,13 +88,17 @@ Public Class DataSyncTests
         Assert.Equal({frm.lblCompareDuration.Text & "|2|3|6|4"}, _
                      Rows("MiddleMan", "SELECT CompareDuration, ManInsert, ProdInsert, ProdUpdate, InvInsert FROM TransactionData"))
 
-        ' The next run takes only what changed since the run recorded above.
+        ' The next run takes only what changed since the run recorded above, and a new sub item with
+        ' no header PLU is stocked under the header its Item_No names.
+        AddItem("M400-GL", "M400", "MatrixSub", Nothing, "Green", "L", 20, 2, "Trail Cap Green L")
         Exec("Callanex", "UPDATE MenuItem SET Description = @p0, Price = @p1, LastModified = GETDATE() WHERE PLU = @p2", "Plain Tee v2", 11.25, "S100")
         frm.btnCompareData.PerformClick()
 
         Assert.Equal({"0", "0", "1"}, {frm.lblManInsertQty.Text, frm.lblProdInsertQty.Text, frm.lblProdUpdateQty.Text})
         Assert.Equal({"Plain Tee v2|11.2500"}, _
                      Rows("AspDotNetStorefront", "SELECT p.Name, pv.Price FROM Product AS p INNER JOIN ProductVariant AS pv ON pv.ProductID = p.ProductID WHERE p.ProductID = 1"))
+        Assert.Equal({"3|3"}, Rows("MiddleMan", "SELECT SF_ProductID, SF_ProdVariantID FROM CCMenuItemToSFInventory WHERE CC_PLU = 'M400-GL'"))
+        Assert.Equal({"3"}, Rows("AspDotNetStorefront", "SELECT VariantID FROM Inventory WHERE VendorFullSKU = 'M400-GL'"))
         Assert.Equal(2, Rows("AspDotNetStorefront", "SELECT ManufacturerID FROM Manufacturer").Length)
         Assert.Equal(2, Rows("MiddleMan", "SELECT TransactionDataID FROM TransactionData").Length)
         Assert.Empty(Rows("MiddleMan", "SELECT ErrorMsg FROM ErrorLog"))
