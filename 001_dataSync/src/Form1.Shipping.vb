@@ -270,6 +270,7 @@ Partial Public Class Form1
 
                         Case Else
                             MsgBox("Shipping Option Not found...call Example Support")
+                            Continue For
                     End Select
 
 
