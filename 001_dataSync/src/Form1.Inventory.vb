@@ -232,12 +232,16 @@ Partial Public Class Form1
                             MMPLUProdLUSelCmd.Parameters("@CC_PLU").Value = dr2("PLU")
                             MMPLUProdLUSelCmd.Transaction = trnProductsUpdate
                             daMMPLUProdLU.Fill(DsMMPLUProdLU)
-                            If DsMMPLUProdLU.Tables(0).Rows.Count = 0 Then
-                                intProductID = 0
+                        End If
+                        If DsMMPLUProdLU.Tables(0).Rows.Count = 0 Then
+                            intProductID = 0
+                        Else
+                            intProductID = DsMMPLUProdLU.Tables(0).Rows(0)(1)
+                            If DsMMPLUProdLU.Tables(0).Rows(0)(2) = 0 Then
+                                intVariantID = DsMMPLUProdLU.Tables(0).Rows(0)(1)
                             Else
-                                intProductID = DsMMPLUProdLU.Tables(0).Rows(0)(1)
+                                intVariantID = DsMMPLUProdLU.Tables(0).Rows(0)(2)
                             End If
-
                         End If
 
                     Else
