@@ -196,6 +196,13 @@ namespace nsoftware.Tests
             Assert.Equal("12.94", ground.ListNetCharge);
             Assert.Equal("49.63", nextDay.ListNetCharge);
             Assert.Equal("1", nextDay.TransitTime);
+
+            // To Puerto Rico: the worldwide services keep their own types.
+            rates.RecipientAddress.CountryCode = "PR";
+            rates.RecipientAddress.ZipCode = "00901";
+            rates.obj.l();
+            Assert.Equal(new[] { ServiceTypes.stUPSWorldwideExpressPlus, ServiceTypes.stUPSWorldwideExpress, ServiceTypes.stUPSSaver, ServiceTypes.stUPSWorldwideExpedited },
+                rates.Services.Select(s => s.ServiceType).ToArray());
         }
 
         [Fact]

@@ -165,9 +165,7 @@ namespace nsoftware.core{
 			if (service.n("13") && origin.n("CA") && destination.n("CA")){
 				return (50);
 			}
-			// The destination test sits outside the "14" check, so any code that reaches this
-			// point with destination PR returns 51.
-			if ((service.n("14") && origin.n("US")) || destination.n("PR")){
+			if (service.n("14") && (origin.n("US") || destination.n("PR"))){
 				return (51);
 			}
 			if (service.n("14") && origin.n("CA")){
