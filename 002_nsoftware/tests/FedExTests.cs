@@ -175,6 +175,7 @@ namespace nsoftware.Tests
             rates.Packages[0].Weight = "4.2";
             rates.TotalWeight = "4.2";
 
+            // No ship date is set, so today's date goes out, with a time of day added.
             rates.obj.q();
 
             // A business recipient 262 apart in the first three digits: zone 4; every domestic

@@ -293,8 +293,12 @@ namespace FedEx
 
         static DateTime ShipTime(XmlElement shipment)
         {
+            // A timestamp must carry its time of day, as an xs:dateTime does; none at all means now.
+            string stamp = T(shipment, "ShipTimestamp");
             DateTimeOffset when;
-            return DateTimeOffset.TryParse(T(shipment, "ShipTimestamp"), Inv, DateTimeStyles.None, out when) ? when.DateTime : DateTime.Now;
+            if (stamp == "") return DateTime.Now;
+            if (!stamp.Contains("T") || !DateTimeOffset.TryParse(stamp, Inv, DateTimeStyles.None, out when)) throw new Refusal(1011, "ShipTimestamp '" + stamp + "' is not a valid date and time.");
+            return when.DateTime;
         }
 
         static string Stamp(DateTime time)

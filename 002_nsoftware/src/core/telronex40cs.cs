@@ -527,7 +527,7 @@ namespace nsoftware.core {
 			request.k(timestamp.a());
 			bool missingTime = timestamp.b('T') <= 0 || !(timestamp.b(':') > 0);
 			if(missingTime) {
-				request.k("");
+				request.k("T" + System.DateTime.Now.ToString("HH:mm:ss"));
 			}
 		}
 
