@@ -244,6 +244,15 @@ namespace nsoftware.Tests
             TrackDetail booking = track.TrackEvents[0];
             Assert.Equal("BILLING INFORMATION RECEIVED", booking.Status);
             Assert.Equal("Albany", booking.City);
+            // Nothing was signed for, so the configured signature is empty.
+            Assert.Equal("", track.obj.be("PackageSignature"));
+
+            // A new track of one package starts again at the first package.
+            track.IdentifierType = UpstrackIdentifierTypes.uitPackageTrackingNumber;
+            track.obj.f(ups.Packages[1].TrackingNumber);
+            Assert.Equal(1, track.PackageCount);
+            Assert.Equal(0, track.PackageIndex);
+            Assert.Equal(ups.Packages[1].TrackingNumber, track.PackageTrackingNumber);
         }
 
         [Fact]

@@ -398,16 +398,13 @@ internal class telronex40hg: telronex40c5
       return a(shipmentPath.a(), packagePosition - 1, q(packagePosition, "ReferenceNumber", reference + 1) - 1, path);
     }
     
-    private string GetActivityValue(string path, int activity)
+    private string GetActivityValue(string path, int activity, int package)
     {
       telronex40be shipmentPath = new telronex40be();
       shipmentPath.k("/TrackResponse/Shipment[");
       shipmentPath.f(shipmentIndex + 1);
       shipmentPath.k("]/");
-      // The package is taken from the current selection z(), not from a parameter. LoadPackages
-      // relies on this when it reads signature data while iterating, so every package in that loop
-      // reads the selected package's first activity.
-      int  packagePosition = c(shipmentPath.a(), "Package", z() + 1);
+      int  packagePosition = c(shipmentPath.a(), "Package", package + 1);
       ap.o(shipmentPath.a());
       telronex40be packageSelector = new telronex40be();
       packageSelector.m("[");
@@ -476,11 +473,11 @@ internal class telronex40hg: telronex40c5
           packageReturnCountryCode.a(package, GetPackageValue("/ReturnTo/Address/CountryCode", package));
           packageReturnState.a(package, GetPackageValue("/ReturnTo/Address/StateProvinceCode", package));
           packageReturnZipCode.a(package, GetPackageValue("/ReturnTo/Address/PostalCode", package));
-          // Signed-by name, signature image and POD letter all come from activity 0 of the
-          // selected package, which is the first Activity element.
-          packageSignedBy.a(package, GetActivityValue("/ActivityLocation/SignedForByName", 0));
-          packageSignatureImage.a(package, GetActivityValue("/ActivityLocation/SignatureImage/GraphicImage", 0));
-          packagePODImage.a(package, GetActivityValue("/ActivityLocation/PODLetter/HTMLImage", 0));
+          // Signed-by name, signature image and POD letter all come from activity 0 of each
+          // package, which is its first Activity element.
+          packageSignedBy.a(package, GetActivityValue("/ActivityLocation/SignedForByName", 0, package));
+          packageSignatureImage.a(package, GetActivityValue("/ActivityLocation/SignatureImage/GraphicImage", 0, package));
+          packagePODImage.a(package, GetActivityValue("/ActivityLocation/PODLetter/HTMLImage", 0, package));
           packageTrackingNumber.a(package, GetPackageValue("/TrackingNumber", package));
           packageWeight.a(package, GetPackageValue("/PackageWeight/Weight", package));
           
@@ -670,8 +667,8 @@ internal class telronex40hg: telronex40c5
       ars.m(GetPackageValue("/PackageWeight/UnitOfMeasurement/Code", 0));
     }
 
-    // Activities load before packages. At this point packageIndex may still refer to the previous
-    // shipment's selection.
+    // Activities load before packages, for the shipment's first package.
+    packageIndex = 0;
     LoadActivities(shipmentPath);
     LoadPackages(shipmentPath);
     serviceDescription.m(this.GetShipmentValue("/Service/Description"));
@@ -718,7 +715,7 @@ internal class telronex40hg: telronex40c5
     {
       request.a("ShipperNumber", q(), true);
     }
-    // The destination filter is sent only when the ship-to address line read back by aro.d() is
+    // The destination filter is sent only when the ship-to postal code read back by aro.d() is
     // non-empty.
     if (bd(aro.d()) > 0)
     {
@@ -789,15 +786,14 @@ internal class telronex40hg: telronex40c5
     {
       if (config.b())
       {
-        // ToString on a byte array returns the type name, not the image content.
-        return g().ToString();
+        return packageSignatureImage.a(packageIndex);
       }
     }
     else if (config.a("PackagePOD"))
     {
       if (config.b())
       {
-        return o().ToString();
+        return packagePODImage.a(packageIndex);
       }
     }
     else if (config.a("PackagePODFile"))
