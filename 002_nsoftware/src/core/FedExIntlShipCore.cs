@@ -7,7 +7,7 @@ namespace nsoftware.core
     internal telronex40ed eventTarget;
     private telronex40ej commercialInvoice = new telronex40ej();
     private telronex40hp broker = new telronex40hp();
-    private telronex40at importerInfo = new telronex40at();
+    private telronex40at brokerAddress = new telronex40at();
     private telronex40ax dutiesPayor = new telronex40ax();
     private nsoftware.core.j2cs.telronex40j commodities = new nsoftware.core.j2cs.telronex40j();
     private telronex40be admissibilityPackageType = new telronex40be();
@@ -105,12 +105,12 @@ namespace nsoftware.core
 
     public telronex40at n()
     {
-      return importerInfo;
+      return brokerAddress;
     }
 
     public void a(telronex40at value)
     {
-      importerInfo = value;
+      brokerAddress = value;
     }
 
     public telronex40ax g()
@@ -519,13 +519,13 @@ namespace nsoftware.core
       writer.a("PhoneNumber", broker.a());
       writer.a("EMailAddress", broker.e());
       writer.k("</Contact>\r\n<Address>\r\n");
-      writer.a("StreetLines", ao.g());
-      writer.a("StreetLines", ao.h());
-      writer.a("City", ao.c());
-      writer.a("StateOrProvinceCode", ao.j());
-      writer.a("PostalCode", ao.d());
-      writer.a("CountryCode", ao.e());
-      writer.a("Residential", ao.l() ? "true" : "false");
+      writer.a("StreetLines", brokerAddress.g());
+      writer.a("StreetLines", brokerAddress.h());
+      writer.a("City", brokerAddress.c());
+      writer.a("StateOrProvinceCode", brokerAddress.j());
+      writer.a("PostalCode", brokerAddress.d());
+      writer.a("CountryCode", brokerAddress.e());
+      writer.a("Residential", brokerAddress.l() ? "true" : "false");
       writer.k("</Address>\r\n</Broker>\r\n");
     }
 
@@ -784,7 +784,7 @@ namespace nsoftware.core
       agn = false;
       clearanceBrokerage = 0;
       broker.h();
-      importerInfo.a();
+      brokerAddress.a();
       b13AFiling.m("NOT_REQUIRED");
       codType.m("ANY");
       commercialInvoice.h();
